@@ -1,0 +1,51 @@
+Partial Class fm1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MainMenuSORVehicles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiAddSor2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiEditSor2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiDeleteSor2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SearchOnAVehicleRegistrationToolStripMenuItem222 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenuFinanceCompanies As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAddFinance2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEditFinance2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDeleteFinance2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenuCategories As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiAddCategory2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiEditCategory2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiDeleteCategory2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MTAiEnterTransactionForCategory2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenuContacts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiAddContact2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiEditContact2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiDeleteContact2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MainMenuCBInvoices As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiDeleteInvoice2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiAddInvoice2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiEditInvoice2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MainMenuView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiFinance2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCashbook2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiContacts2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiReports2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCategories2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiInStock2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiExStock2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiViewSor2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents btnPrintCategories As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveFileDialog1 As SaveFileDialog
+    Friend WithEvents tmsiBackupCurrentDataToMTAServer As ToolStripMenuItem
+    Friend WithEvents tmsiRestoreDataFromMTAServer As ToolStripMenuItem
+    Friend WithEvents PanelLookUps As Panel
+    Friend WithEvents dgLookups As DataGridView
+    Friend WithEvents PanelCashbook As Panel
+    Friend WithEvents btnDeleteInvoice As Button
+End Class

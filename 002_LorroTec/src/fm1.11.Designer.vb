@@ -1,0 +1,52 @@
+Partial Class fm1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnEditInvoice As System.Windows.Forms.Button
+    Friend WithEvents btnEnterInvoice As System.Windows.Forms.Button
+    Friend WithEvents gpbxCategory As System.Windows.Forms.GroupBox
+    Friend WithEvents combCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents gpbxContact As System.Windows.Forms.GroupBox
+    Friend WithEvents tbContact As System.Windows.Forms.TextBox
+    Friend WithEvents gpbxInvoice As System.Windows.Forms.GroupBox
+    Friend WithEvents tbReference As System.Windows.Forms.TextBox
+    Friend WithEvents gpbxStockNumber As System.Windows.Forms.GroupBox
+    Friend WithEvents gpbxDates As System.Windows.Forms.GroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents DtTmPkrTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents gpbxCriteria As System.Windows.Forms.GroupBox
+    Friend WithEvents cbCategory As System.Windows.Forms.CheckBox
+    Friend WithEvents cbReference As System.Windows.Forms.CheckBox
+    Friend WithEvents cbContact As System.Windows.Forms.CheckBox
+    Friend WithEvents cbStockNumber As System.Windows.Forms.CheckBox
+    Friend WithEvents cbDates As System.Windows.Forms.CheckBox
+    Friend WithEvents cbAllInvoices As System.Windows.Forms.CheckBox
+    Friend WithEvents lblInvoiceDispayCount As System.Windows.Forms.Label
+    Friend WithEvents lblInvoiceDisplayedText As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStripColumns As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiShowRetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiShowTrade As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnHeaderCashBookPayments As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderFinance As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderCashbook As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderContacts As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderReports As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderCategories As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderInStock As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderEXStock As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderSorStock As System.Windows.Forms.Button
+    Friend WithEvents btnHeaderExit As System.Windows.Forms.Button
+    Friend WithEvents PanelButtons As System.Windows.Forms.Panel
+    Friend WithEvents radbtnCheques As System.Windows.Forms.RadioButton
+    Friend WithEvents radbtnDD As System.Windows.Forms.RadioButton
+    Friend WithEvents radbtnCards As System.Windows.Forms.RadioButton
+    Friend WithEvents MainMenuQuickStartGuide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiRaiseCashbookInvoiceForSIVehicle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCashbookPassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsiShowMakeColum As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuSORStockColumns As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tmsiShowSORMake As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsiShowSIV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator40 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator39 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,49 @@
+Partial Class fm1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnPrintCashbook As Button
+    Friend WithEvents PanelContacts As Panel
+    Friend WithEvents GroupBoxContacts As GroupBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents tbSearchContacts As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents btnDeleteContact As Button
+    Friend WithEvents btnEditContact As Button
+    Friend WithEvents btnAddContact As Button
+    Friend WithEvents MenuDataFileToAccountant As ToolStripMenuItem
+    Friend WithEvents btnClearContactSearchBox As Button
+    Friend WithEvents gpbxPaidUnpaid As GroupBox
+    Friend WithEvents radbtnPaid As RadioButton
+    Friend WithEvents radbtnBothPaidUnpaid As RadioButton
+    Friend WithEvents radbtnUnpaid As RadioButton
+    Friend WithEvents gpbxInOut As GroupBox
+    Friend WithEvents radbtnIncoming As RadioButton
+    Friend WithEvents radbtnBothInOut As RadioButton
+    Friend WithEvents radbtnOutgoing As RadioButton
+    Friend WithEvents lblClearReference As Label
+    Friend WithEvents btnFetch As Button
+    Friend WithEvents NewToMarginScheme As ToolStripMenuItem
+    Friend WithEvents ListBox1 As ListBox
+    Friend WithEvents SearchCashBookPaymentsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents PrintListToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents btnViewPrintContactList As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents ToolStripMenuItemVATExports As ToolStripMenuItem
+    Friend WithEvents ContextPrintDisplayedStockList As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ViewCashBookInvoicesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents radbtnCashBookInvoices As RadioButton
+    Friend WithEvents cbDescription As CheckBox
+    Friend WithEvents PictureBox3 As PictureBox
+    Friend WithEvents gpbxDescription As GroupBox
+    Friend WithEvents lblClearDescription As Label
+    Friend WithEvents tbDescription As TextBox
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents PictureBox5 As PictureBox
+    Friend WithEvents PictureBox6 As PictureBox
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents PictureBox7 As PictureBox
+    Friend WithEvents PictureBox2 As PictureBox
+    Friend WithEvents PictureBox8 As PictureBox
+End Class

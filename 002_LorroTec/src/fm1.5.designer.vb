@@ -1,0 +1,63 @@
+Partial Class fm1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgInStock As System.Windows.Forms.DataGridView
+    Friend WithEvents DisplayCYRODORDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DisplayTradeDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DisplayTraderDeskDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents VehiclePictureDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents VINDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GearboxDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FuelDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OwnersDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents InsuranceGroupDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FourWheelDriveDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents CDPlayerDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents AirConditioningDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents LeatherInteriorDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents PowerSteeringDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents TitleCheckDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ServiceHistoryDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ClimateControlDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ElectricWindowsDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ABSBrakesDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents AlloyWheelsDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents AlarmFittedDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DriversAirbagDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ImmobiliserDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents HeatedSeatsDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents SunroofDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents CentralLockingDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents LeftHandDriveDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents MultipleAirbagsDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents CruiseControlDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents TowbarDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents MileageCheckDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents MileageCorrectDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ApprovedDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents OtherOptionsDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GlasssModelIDDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GlasssQualifiedModelIDDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MIDInStockDateDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents MIDExStockDateDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents tsmiFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiBackup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiBackupCurrent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssBackup As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiSendData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDealerDetails As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiPreferences As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiInStockVehicles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAddPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEditPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDeletePI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssVehicles1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiViewPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssVehicles2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiRaiseSI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssVehicles3 As System.Windows.Forms.ToolStripSeparator
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class fm1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsmiSearch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCashbook As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiContacts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiCategories As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssView1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiInStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiExStock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssView2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiViewSor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgExStock As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuINStock As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiContextAddPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiContextEditPI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiContextDeletePI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsmiContextSearchReg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgFinance As System.Windows.Forms.DataGridView
+    Friend WithEvents ContextMenuStripFinance As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmiContextAddFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiContextEditFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiContextDeleteFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiAddFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiEditFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiDeleteFinance As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgContacts As System.Windows.Forms.DataGridView
+    Friend WithEvents MTAiCategories As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiAddCategory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiEditCategory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiDeleteCategory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStripContacts As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddANewCategoryToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditTheSelectedCategoryToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteTheSelectedCategoryToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiContacts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiAddContact As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiEditContact As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiDeleteContact As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MTAiSearchContact As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MTAiCashbook As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiDeleteInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTAiAddInvoice As System.Windows.Forms.ToolStripMenuItem
+End Class

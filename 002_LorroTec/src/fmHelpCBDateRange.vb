@@ -1,0 +1,12 @@
+''' <summary>
+''' ControlBox is off, so btnFinished or Enter closes it via DialogResult.OK.
+''' </summary>
+Public Class fmHelpCBDateRange
+    Private Sub btnFinished_MouseEnter(sender As Object, e As EventArgs) Handles btnFinished.MouseEnter
+        EnterGreenButton(sender)
+    End Sub
+
+    Private Sub btnFinished_MouseLeave(sender As Object, e As EventArgs) Handles btnFinished.MouseLeave
+        LeaveGreenButton(sender)
+    End Sub
+End Class

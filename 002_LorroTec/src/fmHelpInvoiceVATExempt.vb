@@ -1,0 +1,14 @@
+''' <summary>
+''' The control box is hidden, so only btnFinished or Enter closes this window.
+''' </summary>
+Public Class fmHelpInvoiceVATExempt
+
+    Private Sub btnFinished_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFinished.MouseEnter
+        Call EnterGreenButton(sender)
+    End Sub
+
+    Private Sub btnFinished_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFinished.MouseLeave
+        Call LeaveGreenButton(sender)
+    End Sub
+
+End Class

@@ -1,0 +1,106 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class fmHelpZeroRatedVAT
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(fmHelpZeroRatedVAT))
+        Me.btnFinished = New System.Windows.Forms.Button()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'btnFinished
+        '
+        Me.btnFinished.BackColor = System.Drawing.Color.Green
+        Me.btnFinished.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.btnFinished.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.btnFinished.FlatAppearance.BorderColor = System.Drawing.Color.Black
+        Me.btnFinished.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnFinished.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnFinished.ForeColor = System.Drawing.SystemColors.HighlightText
+        Me.btnFinished.Location = New System.Drawing.Point(248, 204)
+        Me.btnFinished.Name = "btnFinished"
+        Me.btnFinished.Size = New System.Drawing.Size(99, 33)
+        Me.btnFinished.TabIndex = 2
+        Me.btnFinished.Text = "OK - Got it !"
+        Me.ToolTip1.SetToolTip(Me.btnFinished, "Close this window.")
+        Me.btnFinished.UseVisualStyleBackColor = False
+        '
+        'Label7
+        '
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.Color.Maroon
+        Me.Label7.Location = New System.Drawing.Point(6, 6)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(583, 26)
+        Me.Label7.TabIndex = 21
+        Me.Label7.Text = "Exempt items are different from zero-rated supplies."
+        '
+        'Label1
+        '
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.Maroon
+        Me.Label1.Location = New System.Drawing.Point(6, 33)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(583, 67)
+        Me.Label1.TabIndex = 22
+        Me.Label1.Text = resources.GetString("Label1.Text")
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Maroon
+        Me.Label2.Location = New System.Drawing.Point(6, 106)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(583, 84)
+        Me.Label2.TabIndex = 23
+        Me.Label2.Text = resources.GetString("Label2.Text")
+        '
+        'fmHelpZeroRatedVAT
+        '
+        Me.AcceptButton = Me.btnFinished
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(594, 262)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.btnFinished)
+        Me.Name = "fmHelpZeroRatedVAT"
+        Me.ShowInTaskbar = False
+        Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Explanation or Zero-Rated VAT"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents btnFinished As Button
+    Friend WithEvents Label7 As Label
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label2 As Label
+End Class

@@ -1,0 +1,53 @@
+Partial Class fmInvoice
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents gpboxInOut As GroupBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents lblInvoiceNumber As Label
+    Friend WithEvents radbtnOutgoing As RadioButton
+    Friend WithEvents radbtnIncoming As RadioButton
+    Friend WithEvents dttmpkrInvoiceDate As DateTimePicker
+    Friend WithEvents Label3 As Label
+    Friend WithEvents combxCategory As ComboBox
+    Friend WithEvents lblCategory As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents chkbxVAT As CheckBox
+    Friend WithEvents btnSave As Button
+    Friend WithEvents btnCancel As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents ErrorProvider1 As ErrorProvider
+    Friend WithEvents Label7 As Label
+    Friend WithEvents tbReference As TextBox
+    Friend WithEvents tbDescription As TextBox
+    Friend WithEvents lblDescription As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents tbStockNumber As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents gpbxContact As GroupBox
+    Friend WithEvents btnEnterPayment As Button
+    Friend WithEvents btnPrintInvoice As Button
+    Friend WithEvents btnViewHistory As Button
+    Friend WithEvents lblPaid2 As Label
+    Friend WithEvents lblBalance As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents lblSupplier As Label
+    Friend WithEvents tbInvoiceToOrFrom As TextBox
+    Friend WithEvents tbInvoiceAmount As TextBox
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As ToolStripStatusLabel
+    Friend WithEvents BtnAddCategory As Button
+    Friend WithEvents Label4 As Label
+    Friend WithEvents lblVATRate As Label
+    Friend WithEvents ChbxShowSI As CheckBox
+    Friend WithEvents btnMultiplePayments As Button
+    Friend WithEvents lblInvoiceCount As Label
+    Friend WithEvents lblPaidByID As System.Windows.Forms.Label
+    Friend WithEvents lblAuto As Label
+    Friend WithEvents ToolTip2 As ToolTip
+    Friend WithEvents lblPaid As Label
+    Friend WithEvents PictureBox3 As PictureBox
+    Friend WithEvents PictureBox2 As PictureBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class fmPI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents btnNext As Button
+    Friend WithEvents btnPrevious As Button
+    Friend WithEvents btnFirst As Button
+    Friend WithEvents btnLast As Button
+    Friend WithEvents lblDateOfPurchase As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents lblPXStockNo As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents tbSIV As TextBox
+    Friend WithEvents lblTradePrice As Label
+    Friend WithEvents lblTradeMargin As Label
+    Friend WithEvents tbRRP As TextBox
+    Friend WithEvents lblRRP As Label
+    Friend WithEvents lblRRPMargin As Label
+    Friend WithEvents Label12 As Label
+    Friend WithEvents tbStaffName As TextBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents Label25 As Label
+    Friend WithEvents Label24 As Label
+    Friend WithEvents btnSelectSupplier As Button
+    Friend WithEvents lblSupplierContact As Label
+    Friend WithEvents Label26 As Label
+    Friend WithEvents lblSupplierAddress As Label
+    Friend WithEvents lblSupplierMobile As Label
+    Friend WithEvents lblSupplierFax As Label
+    Friend WithEvents lblSupplierTel As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents lblSupplierEmailAddress As Label
+    Friend WithEvents Label31 As Label
+    Friend WithEvents lblSupplierURL As Label
+    Friend WithEvents btnViewPurchaseInvoice As Button
+    Friend WithEvents btnRaiseSI As Button
+    Friend WithEvents btnEnterTransaction As Button
+    Friend WithEvents btnSave As Button
+    Friend WithEvents btnCancel As Button
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents Label33 As Label
+    Friend WithEvents lblStockNumberlbl As Label
+    Friend WithEvents lblSIV As Label
+    Friend WithEvents tbTradePrice As TextBox
+    Friend WithEvents lblSupplierPostCode As Label
+    Friend WithEvents lblSupplierAddress5 As Label
+    Friend WithEvents lblSupplierAddress4 As Label
+    Friend WithEvents lblSupplierAddress3 As Label
+    Friend WithEvents lblSupplierAddress2 As Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class fmPI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSupplierID As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents dtpkrDateOfPurchase As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblPREVIOUS_KEEPERS As System.Windows.Forms.Label
+    Friend WithEvents btnRetailMargin As System.Windows.Forms.Button
+    Friend WithEvents btnTradeMargin As System.Windows.Forms.Button
+    Friend WithEvents lblSold2 As System.Windows.Forms.Label
+    Friend WithEvents lblSold1 As System.Windows.Forms.Label
+    Friend WithEvents tbStockNumber As System.Windows.Forms.TextBox
+    Friend WithEvents btnPrintSORAgreement As System.Windows.Forms.Button
+    Friend WithEvents btnPrintPDI As System.Windows.Forms.Button
+    Friend WithEvents btnAdditionalChecks As System.Windows.Forms.Button
+    Friend WithEvents lblOverAllowance As System.Windows.Forms.Label
+    Friend WithEvents lblOverAllowanceLabel As System.Windows.Forms.Label
+    Friend WithEvents lblDriversPosition As System.Windows.Forms.Label
+    Friend WithEvents radbtnExemptYES As System.Windows.Forms.RadioButton
+    Friend WithEvents lblRetailMargin As System.Windows.Forms.Label
+    Friend WithEvents lblTradeMarginLabel As System.Windows.Forms.Label
+    Friend WithEvents PictureBoxStockNumber As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBoxSIV As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblSupplierVATreg As System.Windows.Forms.Label
+    Friend WithEvents MTAv3DataSet As MTAv3DataSet
+    Friend WithEvents GroupBoxVehicleDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBoxVAT As PictureBox
+    Friend WithEvents tbGears As TextBox
+    Friend WithEvents lblMOTExpiryDate As Label
+    Friend WithEvents radbtnNo As RadioButton
+    Friend WithEvents radbtnYes As RadioButton
+    Friend WithEvents chboxMOT As CheckBox
+    Friend WithEvents DateTimePickerMOT As DateTimePicker
+    Friend WithEvents Label2 As Label
+    Friend WithEvents RichTextBoxFetched As RichTextBox
+    Friend WithEvents tbMileage As TextBox
+    Friend WithEvents LabelAdditionalInformation As Label
+    Friend WithEvents rtbPrivateComments As RichTextBox
+    Friend WithEvents rtbInvoiceComments As RichTextBox
+    Friend WithEvents cbDESC As CheckBox
+    Friend WithEvents Label35 As Label
+    Friend WithEvents cbFuelLookedUp As CheckBox
+    Friend WithEvents cbSeatsLookedUp As CheckBox
+    Friend WithEvents cbFirstRegLookedUp As CheckBox
+    Friend WithEvents cbModelLookedUp As CheckBox
+    Friend WithEvents cbColourLookedUp As CheckBox
+End Class
