@@ -15,7 +15,6 @@ Partial Public Class fm1
     ''' a column that already belongs to a grid throws InvalidOperationException.
     ''' </summary>
     Friend WithEvents DisplayMTADataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
-    Friend WithEvents CrystalOpenFileDialog1 As CrystalDecisions.Shared.Interop.CrystalOpenFileDialog
     Friend WithEvents ToolStripSeparator41 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SearchFinanceCompaniesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>

@@ -1,0 +1,62 @@
+' Stand-in for the Jet OLE DB provider (System.Data.OleDb) over SQLite: the data adapter. Fill and Update are
+' DbDataAdapter's own, running the stand-in OleDbCommands against the SQLite data file.
+Imports System.Data.Common
+
+Namespace Global.System.Data.OleDb
+
+    Public NotInheritable Class OleDbDataAdapter
+        Inherits DbDataAdapter
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(selectCommand As OleDbCommand)
+            Me.SelectCommand = selectCommand
+        End Sub
+
+        Public Sub New(selectCommandText As String, selectConnection As OleDbConnection)
+            Me.New(New OleDbCommand(selectCommandText, selectConnection))
+        End Sub
+
+        Public Sub New(selectCommandText As String, selectConnectionString As String)
+            Me.New(selectCommandText, New OleDbConnection(selectConnectionString))
+        End Sub
+
+        Public Shadows Property SelectCommand As OleDbCommand
+            Get
+                Return CType(MyBase.SelectCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.SelectCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property InsertCommand As OleDbCommand
+            Get
+                Return CType(MyBase.InsertCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.InsertCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property UpdateCommand As OleDbCommand
+            Get
+                Return CType(MyBase.UpdateCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.UpdateCommand = value
+            End Set
+        End Property
+
+        Public Shadows Property DeleteCommand As OleDbCommand
+            Get
+                Return CType(MyBase.DeleteCommand, OleDbCommand)
+            End Get
+            Set(value As OleDbCommand)
+                MyBase.DeleteCommand = value
+            End Set
+        End Property
+    End Class
+
+End Namespace
