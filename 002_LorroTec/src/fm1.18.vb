@@ -394,7 +394,7 @@ Partial Public Class fm1
         DrawPIGrid()
     End Sub
 
-    Private Sub tsmiBackupCurrent2_Click(sender As Object, e As EventArgs)
+    Private Sub tsmiBackupCurrent2_Click(sender As Object, e As EventArgs) Handles tsmiBackupCurrent.Click
         If MessageBox.Show("In the ordinary course of events, it should not be necessary to save data to a local file." _
            & vbCrLf & vbCrLf _
            & "Backing up data is best done via the Backup Menu and saving to the MTA server (recommeded automatically when the program closes)",
@@ -484,7 +484,7 @@ Partial Public Class fm1
         radbtnRetailStockList.Checked = True
     End Sub
 
-    Private Sub tsmiGoToInStockRecord_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem2.Click, tsmiGoToInStockRecord2.Click
+    Private Sub tsmiGoToInStockRecord_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem2.Click, tsmiGoToInStockRecord2.Click, tsmiGoToInStockRecord.Click
         If PISource.Count > 0 Then
             ' The in-stock go-to menu reads ToolStripTextBox1, not the in-stock go-to boxes.
             If IsNumeric(ToolStripTextBox1.Text) And ToolStripTextBox1.Text <> "" Then

@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class fm1
     Inherits System.Windows.Forms.Form
 
-    Private Sub btnEditContact_Click(sender As System.Object, e As System.EventArgs) Handles btnEditContact.Click
+    Private Sub btnEditContact_Click(sender As System.Object, e As System.EventArgs) Handles btnEditContact.Click, MTAiEditContact2.Click
         Try
             ' Editing stops here when CheckAuthorisations returns False.
             If Not CheckAuthorisations(mysettings.Dealer_ID) Then Exit Sub

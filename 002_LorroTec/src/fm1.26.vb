@@ -217,7 +217,7 @@ Partial Public Class fm1
         Else
             ' This counts sales under whatever filter SISource already has, before the date range
             ' below is applied.
-            If Me.SISource.Count = 0 Then
+            If SISource.Count = 0 Then
                 MessageBox.Show("There are currently no ex-stock items.", "No margins to display", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 radbtnExStockMargins.Checked = False
                 Me.Cursor = Cursors.Default
@@ -701,7 +701,7 @@ Partial Public Class fm1
         fm.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
+    Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click, ToolStripMenuItem10.Click
         Dim fm As New fmHelpExStock
         fm.ShowDialog()
     End Sub

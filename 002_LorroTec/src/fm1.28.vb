@@ -67,7 +67,7 @@ Partial Public Class fm1
         End Try
     End Sub
 
-    Private Sub btnViewPrintContactList_Click(sender As Object, e As EventArgs) Handles btnViewPrintContactList.Click, PrintListToolStripMenuItem1.Click
+    Private Sub btnViewPrintContactList_Click(sender As Object, e As EventArgs) Handles btnViewPrintContactList.Click, PrintListToolStripMenuItem1.Click, PrintListToolStripMenuItem.Click
         'REQ
         Me.Cursor = Cursors.WaitCursor
         'Printing the contacts datagrid not just the table.

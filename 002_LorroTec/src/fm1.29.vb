@@ -76,6 +76,7 @@ Partial Public Class fm1
         ExStock = 9
         SorStock = 10
         ExitCYRODOR = 11
+        ExitMTA = 11
     End Enum
 
     Private Sub cbExport_CheckedChanged(sender As Object, e As EventArgs) Handles cbExport.CheckedChanged
@@ -98,7 +99,7 @@ Partial Public Class fm1
         ' Enter in the contact search box acts as a click on btnClearContactSearchBox.
         If e.KeyCode = Keys.Enter Then btnClearContactSearchBox.PerformClick()
     End Sub
-    Private Sub SearchFinanceCompaniesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SearchFinanceCompaniesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchFinanceCompaniesToolStripMenuItem.Click
         Try
             Dim fmFinanceCompanies As New fmFinanceCompanies
             fmFinanceCompanies.ShowDialog()
@@ -117,7 +118,7 @@ Partial Public Class fm1
 
     End Sub
 
-    Private Sub CheckWhichRecordsToKeep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckWhichRecordsToKeep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckWhichRecordsToKeep.Click
         Try
             Process.Start("https://www.gov.uk/guidance/check-which-records-to-keep-for-second-hand-vehicles-you-move-to-northern-ireland-for-resale")
 
@@ -157,7 +158,7 @@ Partial Public Class fm1
     End Sub
 
 
-    Private Sub radbtnVehicleSalesData_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub radbtnVehicleSalesData_CheckedChanged(sender As Object, e As EventArgs) Handles radbtnVehicleSalesData.CheckedChanged
 
         PrintVehicleSalesData()
 
@@ -167,7 +168,7 @@ Partial Public Class fm1
         If mysettings.IsFilterDateNull() Then mysettings.FilterDate = Today.Date
 
     End Sub
-    Private Sub radbtnHMRCStockBook_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub radbtnHMRCStockBook_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radbtnHMRCStockBook.CheckedChanged
 
         Dim TmpFile As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & "HMRC Stock Book " & FormatDateTime(Today, DateFormat.LongDate) & ".txt"
 

@@ -3,13 +3,13 @@
 ''' </summary>
 Public Class fmHelpCBReference
     Private Sub btnFinished_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinished.MouseEnter
-        Utility.EnterGreenButton(sender)
+        m1.EnterGreenButton(sender)
     End Sub
     ''' <summary>
     ''' Pairs with MouseEnter; sender is always btnFinished.
     ''' </summary>
     Private Sub btnFinished_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinished.MouseLeave
-        Utility.LeaveGreenButton(sender)
+        m1.LeaveGreenButton(sender)
     End Sub
 
 End Class

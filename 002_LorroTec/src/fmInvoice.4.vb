@@ -167,11 +167,11 @@ Partial Public Class fmInvoice
         End Try
     End Sub
 
-    Public Sub TextChangedInStockNumberBox()
-        ' AndAlso keeps CInt from running on non-numeric text. This method only ever disables
+    Public Sub TextChangedInStockNumberBox() Handles tbStockNumber.TextChanged, combxCategory.TextChanged
+        ' AndAlso keeps CLng from running on non-numeric text. This method only ever disables
         ' ChbxShowSI and never enables it. Its category list differs from the locked list in
         ' combxCategory_SelectedIndexChanged.
-        If IsNumeric(tbStockNumber.Text) AndAlso CInt(tbStockNumber.Text) <> 0 And tbStockNumber.Text <> "" Then
+        If IsNumeric(tbStockNumber.Text) AndAlso CLng(tbStockNumber.Text) <> 0 And tbStockNumber.Text <> "" Then
             If combxCategory.Text = "Vehicle Purchases" Or combxCategory.Text = "Vehicle Payments Outstanding" Or combxCategory.Text = "Vehicle Finance" Or
                     combxCategory.Text = "Warranty Sales" Or combxCategory.Text = "Warranty Purchases" Or combxCategory.Text = "Vehicle Deposits" Or
                     combxCategory.Text = "Road Tax Purchases" Then

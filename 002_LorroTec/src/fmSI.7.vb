@@ -252,7 +252,7 @@ Partial Public Class fmSI
         End If
     End Sub
 
-    Private Sub cbVIN_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbVIN_CheckedChanged(sender As Object, e As EventArgs) Handles cbVINlookedup.CheckedChanged
         If cbVINlookedup.Checked = True Then
             tbPXVIN.BackColor = Color.LemonChiffon
         Else
@@ -272,7 +272,7 @@ Partial Public Class fmSI
         End If
     End Sub
 
-    Private Sub cbCC_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbCC_CheckedChanged(sender As Object, e As EventArgs) Handles cbCCLookedUp.CheckedChanged
         If cbCCLookedUp.Checked = True Then
             tbPXEngcc.BackColor = Color.LemonChiffon
         Else
@@ -288,7 +288,7 @@ Partial Public Class fmSI
         End If
     End Sub
 
-    Private Sub cbEngineNo_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbEngineNo_CheckedChanged(sender As Object, e As EventArgs) Handles cbEngineNotLookedUp.CheckedChanged
         If cbEngineNotLookedUp.Checked = True Then
             tbPXEngine.BackColor = Color.LemonChiffon
         Else
@@ -326,7 +326,7 @@ Partial Public Class fmSI
         End If
     End Sub
 
-    Private Sub cbSeats_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbSeats_CheckedChanged(sender As Object, e As EventArgs) Handles cbSeatsLookedUp.CheckedChanged
         If cbSeatsLookedUp.Checked = True Then
             tbPXSeats.BackColor = Color.LemonChiffon
         Else
@@ -334,7 +334,7 @@ Partial Public Class fmSI
         End If
     End Sub
 
-    Private Sub cbFuel_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbFuel_CheckedChanged(sender As Object, e As EventArgs) Handles cbFuelLookedUp.CheckedChanged
         If cbFuelLookedUp.Checked = True Then
             tbPXFuel.BackColor = Color.LemonChiffon
         Else
@@ -342,7 +342,7 @@ Partial Public Class fmSI
         End If
     End Sub
 
-    Private Sub cbFirstReg_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub cbFirstReg_CheckedChanged(sender As Object, e As EventArgs) Handles cbFirstRegLookedUp.CheckedChanged
         If cbFirstRegLookedUp.Checked = True Then
             tbPXReg.BackColor = Color.LemonChiffon
             tbPXPlate.BackColor = Color.LemonChiffon

@@ -162,13 +162,13 @@ Partial Public Class fmSI
     Private Function CreateCashbookWarrantySale(SINumber As Integer, isANewSalesInvoice As IsNewSI) As Decimal
 
         ''add warranty sold invoice
-        Me.m1.CBInvoicesTableAdapter.Fill(Me.m1.ds.CBInvoices)
+        m1.CBInvoicesTableAdapter.Fill(m1.ds.CBInvoices)
 
         Dim CBInvoicesRow() As DataRow
 
         ' Reloads CBInvoices first so this Select also sees rows saved earlier, and an existing
         ' Warranty Sales row is updated rather than duplicated.
-        CBInvoicesRow = Me.m1.ds.CBInvoices.Select("StockNumber = " + SINumber.ToString + " And Category = 'Warranty Sales'")
+        CBInvoicesRow = m1.ds.CBInvoices.Select("StockNumber = " + SINumber.ToString + " And Category = 'Warranty Sales'")
 
         SI = m1.ds.SalesInvoice.FindByExStockNumber(SINumber)
 
@@ -257,8 +257,8 @@ Partial Public Class fmSI
                                 CBIp.VATRate = 0
                             End If
                             CBIp.VehicleInvoiceNumber = SINumber
-                            Me.m1.CBInvoicesSource.EndEdit()
-                            Me.m1.CBInvoicesTableAdapter.Update(CBIp)
+                            m1.CBInvoicesSource.EndEdit()
+                            m1.CBInvoicesTableAdapter.Update(CBIp)
 
                             Return WARRp.DealerPrice
 
@@ -333,8 +333,8 @@ Partial Public Class fmSI
                     CBIp.VATRate = 0
                 End If
                 CBIp.VehicleInvoiceNumber = SINumber
-                Me.m1.ds.CBInvoices.Rows.Add(CBIp)
-                Me.m1.CBInvoicesTableAdapter.Update(CBIp)
+                m1.ds.CBInvoices.Rows.Add(CBIp)
+                m1.CBInvoicesTableAdapter.Update(CBIp)
 
                 Return WARRp.DealerPrice
 
@@ -363,7 +363,7 @@ Partial Public Class fmSI
 
         Dim CBInvoicesRows As DataRow()
 
-        CBInvoicesRows = Me.m1.ds.CBInvoices.Select("StockNumber = " + SINumber.ToString + " and Category = 'Warranty Purchases'")
+        CBInvoicesRows = m1.ds.CBInvoices.Select("StockNumber = " + SINumber.ToString + " and Category = 'Warranty Purchases'")
 
         Try
 
@@ -428,7 +428,7 @@ Partial Public Class fmSI
                                     .Item("VATRate") = 0D
                                 End If
                                 .Item("VehicleInvoiceNumber") = SINumber
-                                Me.m1.CBInvoicesSource.EndEdit()
+                                m1.CBInvoicesSource.EndEdit()
                                 m1.CBInvoicesTableAdapter.Update(CBInvoicesRows(0))
 
                                 Return WARRp.DealerPrice
@@ -510,8 +510,8 @@ Partial Public Class fmSI
                                         CBIp.VATRate = 0
                                     End If
                                     CBIp.VehicleInvoiceNumber = SINumber
-                                    Me.m1.CBInvoicesSource.EndEdit()
-                                    Me.m1.ds.CBInvoices.AddCBInvoicesRow(CBIp)
+                                    m1.CBInvoicesSource.EndEdit()
+                                    m1.ds.CBInvoices.AddCBInvoicesRow(CBIp)
                                     m1.CBInvoicesTableAdapter.Update(CBIp)
 
                                     Return WARRp2.DealerPrice
