@@ -214,7 +214,7 @@ Public Class fmHMRCPassword
             MessageBox.Show("Just to let you know, that Caps Lock is ON", "In case you are entering a password..", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
-        If mysettings.IsHMRCPasswordNull Or mysettings.HMRCPassword = "" Then ' Ready for first start - No password yet
+        If mysettings.IsHMRCPasswordNull OrElse mysettings.HMRCPassword = "" Then ' Ready for first start - No password yet
             PasswordExists = False
             btnForgotPassword.Hide()
             tbConfirm.Show()

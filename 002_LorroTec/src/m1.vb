@@ -1052,7 +1052,7 @@ Module m1
             For Each Category As String In {"Vehicle Purchases", "Vehicle Sales", "Vehicle Payments Outstanding", "Warranty Sales", "Warranty Purchases", "Vehicle Deposits", "Vehicle Finance", "Road Tax Purchases", "Road Tax Supplies", "VAT Exempt", "VAT Zero Rated", "Finance Settlements"}
                 If ds.CashBookCategories.FindByCategory(Category) IsNot Nothing Then Continue For
                 Dim Rate As Decimal = 0
-                If Array.IndexOf(Rated, Category) >= 0 AndAlso Not mysettings.IsDefaultVATRateNull Then Rate = CDec(mysettings.DefaultVATRate)
+                If Array.IndexOf(Rated, Category) >= 0 AndAlso mysettings IsNot Nothing AndAlso Not mysettings.IsDefaultVATRateNull Then Rate = CDec(mysettings.DefaultVATRate)
                 Dim row As MTAv3DataSet.CashBookCategoriesRow = ds.CashBookCategories.NewCashBookCategoriesRow
                 row.Category = Category
                 row.VATRate = FormatNumber(Rate, 2, TriState.True, TriState.False, TriState.True)
@@ -1076,7 +1076,7 @@ Module m1
     Public Sub SetTransactionLabels()
         With fm1
             Dim Category As String = ""
-            If .dgCategories.CurrentRow IsNot Nothing Then Category = .dgCategories.CurrentRow.Cells("Category").Value.ToString
+            If .dgCategories.CurrentRow IsNot Nothing Then Category = Convert.ToString(.dgCategories.CurrentRow.Cells("Category").Value)
             Dim Cat(8), All(8) As Decimal
             Dim CatCount, AllCount As Integer
             For Each Invoice As MTAv3DataSet.CBInvoicesRow In ds.CBInvoices
@@ -1581,12 +1581,12 @@ Module m1
         End Select
     End Sub
 
-    ''' <summary>Asks for a folder, showing Prompt; "" when the user cancels.</summary>
+    ''' <summary>Asks for a folder, showing Prompt and starting at the data file's folder; "" when the user cancels.</summary>
     Public Function SetBackupFolder(Prompt As String) As String
         Using Picker As New FolderBrowserDialog
             Picker.Description = Prompt
             Picker.ShowNewFolderButton = True
-            Picker.SelectedPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+            Picker.SelectedPath = MdbFolder
             If Picker.ShowDialog() = DialogResult.OK Then Return Picker.SelectedPath
         End Using
         Return ""

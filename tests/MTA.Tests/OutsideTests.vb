@@ -1,0 +1,203 @@
+Imports System.Reflection
+Imports LorroTec
+Imports LorroTec.m1
+
+' 002_LorroTec, module m1 part 4: what reaches outside (licence server, mail, updates) and the report printing, run in
+' this process against the stand-in servers, the SQL Server stand-in and the Crystal Reports stand-in, for a dealer
+' on a copy of the shipped (empty) data file.
+Public Class OutsideTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = NewFolder("outside")
+    Private ReadOnly app As String = AppContext.BaseDirectory
+
+    Public Sub New()
+        File.Copy(Path.Combine(app, "LorroTec.mdb"), Path.Combine(dir, "LorroTec.mdb"))
+        MdbFolder = dir
+        LoadData(False, False, "", PasswordRequest.ask)
+        Dim row = CType(ds.Settings.NewRow(), MTAv3DataSet.SettingsRow)
+        row.CompanyName = "Test Motors"
+        row.Email = "dealer@test.example"
+        ds.Settings.Rows.Add(row)
+        SettingsTableAdapter.Update(row)
+        FillSettingsTable(ConnectionString)
+        mysettings = ds.Settings(0)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ds.Clear()
+        mysettings = Nothing
+        MdbFolder = Nothing
+        MyAuthorisationStatus = Nothing
+        Directory.Delete(dir, True)
+    End Sub
+
+    ' A4: the licence server refuses, so a dealer authorised before is told functionality is reduced (the notice
+    ' for a failed server connection) and may add nothing; the trial form then offers a mandate or an invoice.
+    <Fact>
+    Public Sub A4_LicenceServerRefusesSoNothingMayBeAdded()
+        MyAuthorisationStatus = New AuthorisationStatus With {.AllowedLookups = 1, .DDUser = 1}
+        Dim allowed As Boolean = True
+        Dim shown = Answering(Sub()
+                                  DownloadAuthorisationStatus(mysettings.Dealer_ID)
+                                  allowed = fm1.CheckAuthorisations(mysettings.Dealer_ID)
+                              End Sub)
+        Assert.False(allowed)
+        Assert.StartsWith("Unable to add further data. | The functionality of CYRODOR has been reduced", shown(0))
+        Assert.Equal({"fmDDRequired", "fmAnnualInvoiceRequest"}, shown.Skip(1).Select(Function(s) s.Split(":"c)(0)))
+        Assert.Equal(New AuthorisationStatus, MyAuthorisationStatus)
+    End Sub
+
+    ' A11: "Check for updates" with a newer version on the server starts the version checker of the program's
+    ' folder (here one that only leaves a mark), which finds that folder in %TEMP%\MTAv3ApplicationLocation.txt.
+    <Fact>
+    Public Sub A11_NewerVersionStartsTheVersionChecker()
+        Dim checker = Path.Combine(app, "MTAVersionChecker.exe")
+        Dim version = Path.Combine(ServerRoot, "ftp", "updates", "Version.txt")
+        Dim location = Path.Combine(Path.GetTempPath(), "MTAv3ApplicationLocation.txt")
+        Dim marker = Path.Combine(dir, "started.txt")
+        File.Move(checker, checker & ".kept")
+        Try
+            MakeLorroTec(checker, marker)
+            Directory.CreateDirectory(Path.GetDirectoryName(version))
+            File.WriteAllText(version, "99.0.0.0")
+            Dim shown = Answering(Sub() CheckForUpgrade(True, False, True))
+            Assert.Equal({"Update available."}, shown.Select(Function(s) s.Split("|"c)(0).Trim))
+            Assert.True(WaitFor(Function() File.Exists(marker)))
+            Assert.Equal(app.TrimEnd("/"c), File.ReadAllText(location))
+        Finally
+            File.Delete(checker)
+            File.Move(checker & ".kept", checker)
+            File.Delete(version)
+            File.Delete(location)
+        End Try
+    End Sub
+
+    ' L5: a forgotten cash-book password is replaced by a new one, mailed to the dealer's address.
+    <Fact>
+    Public Sub L5_ForgottenPasswordIsMailedToTheDealer()
+        Dim mail = Path.Combine(ServerRoot, "mail")
+        Dim before = If(Directory.Exists(mail), Directory.GetFiles(mail).Length, 0)
+        Answering(AddressOf ForgotCBPassword)
+        Dim sent = Directory.GetFiles(mail).OrderBy(Function(f) f).Skip(before).Select(Function(f) File.ReadAllText(f)).ToList()
+        Assert.Single(sent)
+        Assert.Contains("To: dealer@test.example", sent(0))
+        Assert.Contains("Your new password is: -" & vbCrLf & vbCrLf & DecryptString(mysettings.CBPassword), sent(0))
+    End Sub
+
+    ' B10: the PDI sheet of a vehicle in stock.
+    <Fact>
+    Public Sub B10_PDISheetOfAVehicleInStock()
+        AddVehicle(12)
+        Dim shown = Answering(Sub() PrintPDI(12, ""))
+        Assert.Contains("\Reports\PDI.rpt", shown.Single)
+        Assert.Contains("Registration = AB12CDE", shown(0))
+        Assert.Contains("ChassisNumber = VIN123", shown(0))
+    End Sub
+
+    ' C7: the sales invoice made as a PDF to e-mail, holding that sale only.
+    <Fact>
+    Public Sub C7_SalesInvoiceAsPdfForEmail()
+        For Each stock In {13, 14}
+            AddVehicle(stock)
+            Dim sale = CType(ds.SalesInvoice.NewRow(), MTAv3DataSet.SalesInvoiceRow)
+            sale.ExStockNumber = stock
+            sale("Purchaser_Name") = "Buyer " & stock
+            ds.SalesInvoice.Rows.Add(sale)
+        Next
+        Dim pdf = Path.Combine(app, "Sales Invoice 13.pdf")
+        File.Delete(pdf)
+        Dim made As Boolean
+        Dim shown = Answering(Sub() made = PrintSalesInvoice(13, "System.Windows.Forms.Button, Text: Email invoice"))
+        Assert.True(made)
+        Assert.StartsWith("Sales invoice for email.", shown.Single)
+        Assert.Contains("Buyer 13", File.ReadAllText(pdf))
+        Assert.DoesNotContain("Buyer 14", File.ReadAllText(pdf))
+    End Sub
+
+    ' E7: one cash-book invoice in the viewer.
+    <Fact>
+    Public Sub E7_CashBookInvoiceInTheViewer()
+        AddInvoice(41, "Parts supplied")
+        AddInvoice(42, "Valeting")
+        Dim shown = Answering(Sub() PrintCBInvoice(41, "J Smith"))
+        Assert.Contains("InvoiceTo = J Smith", shown.Single)
+        Assert.Contains("Parts supplied", shown(0))
+        Assert.DoesNotContain("Valeting", shown(0))
+    End Sub
+
+    ' R13: the list of cash-book invoices.
+    <Fact>
+    Public Sub R13_CashBookInvoicesList()
+        AddInvoice(51, "Parts supplied")
+        AddInvoice(52, "Valeting")
+        Dim shown = Answering(AddressOf PrintCashBookInvoices)
+        Assert.Contains("\Reports\CashBookInvoices.rpt", shown.Single)
+        Assert.Contains("CBInvoices (2 rows)", shown(0))
+    End Sub
+
+    Private Sub AddVehicle(stock As Integer)
+        Dim row = ds.PurchaseInvoice.NewRow()
+        row("StockNumber") = stock
+        row("Reg") = "AB12CDE"
+        row("ChassisNumber") = "VIN123"
+        ds.PurchaseInvoice.Rows.Add(row)
+    End Sub
+
+    Private Sub AddInvoice(number As Integer, description As String)
+        Dim row = ds.CBInvoices.NewRow()
+        row("InvoiceNumber") = number
+        row("Description") = description
+        ds.CBInvoices.Rows.Add(row)
+    End Sub
+
+    ' Runs the program's code on a UI thread of its own; each window it opens is answered (a message box with Yes or
+    ' OK, the trial form by asking for an annual invoice, which is then requested; others closed). Returns what each
+    ' window showed, in order: caption and text, for the report viewer the report.
+    Private Function Answering(code As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim failure As Exception = Nothing
+        Dim ui As New Threading.Thread(
+            Sub()
+                Dim ticker As New Timer With {.Interval = 200, .Enabled = True}
+                AddHandler ticker.Tick, Sub()
+                                            ticker.Stop()
+                                            For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+                                                shown.Add(Answer(window))
+                                            Next
+                                            ticker.Start()
+                                        End Sub
+                Try
+                    code()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                ticker.Dispose()
+            End Sub)
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        Assert.True(ui.Join(60000))
+        If failure IsNot Nothing Then Throw failure
+        Return shown
+    End Function
+
+    Private Function Answer(window As Form) As String
+        Dim message = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If message IsNot Nothing Then
+            Dim buttons = window.Controls.OfType(Of Button)()
+            Dim choice = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes"), buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK"))
+            choice.PerformClick()
+            Return window.Text & " | " & CStr(message.GetValue(window))
+        ElseIf TypeOf window Is fmReport Then
+            window.Close()
+            Return window.Text & " | " & CType(window, fmReport).CrystalReportViewer1.Text
+        ElseIf TypeOf window Is fmDDRequired Then
+            CType(window, fmDDRequired).CheckBox1.Checked = True
+        ElseIf TypeOf window Is fmAnnualInvoiceRequest Then
+            CType(window, fmAnnualInvoiceRequest).btnSave.PerformClick()
+        Else
+            window.Close()
+        End If
+        Return window.GetType().Name & ": " & window.Text
+    End Function
+End Class
