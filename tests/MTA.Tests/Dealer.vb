@@ -1,0 +1,112 @@
+Imports System.Reflection
+Imports LorroTec
+Imports LorroTec.m1
+
+' Shared by the tests of 002_LorroTec: a dealer on a copy of the shipped (empty) data file, and the program's own code
+' run on a UI thread of its own with the windows it opens answered.
+Module Dealer
+
+    ' Points the program at a copy of the shipped data file in a new folder, with one dealer (the Settings row, 20%
+    ' VAT) and the cash-book categories the program books to; returns the folder.
+    Function NewDealer(name As String) As String
+        Dim dir = NewFolder(name)
+        File.Copy(Path.Combine(AppContext.BaseDirectory, "LorroTec.mdb"), Path.Combine(dir, "LorroTec.mdb"))
+        MdbFolder = dir
+        LoadData(False, False, "", PasswordRequest.ask)
+        Dim row = CType(ds.Settings.NewRow(), MTAv3DataSet.SettingsRow)
+        row.CompanyName = "Test Motors"
+        row.Email = "dealer@test.example"
+        row.DefaultVATRate = 20
+        ds.Settings.Rows.Add(row)
+        SettingsTableAdapter.Update(row)
+        Reload()
+        CheckVitalCategoriesExist()
+        Return dir
+    End Function
+
+    ' Reads every table back from the data file, so only what the program saved is seen.
+    Sub Reload()
+        ds.Clear()
+        FillSettingsTable(ConnectionString)
+        FillPITable(ConnectionString)
+        FillSITable(ConnectionString)
+        FillCategoriesTable(ConnectionString)
+        FillCBInvoicesTable(ConnectionString)
+        FillCashbookPaymentsTable(ConnectionString)
+        FillWarrantyTable(ConnectionString)
+        FillContactsTable(ConnectionString)
+        FillSorTable(ConnectionString)
+        FillFinanceCompaniesTable(ConnectionString)
+        FillNIDealerTable(ConnectionString)
+        mysettings = If(ds.Settings.Count > 0, ds.Settings(0), Nothing)
+    End Sub
+
+    Sub EndDealer(dir As String)
+        ds.Clear()
+        mysettings = Nothing
+        MdbFolder = Nothing
+        MyAuthorisationStatus = Nothing
+        Directory.Delete(dir, True)
+    End Sub
+
+    ' Runs the program's code on a UI thread of its own; each window it shows is answered by answer (by default
+    ' AnswerWindow). Returns what each answer returned, in order.
+    Function Answering(code As Action, Optional answer As Func(Of Form, String) = Nothing) As List(Of String)
+        If answer Is Nothing Then answer = AddressOf AnswerWindow
+        Dim shown As New List(Of String)
+        Dim failure As Exception = Nothing
+        Dim ui As New Threading.Thread(
+            Sub()
+                Dim ticker As New Timer With {.Interval = 200, .Enabled = True}
+                AddHandler ticker.Tick, Sub()
+                                            ticker.Stop()
+                                            For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+                                                Dim said = answer(window)
+                                                If said IsNot Nothing Then shown.Add(said)
+                                            Next
+                                            ticker.Start()
+                                        End Sub
+                Try
+                    code()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                ticker.Dispose()
+            End Sub)
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        Assert.True(ui.Join(60000))
+        If failure IsNot Nothing Then Throw failure
+        Return shown
+    End Function
+
+    ' The text of a message box (under Mono a form), or Nothing for any other window.
+    Function MessageText(window As Form) As String
+        Dim message = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(message Is Nothing, Nothing, CStr(message.GetValue(window)))
+    End Function
+
+    ' Presses the first of the named buttons that the window has.
+    Sub Press(window As Form, ParamArray names As String())
+        Dim buttons = window.Controls.OfType(Of Button)()
+        For Each name In names
+            Dim button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = name)
+            If button IsNot Nothing Then button.PerformClick() : Return
+        Next
+    End Sub
+
+    ' A message box is answered Yes or OK ("caption | text"); the report viewer is closed ("caption | report text");
+    ' any other window is closed ("type: caption").
+    Function AnswerWindow(window As Form) As String
+        Dim text = MessageText(window)
+        If text IsNot Nothing Then
+            Press(window, "Yes", "OK")
+            Return window.Text & " | " & text
+        ElseIf TypeOf window Is fmReport Then
+            window.Close()
+            Return window.Text & " | " & CType(window, fmReport).CrystalReportViewer1.Text
+        End If
+        window.Close()
+        Return window.GetType().Name & ": " & window.Text
+    End Function
+End Module
