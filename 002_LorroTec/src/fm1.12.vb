@@ -112,7 +112,7 @@ Partial Public Class fm1
                 End If
 
                 Dim COLOUR As String = Nothing
-                If .IsCOLOURBNull() Then
+                If .IsColourNull() Then
                     COLOUR = String.Empty
                 Else
                     COLOUR = " " & .Colour
@@ -166,7 +166,7 @@ Partial Public Class fm1
                 ' Make and Model were assigned just above, so those parts carry the dialog text.
                 ' Each non-empty part after Plate gets a leading space but the mileage does not,
                 ' e.g. " Ford" + " Focus" + "25,800.00" gives " Ford Focus25,800.00".
-                If .Details <> "" Then
+                If Details <> "" Then
                     MakeModelAndDetails = Plate + COLOUR + Make + Model + strMileage
                 Else
                     MakeModelAndDetails = Plate + COLOUR + Make + Model + Details + strMileage

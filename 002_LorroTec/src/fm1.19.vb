@@ -341,7 +341,7 @@ Partial Public Class fm1
                             Exit Sub
                         End If
                         drv.Delete()
-                        drv.AcceptChanges()
+                        If drv.RowState <> DataRowState.Deleted Then drv.AcceptChanges()
                         ContactsSource.EndEdit()
                         ContactsTableAdapter.Update(CType(drv, DataRow))
                         dgContacts.Rows.Remove(dgContacts.SelectedRows(0))
@@ -397,7 +397,7 @@ Partial Public Class fm1
         Dim fmr As New fmPI
         Dim sr As MTAv3DataSet.SORVehiclesRow = Nothing
         LoadSORState(fmr, Reg, False)
-        fmr.lblStockNumberlbl.Text = "Registration:   "
+        fmr.lblStockNumberlbl.Text = "Registration :   "
         fmr.btnRaiseSI.Enabled = True
         fmr.IsPIorSor = fmPI.PIorSor.Sor
         fmr.ShowDialog()

@@ -13,6 +13,7 @@ Partial Public Class fm1
 
     Public Sub New()
         InitializeComponent()
+        FollowColumns(Me)
     End Sub
 
     'NOTE: The following procedure is required by the Windows Form Designer

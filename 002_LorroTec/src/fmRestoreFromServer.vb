@@ -54,6 +54,7 @@ Has the dealer name changed since files were last backed up to the MTA server?",
     End Function
     Public Sub DrawRestoreGrid()
         If dgRestore.Rows.Count = 0 Then
+            dgRestore.AutoGenerateColumns = False ' only the three columns below (Mono would add the table's own too, so Cells(2) was not the file name)
             dgRestore.DataSource = ThisRestoreTable
             dgRestore.Columns.Clear()
 

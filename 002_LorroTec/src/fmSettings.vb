@@ -73,6 +73,10 @@ Public Class fmSettings
     End Sub
 
     Private Sub btnRegisteredAddress_Click(sender As Object, e As EventArgs) Handles btnRegisteredAddress.Click
+        ' fmRegisteredAddress reads the office columns as text, so a dealer without one yet starts from empty text.
+        For Each Column In {"RegAddress1", "RegAddress2", "RegPostalTown", "RegCounty", "RegPostCode"}
+            If mysettings.IsNull(Column) Then mysettings(Column) = String.Empty
+        Next
         Dim fm As New fmRegisteredAddress
         fm.ShowDialog()
     End Sub

@@ -182,6 +182,9 @@ Module m1
             FillFinanceCompaniesTable(ConnectionString)
             FillNIDealerTable(ConnectionString)
             If ds.Settings.Count > 0 Then mysettings = ds.Settings(0)
+            ' The start-up password of the Settings row (MyPassword, a column of the DataSet only) is asked for first;
+            ' fmEnterPassword ends MTA after three wrong ones.
+            If Password = PasswordRequest.ask AndAlso mysettings IsNot Nothing AndAlso Not mysettings.IsMyPasswordNull Then Call New fmEnterPassword().ShowDialog()
             ' A dealer's data file: its folder is the one to load from at the next start.
             If mysettings IsNot Nothing Then My.Computer.Registry.SetValue(MdbFolderKey, "mdbFolder", MdbFolder)
             DataLoaded = True
@@ -1325,15 +1328,13 @@ Module m1
     ''' <summary>
     ''' First use (no dealer details in the data file): fmFirstUse asks whether this is a new user,
     ''' a user with a data file in use or one with a backup, and the answer is "NewUser", "HasData"
-    ''' or "HasBackup". A new user works on the empty data file just loaded, so its folder is
-    ''' registered as the data folder.
+    ''' or "HasBackup" (a new user works on the empty data file just loaded).
     ''' </summary>
     Public Function AskUserForData() As String
         Dim Ask As New fmFirstUse
         Ask.ShowDialog()
         If Ask.radbtnHasData.Checked Then Return "HasData"
         If Ask.radbtnHasBackup.Checked Then Return "HasBackup"
-        My.Computer.Registry.SetValue(MdbFolderKey, "mdbFolder", MdbFolder)
         Return "NewUser"
     End Function
 
