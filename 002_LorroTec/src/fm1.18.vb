@@ -315,7 +315,7 @@ Partial Public Class fm1
 
             If PurchaseRow Is Nothing Then Continue For
 
-            dgInStock.Rows(r).Cells("InStockDetails").Value = PurchaseRow.InStockDetails
+            dgInStock.Rows(r).Cells("InStockDetails").Value = PurchaseRow("InStockDetails")
 
             ' Parts are joined with their own spacing; Colour carries the trailing space before
             ' Make. Reg AB12CDE, Blue, Ford, Focus and 45210 miles give the plate text followed by
