@@ -120,7 +120,7 @@ Partial Public Class fm1
             ffm.Text = "Here you can add or change the Cash Book Password."
             ffm.lblTIP.Text = "TIP : It is not a good idea to have the cashbook password the same as the startup password."
             ffm.Size = rSize
-            If mysettings.IsCBPasswordNull Or mysettings.CBPassword = "" Then
+            If mysettings.IsCBPasswordNull OrElse mysettings.CBPassword = "" Then
                 ffm.lblNoCBpasswordSet.Show()
                 ffm.btnRemovePassword.Enabled = False
             Else

@@ -329,7 +329,7 @@ Partial Public Class fm1
         'Get the current security setting. This details any password for the programme to use.
         'If there is a password then this must be entered to access the Cashbook features
         'else the pass word will be created.
-        If mysettings.IsCBPasswordNull = True Or (mysettings.CBPassword = "") Then
+        If mysettings.IsCBPasswordNull = True OrElse (mysettings.CBPassword = "") Then
             DialogResult = Windows.Forms.DialogResult.OK
             ChangeCBPassword()
 

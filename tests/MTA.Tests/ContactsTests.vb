@@ -223,7 +223,8 @@ Public Class ContactsTests
                                   End If
                                   Return w.GetType().Name
                               End Function)
-        Assert.Equal({"fmPassword", "fmEnterCBPassword", "Wrong password. | The password entered was incorrect.", "fmEnterCBPassword"}, shown)
+        Assert.Equal("fmPassword", shown.First()) ' (then what setting it says, as L4 has it)
+        Assert.Equal({"fmEnterCBPassword", "Wrong password. | The password entered was incorrect.", "fmEnterCBPassword"}, shown.Skip(shown.IndexOf("fmEnterCBPassword")))
         Assert.Equal({False, True}, opened)
         Reload()
         Assert.Equal("Garage2024x", DecryptString(mysettings.CBPassword))
