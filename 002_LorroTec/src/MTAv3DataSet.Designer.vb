@@ -3514,7 +3514,10 @@ Partial Public Class MTAv3DataSet
                 "InvoiceAmount Decimal, Balance Decimal, InvoiceToOrFrom String, InvoiceToOrFromID String, " &
                 "Reference String, StockNumber Int32, UserInvoice Boolean, ShowOnInvoice Boolean, VAT Boolean, " &
                 "VATRate Decimal, VehicleInvoiceNumber Int32, ECM Boolean, AmountFrom Decimal, AmountTo Decimal, " &
-                "VATAmount Decimal, exVAT Decimal, InvoiceFrom String, InvoiceTo String")
+                "VATAmount Decimal, exVAT Decimal, InvoiceFrom String local, InvoiceTo String local")
+            ' The list's "Incoming Inv. From" and "Outgoing Inv. To": the contact on the invoice's side.
+            Me.Columns("InvoiceFrom").Expression = "IIF(UserInvoice, '', InvoiceToOrFrom)"
+            Me.Columns("InvoiceTo").Expression = "IIF(UserInvoice, InvoiceToOrFrom, '')"
         End Sub
 
         Public Function FindByInvoiceNumber(ByVal InvoiceNumber As Integer) As CBInvoicesRow

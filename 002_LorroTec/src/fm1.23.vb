@@ -165,7 +165,7 @@ Partial Public Class fm1
                 rptSales.SetParameterValue("InvoiceNumber", strRptInvNumb)
                 rptSales.SetParameterValue("DealerName", mysettings.CompanyName)
                 rptSales.SetParameterValue("CurrencySymbol", CurrencySymbol)
-                If mysettings.IsDealer_VATNumberNull = True Or mysettings.Dealer_VATNumber = String.Empty Then
+                If mysettings.IsDealer_VATNumberNull = True OrElse mysettings.Dealer_VATNumber = String.Empty Then
                     rptSales.SetParameterValue("VATReg", 0)
                 Else
                     rptSales.SetParameterValue("VATReg", mysettings.Dealer_VATNumber)
@@ -201,7 +201,7 @@ Partial Public Class fm1
                 rptSales.SetParameterValue("PC", mysettings.PostCode)
                 rptSales.SetParameterValue("Tel", mysettings.Telephone)
                 rptSales.SetParameterValue("Email", mysettings.Email)
-                If mysettings.URL Is Nothing Then
+                If mysettings.IsURLNull Then
                     rptSales.SetParameterValue("URL", "")
                 Else
                     rptSales.SetParameterValue("URL", mysettings.URL)

@@ -33,6 +33,7 @@ Partial Public Class fm1
                 ' after the reload.
                 FirstRowIndex = .FirstDisplayedScrollingRowIndex
 
+                .AutoGenerateColumns = False ' as Windows leaves it after Clear: Mono makes the columns again when one is added
                 .Columns.Clear()
                 ' InvoiceNumber must stay the first column. The balance loop below reads Cells(0)
                 ' as the invoice number, and CInt on a non-number there throws into the Catch.
@@ -58,7 +59,7 @@ Partial Public Class fm1
                 ' A 1-pixel, non-resizable spacer column with no bound data, used to separate the
                 ' column groups.
                 .Columns.Add("Empty", String.Empty)
-                .Columns("Empty").Width = 1
+                .Columns("Empty").Width = 5 ' the minimum width: Windows raises 1 to it, Mono refuses 1
                 .Columns("Empty").DefaultCellStyle = TextStyleLeft
                 .Columns("Empty").Resizable = DataGridViewTriState.False
 
@@ -74,7 +75,7 @@ Partial Public Class fm1
                 .Columns("AmountFrom").DataPropertyName = "AmountFrom"
 
                 .Columns.Add("Empty2", String.Empty)
-                .Columns("Empty2").Width = 1
+                .Columns("Empty2").Width = 5
                 .Columns("Empty2").DefaultCellStyle = TextStyleLeft
                 .Columns("Empty2").Resizable = DataGridViewTriState.False
 
@@ -95,7 +96,7 @@ Partial Public Class fm1
                 .Columns("Balance").Width = 70
 
                 .Columns.Add("Empty3", String.Empty)
-                .Columns("Empty3").Width = 1
+                .Columns("Empty3").Width = 5
                 .Columns("Empty3").DefaultCellStyle = TextStyleLeft
                 .Columns("Empty3").Resizable = DataGridViewTriState.False
 
@@ -124,6 +125,8 @@ Partial Public Class fm1
                 .Columns("Category").DataPropertyName = "Category"
                 .Columns("Category").Visible = False
             End With
+            dgCashbook.DataSource = Nothing ' Mono fills columns added to a bound grid only when it is bound again
+            dgCashbook.DataSource = CBInvoicesSource
 
             ' Balances are recalculated only for rows that pass the current filter, and each
             ' result is written into the dataset row.
@@ -181,6 +184,7 @@ Partial Public Class fm1
         Dim dg As DataGridView = dgCashbook
         dg.DataSource = CBInvoicesSource
 
+        dg.AutoGenerateColumns = False
         dg.Columns.Clear()
         dg.Columns.Add("InvoiceNumber", "Inv. No.")
         dg.Columns("InvoiceNumber").DataPropertyName = "InvoiceNumber"
@@ -240,6 +244,8 @@ Partial Public Class fm1
         dg.Columns("ShowOnInvoice").DataPropertyName = "ShowOnInvoice"
         dg.Columns("ShowOnInvoice").Visible = False
 
+        dg.DataSource = Nothing ' Mono fills columns added to a bound grid only when it is bound again
+        dg.DataSource = CBInvoicesSource
         Try
             dg.Sort(sortedColumn, System.ComponentModel.ListSortDirection.Descending)
         Catch ex As Exception
@@ -293,6 +299,7 @@ Partial Public Class fm1
         'Same Procedure is used both for CB and CAR.
         If dgCategories.Rows.Count = 0 Then
             dgCategories.DataSource = CategoriesSource
+            dgCategories.AutoGenerateColumns = False
             dgCategories.Columns.Clear()
             dgCategories.Columns.Add("Category", "Categories")
             dgCategories.Columns("Category").DataPropertyName = "Category"
@@ -311,6 +318,8 @@ Partial Public Class fm1
             dgCategories.Columns("IncludeOnProfitAndLoss").DataPropertyName = "IncludeOnProfitAndLoss"
             dgCategories.Columns("IncludeOnProfitAndLoss").Visible = False
 
+            dgCategories.DataSource = Nothing ' Mono fills columns added to a bound grid only when it is bound again
+            dgCategories.DataSource = CategoriesSource
             Try
                 ' A failed sort is ignored; the grid is left unsorted.
                 dgCategories.Sort(dgCategories.Columns("Category"), System.ComponentModel.ListSortDirection.Ascending)

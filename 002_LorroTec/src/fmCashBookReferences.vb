@@ -243,6 +243,7 @@ Public Class fmCashBookReferences
         Try
             ' Columns are rebuilt on every draw. Without the clear, a second set would be appended
             ' after the first.
+            dgCashBookSearch.AutoGenerateColumns = False ' Mono makes the columns again when one is added after Clear
             dgCashBookSearch.Columns.Clear()
         Catch ex As Exception
             m1.AddLogOnLine(ex.Message & " Cash book clear for search error. Version: " & My.Application.Info.Version.ToString, ex.ToString, m1.LogCode.CodeError)
@@ -329,6 +330,8 @@ Public Class fmCashBookReferences
         colReconciled.DataPropertyName = "Reconciled"
 
         colReconciled.AutoSizeMode = DataGridViewAutoSizeColumnMode.ColumnHeader
+        dgCashBookSearch.DataSource = Nothing ' Mono fills columns added to a bound grid only when it is bound again
+        dgCashBookSearch.DataSource = m1.CBPaymentsSource
 
         SetTotalLabel()
         ' The count equals the filtered row count because the grid has no new-row placeholder.

@@ -81,7 +81,6 @@ Public Class fmCategories
                 Return False
             End If
             Datarow.Delete()
-            Datarow.AcceptChanges()
             CategoriesTableAdapter.Update(Datarow)
             Return True
 
@@ -352,6 +351,7 @@ r:
 
     Public Sub DrawGrid()
         dgCategories.DataSource = CategoriesSource
+        dgCategories.AutoGenerateColumns = False ' Mono makes the columns again when one is added after Clear
         dgCategories.Columns.Clear()
 
         ' this must go after the above statement
@@ -391,6 +391,8 @@ r:
         dgCategories.Columns("IncludeOnProfitAndLoss").DataPropertyName = "IncludeOnProfitAndLoss"
         dgCategories.Columns("IncludeOnProfitAndLoss").Width = 110
         dgCategories.Columns("IncludeOnProfitAndLoss").DefaultCellStyle = Col3stype
+        dgCategories.DataSource = Nothing ' Mono fills columns added to a bound grid only when it is bound again
+        dgCategories.DataSource = CategoriesSource
     End Sub
 
     Public Sub SetNormalState()

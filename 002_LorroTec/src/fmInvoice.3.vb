@@ -169,6 +169,9 @@ Partial Public Class fmInvoice
             End If
             ' A new invoice has no payments yet, so its balance starts at the full invoice amount.
             newInvoicerow.Balance = dcmPaymentamount
+            ' The list shows the amount in the column of the invoice's side (incoming from, outgoing to).
+            newInvoicerow.AmountFrom = If(newInvoicerow.UserInvoice, 0D, dcmPaymentamount)
+            newInvoicerow.AmountTo = If(newInvoicerow.UserInvoice, dcmPaymentamount, 0D)
             Try
                 ' The row must be in the table before the adapter can insert it. A duplicate
                 ' invoice number stops the save with a message. Any other error is only logged,
@@ -406,6 +409,8 @@ Partial Public Class fmInvoice
                 ' An amended invoice may already have payments, so the balance is recalculated
                 ' rather than copied from the amount.
                 InvoiceToAmend.Balance = CalculateCBInvoiceBalance(invoicenumber)
+                InvoiceToAmend.AmountFrom = If(InvoiceToAmend.UserInvoice, 0D, InvoiceToAmend.InvoiceAmount)
+                InvoiceToAmend.AmountTo = If(InvoiceToAmend.UserInvoice, InvoiceToAmend.InvoiceAmount, 0D)
             Catch ex As Exception
                 AddLogOnLine(ex.Message & " fmInvoice-686 V43ersion:" & My.Application.Info.Version.ToString, "", LogCode.CodeError, 0)
             End Try

@@ -9,6 +9,12 @@ Partial Public Class fmInvoice
         PopulateCategoriesComboBox()
         SetLocation()
         If Category <> "" Then combxCategory.Text = Category
+        ' Several unpaid outgoing invoices to this contact may be paid in one go (btnMultiplePayments).
+        If Not IsNewInvoice AndAlso radbtnOutgoing.Checked Then
+            Dim Unpaid As Integer = CountUnpaidInvoicesForContact(tbInvoiceToOrFrom.Text)
+            lblInvoiceCount.Text = Unpaid & " unpaid invoices"
+            btnMultiplePayments.Visible = Unpaid > 1
+        End If
     End Sub
 
     Private Sub ToolTip1_Popup(sender As Object, e As PopupEventArgs) Handles ToolTip1.Popup
@@ -31,6 +37,8 @@ Partial Public Class fmInvoice
         Dim BulkPayment As New fmBulkPayment
         BulkPayment.lblInvoiceNumber.Text = lblInvoiceNumber.Text
         BulkPayment.lblPaidByID.Text = lblPaidByID.Text
+        Dim Origin As MTAv3DataSet.CBInvoicesRow = ds.CBInvoices.FindByInvoiceNumber(CInt(Val(lblInvoiceNumber.Text)))
+        If Origin IsNot Nothing Then BulkPayment.lblBalance.Text = FormatCurrency(fmBulkPayment.UnpaidInvoices(Origin).Sum(Function(i) CalculateCBInvoiceBalance(i.InvoiceNumber)))
         BulkPayment.ShowDialog()
     End Sub
 

@@ -46,6 +46,9 @@ Module Dealer
         mysettings = Nothing
         MdbFolder = Nothing
         MyAuthorisationStatus = Nothing
+        ' The dialogs the program left undisposed are finalised now, not while the runner unloads (Mono's GDI+ fails then).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Directory.Delete(dir, True)
     End Sub
 
