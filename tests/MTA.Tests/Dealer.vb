@@ -6,6 +6,19 @@ Imports LorroTec.m1
 ' run on a UI thread of its own with the windows it opens answered.
 Module Dealer
 
+    Sub New()
+        ' When the runner unloads the tests' domain, Mono finalises every object at once, and a form finalised after
+        ' the fonts it lays out with fails in GDI+ and times the unload out. The program's forms are disposed first.
+        AddHandler AppDomain.CurrentDomain.DomainUnload,
+            Sub()
+                For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+                    window.Dispose()
+                Next
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End Sub
+    End Sub
+
     ' Points the program at a copy of the shipped data file in a new folder, with one dealer (the Settings row, 20%
     ' VAT) and the cash-book categories the program books to; returns the folder.
     Function NewDealer(name As String) As String
@@ -63,18 +76,27 @@ Module Dealer
                 Dim ticker As New Timer With {.Interval = 200, .Enabled = True}
                 AddHandler ticker.Tick, Sub()
                                             ticker.Stop()
-                                            For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
-                                                Dim said = answer(window)
-                                                If said IsNot Nothing Then shown.Add(said)
-                                            Next
+                                            Try
+                                                For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+                                                    Dim said = answer(window)
+                                                    If said IsNot Nothing Then shown.Add(said)
+                                                Next
+                                            Catch ex As Exception
+                                                failure = ex
+                                            End Try
                                             ticker.Start()
                                         End Sub
                 Try
                     code()
                 Catch ex As Exception
-                    failure = ex
+                    If failure Is Nothing Then failure = ex
                 End Try
                 ticker.Dispose()
+                ' Windows the code left open (e.g. fmDone, shown without waiting) are closed with their thread, so that
+                ' the next test sees only its own; fm1 stays (closing it is the program's shut-down).
+                For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) TypeOf f IsNot fm1).ToList()
+                    window.Close()
+                Next
             End Sub)
         ui.SetApartmentState(Threading.ApartmentState.STA)
         ui.Start()

@@ -151,52 +151,19 @@ Public Class OutsideTests
         ds.CBInvoices.Rows.Add(row)
     End Sub
 
-    ' Runs the program's code on a UI thread of its own; each window it opens is answered (a message box with Yes or
-    ' OK, the trial form by asking for an annual invoice, which is then requested; others closed). Returns what each
-    ' window showed, in order: caption and text, for the report viewer the report.
+    ' Runs the program's code with its windows answered as Dealer.AnswerWindow does, but the trial form asks for an
+    ' annual invoice, which is then requested.
     Private Function Answering(code As Action) As List(Of String)
-        Dim shown As New List(Of String)
-        Dim failure As Exception = Nothing
-        Dim ui As New Threading.Thread(
-            Sub()
-                Dim ticker As New Timer With {.Interval = 200, .Enabled = True}
-                AddHandler ticker.Tick, Sub()
-                                            ticker.Stop()
-                                            For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
-                                                shown.Add(Answer(window))
-                                            Next
-                                            ticker.Start()
-                                        End Sub
-                Try
-                    code()
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                ticker.Dispose()
-            End Sub)
-        ui.SetApartmentState(Threading.ApartmentState.STA)
-        ui.Start()
-        Assert.True(ui.Join(60000))
-        If failure IsNot Nothing Then Throw failure
-        Return shown
+        Return Dealer.Answering(code, AddressOf Answer)
     End Function
 
     Private Function Answer(window As Form) As String
-        Dim message = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        If message IsNot Nothing Then
-            Dim buttons = window.Controls.OfType(Of Button)()
-            Dim choice = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes"), buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK"))
-            choice.PerformClick()
-            Return window.Text & " | " & CStr(message.GetValue(window))
-        ElseIf TypeOf window Is fmReport Then
-            window.Close()
-            Return window.Text & " | " & CType(window, fmReport).CrystalReportViewer1.Text
-        ElseIf TypeOf window Is fmDDRequired Then
+        If TypeOf window Is fmDDRequired Then
             CType(window, fmDDRequired).CheckBox1.Checked = True
         ElseIf TypeOf window Is fmAnnualInvoiceRequest Then
             CType(window, fmAnnualInvoiceRequest).btnSave.PerformClick()
         Else
-            window.Close()
+            Return AnswerWindow(window)
         End If
         Return window.GetType().Name & ": " & window.Text
     End Function

@@ -15,6 +15,7 @@ Public Class VersionCheckerTests
         File.WriteAllText(Path.Combine(work, "update", "ZipForge.dll"), "new")
         Dim zip = Path.Combine(ServerRoot, "http", "LorroTec", "Updates", "MTAUpdate.zip")
         Directory.CreateDirectory(Path.GetDirectoryName(zip))
+        File.Delete(zip)
         ZipFile.CreateFromDirectory(Path.Combine(work, "update"), zip)
         Dim version = Path.Combine(ServerRoot, "ftp", "updates", "Version.txt")
         Directory.CreateDirectory(Path.GetDirectoryName(version))
