@@ -78,6 +78,9 @@ Public MustInherit Class TypedRow
     Protected Function GetValue(Of T)(ByVal column As String) As T
         Dim value As Object = Me(column)
         If (value Is DBNull.Value) Then
+            ' A text column with no value reads as "" (the designer's NullValue "(Empty)"), as the callers' tests
+            ' "IsXNull Or X = """ and DecryptString(mysettings.CBPassword) expect; other types throw.
+            If GetType(T) Is GetType(String) Then Return CType(CObj(String.Empty), T)
             Throw New StrongTypingException("The value for column '" & column & "' in table '" & Me.Table.TableName & "' is DBNull.", New InvalidCastException())
         End If
         Return CType(value, T)

@@ -81,7 +81,7 @@ Partial Public Class fm1
                     ' check if user wants to submit this VAT return
                     If MessageBox.Show("Do you want to submit this VAT data to HMRC ('Make Tax Digital')?" & vbCrLf & vbCrLf & "PLEASE BE ADVISED: " & vbCrLf & vbCrLf & "You need to be registered as a user of the MTD service and will need a confirmation email from HMRC (takes at least 72 hours) before you can use this HMRC service." & vbCrLf & vbCrLf & "When you submit this VAT information you are making a legal declaration that the information Is true and complete. " & vbCrLf & vbCrLf & "A false declaration can result in prosecution." & vbCrLf & vbCrLf & "If you have successfully registered with HMRC as an MTD user and are certain that the figures to be submitted are correct, then click YES.", "IMPORTANT NOTICE!", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
                         Dim ImportBackupFileTo As String
-                        If mysettings.IsDealer_VATNumberNull Or mysettings.Dealer_VATNumber = "" Then
+                        If mysettings.IsDealer_VATNumberNull OrElse mysettings.Dealer_VATNumber = "" Then
                             MessageBox.Show("You need to enter your VAT number into Dealer Settings before you can submit a return", "No VAT number!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Me.Cursor = Cursors.Default
 

@@ -181,7 +181,7 @@ Partial Public Class fm1
                     Dim id As Int16 = row("id")
                     row("id") = id
                     row("CompanyName") = mysettings.CompanyName
-                    If mysettings.IsDealer_VATNumberNull Or mysettings.Dealer_VATNumber = "" Then
+                    If mysettings.IsDealer_VATNumberNull OrElse mysettings.Dealer_VATNumber = "" Then
                         row("VRN") = "Not registered"
                     Else
                         row("VRN") = mysettings.Dealer_VATNumber
@@ -257,7 +257,7 @@ Partial Public Class fm1
                 Dim id As Int16 = row("id")
                 row("id") = id
                 row("CompanyName") = mysettings.CompanyName
-                If mysettings.IsDealer_VATNumberNull Or mysettings.Dealer_VATNumber = "" Then
+                If mysettings.IsDealer_VATNumberNull OrElse mysettings.Dealer_VATNumber = "" Then
                     row("VRN") = "Not registered"
                 Else
                     row("VRN") = mysettings.Dealer_VATNumber

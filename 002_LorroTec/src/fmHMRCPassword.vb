@@ -135,7 +135,7 @@ Public Class fmHMRCPassword
                 .EmailAddress = mysettings.Email
                 .Password = DecryptString(mysettings.HMRCPassword)
                 .SetCashBookPasswordNull()
-                If mysettings.IsDealer_VATNumberNull Or mysettings.Dealer_VATNumber = "" Then
+                If mysettings.IsDealer_VATNumberNull OrElse mysettings.Dealer_VATNumber = "" Then
                     .VRN = "Not registered"
                 Else : .VRN = mysettings.Dealer_VATNumber
                 End If
@@ -162,7 +162,7 @@ Public Class fmHMRCPassword
                     .EmailAddress = mysettings.Email
                     .Password = Password
                     .SetCashBookPasswordNull()
-                    If mysettings.IsDealer_VATNumberNull Or mysettings.Dealer_VATNumber = "" Then
+                    If mysettings.IsDealer_VATNumberNull OrElse mysettings.Dealer_VATNumber = "" Then
                         .VRN = "Not registered"
                     Else : .VRN = mysettings.Dealer_VATNumber
                     End If
