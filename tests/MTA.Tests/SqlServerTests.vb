@@ -12,6 +12,7 @@ Public Class SqlServerTests
 
     Public Sub New()
         Query($"DELETE FROM UserPasswords WHERE DealerId = {id}")
+        Query($"DELETE FROM VATSubmissions WHERE DealerID = {id}")
         mysettings.InstallDate = Today
         mysettings.HMRCPassword = EncryptString("Startup123")
         SettingsTableAdapter.Update(mysettings)
@@ -62,6 +63,18 @@ Public Class SqlServerTests
         Assert.Equal(2, sent.Count)
         Assert.Contains("'NewStart456'", sent(0))
         Assert.Contains("'CashBook789'", sent(1))
+    End Sub
+
+    ' I2: a VAT submission is registered on the server: inserted, then updated on a repeat (the duplicate key).
+    <Fact>
+    Public Sub I2_VATSubmissionInsertedThenUpdated()
+        Dim f = LorroTec.My.MyProject.Forms.fm1
+        For Each vrn In {"GB111", "GB222"}
+            mysettings.Dealer_VATNumber = vrn
+            Answering(Sub() f.RegisterVATSubmissionOnServer(id, "Test Motors", "dealer@test.example", Today, Now, vrn))
+        Next
+        Assert.Equal(1, Query($"SELECT COUNT(*) FROM VATSubmissions WHERE DealerID = {id}"))
+        Assert.Equal("GB222", Query($"SELECT VRN FROM VATSubmissions WHERE DealerID = {id}"))
     End Sub
 
     ' The online log: AddLogOnLine's row arrives in MTAlog.
