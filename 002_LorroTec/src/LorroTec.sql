@@ -1,6 +1,6 @@
 -- The schema of LorroTec.mdb, the program's data file: an SQLite file opened through the Jet/OLE DB stand-in
 -- (stubs/Jet). One table for each table of the typed DataSet MTAv3DataSet that is kept in the data file
--- (UserPasswords is on the SQL server). The shipped LorroTec.mdb is this schema with no rows:
+-- (UserPasswords is on the SQL server). The shipped LorroTec.mdb is this schema with no rows but the fall-back warranty:
 --     sqlite3 LorroTec.mdb < LorroTec.sql
 -- Declared types give the .NET types back through Mono.Data.Sqlite: INT Integer, INTEGER (AutoNumber keys) Long,
 -- SMALLINT Short, TINYINT Byte, DOUBLE Double, DECIMAL Decimal, DATETIME Date, TEXT String, BIT Boolean.
@@ -431,3 +431,5 @@ CREATE TABLE Warranty (
     DealerPrice DECIMAL,
     VAT TEXT
 );
+-- The one row shipped: the fall-back warranty of every sale, which fmWarrantyTypes protects from editing and deletion.
+INSERT INTO Warranty VALUES ('No warranty implied or given', '', 0, 0, '');

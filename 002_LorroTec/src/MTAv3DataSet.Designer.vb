@@ -3215,6 +3215,8 @@ Partial Public Class MTAv3DataSet
 
         Public Property DefaultWarranty() As String
             Get
+                ' A null default warranty reads as Nothing (fmWarrantyTypes tests for Nothing).
+                If Me.IsNull("DefaultWarranty") Then Return Nothing
                 Return Me.GetValue(Of String)("DefaultWarranty")
             End Get
             Set

@@ -602,7 +602,7 @@ Partial Public Class fm1
                 End If
             End If
 
-            If BPRow.IsENGINENUMBERBNull Then
+            If BPRow.IsEngineNumberNull Then
                 .lblEngineNumber.Text = ""
             Else
                 .lblEngineNumber.Text = BPRow.EngineNumber

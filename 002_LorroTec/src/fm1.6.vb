@@ -318,6 +318,7 @@ Partial Public Class fm1
         '
         ' *********************************************** Setting up the fields for the grid
         '
+        dgExStock.DataSource = Nothing
         dgExStock.Columns.Clear()
         dgExStock.Columns.Add("StockNumber", "Stock Number")
         ' The column is named StockNumber but bound to ExStockNumber. It must stay the first
@@ -374,6 +375,8 @@ Partial Public Class fm1
         dgExStock.Columns("ExStockDetails").DataPropertyName = "ExStockDetails"
         dgExStock.Columns("ExStockDetails").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         dgExStock.Columns("ExStockDetails").DefaultCellStyle = dgTextAddr
+        ' Bound once the columns are set up, so that they get their values (under Mono they otherwise stay empty).
+        dgExStock.AutoGenerateColumns = False : dgExStock.DataSource = SISource
 
         '**************************************************************************
         ' has to be after init of columns to avoid crash
@@ -621,6 +624,7 @@ Partial Public Class fm1
             dgFinance.DataSource = FinanceSource
 
             dgFinance.Columns.Clear()
+            dgFinance.DataSource = Nothing
             dgFinance.Columns.Add("FinanceNumber", "Finance No")
             dgFinance.Columns("FinanceNumber").DataPropertyName = "FinanceNumber"
             dgFinance.Columns("FinanceNumber").Width = 90
@@ -653,6 +657,8 @@ Partial Public Class fm1
             dgFinance.Columns("Telephone").DataPropertyName = "Telephone"
             dgFinance.Columns("Telephone").Width = 110
             dgFinance.Columns("Telephone").DefaultCellStyle = TextStyle
+            ' Bound once the columns are set up, so that they get their values (under Mono they otherwise stay empty).
+            dgFinance.AutoGenerateColumns = False : dgFinance.DataSource = FinanceSource
 
         End If
 

@@ -140,6 +140,8 @@ Public Class fmFinanceCompanies
         dgFinanceCompanies.Columns("Telephone").DataPropertyName = "Telephone"
         dgFinanceCompanies.Columns("Telephone").Width = 110
         dgFinanceCompanies.Columns("Telephone").DefaultCellStyle = TextStyle
+        ' The rows are added with the e-mail address last; it is kept out of sight (Mono refuses more values than columns).
+        dgFinanceCompanies.Columns.Add("Email", "Email") : dgFinanceCompanies.Columns("Email").Visible = False
 
     End Sub
 

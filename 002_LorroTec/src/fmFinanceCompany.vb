@@ -247,6 +247,8 @@ Public Class fmFinanceCompany
             Try
                 ThisFinanceCompany.Address = ConvertMultiLineToAddressString(tbAddress.Lines)
                 ThisFinanceCompany.CompanyName = tbFinanceCompanyName.Text
+                ' The bound hidden box follows, so that EndEdit (which under Mono writes every bound box back) keeps the new name.
+                tbHiddenFinanceCompanyName.Text = tbFinanceCompanyName.Text
                 FinanceSource.EndEdit()
                 FinanceTableAdapter.Update(ThisFinanceCompany)
                 ' Each Replace swaps non-overlapping runs, so the chain narrows spaces in steps.

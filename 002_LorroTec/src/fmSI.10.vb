@@ -333,7 +333,7 @@ Partial Public Class fmSI
             tbPXPlate.Enabled = False
             tbPXMake.Text = PIRecord.Make
             tbPXMake.Enabled = False
-            If PIRecord.IsCCBNull Then
+            If PIRecord.IsCCNull Then
                 tbPXEngcc.Text = "?"
             Else
                 tbPXEngcc.Text = PIRecord.CC
@@ -347,7 +347,7 @@ Partial Public Class fmSI
                 tbPXDrs.Text = PIRecord.DOOR_COUNT
             End If
             tbPXDrs.Enabled = False
-            If PIRecord.IsENGINENUMBERBNull Then
+            If PIRecord.IsEngineNumberNull Then
                 tbPXEngine.Text = "Unknown"
             Else
                 tbPXEngine.Text = PIRecord.EngineNumber
@@ -361,7 +361,7 @@ Partial Public Class fmSI
             tbPXGears.Enabled = False
             ' Colour is shown either in the combo box (value known) or in the text box
             ' ("Unknown"), never both.
-            If PIRecord.IsCOLOURBNull Then
+            If PIRecord.IsColourNull Then
                 tbPXColour.Text = "Unknown"
                 ComboBoxPXColour.Hide()
             Else

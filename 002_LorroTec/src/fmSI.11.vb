@@ -262,7 +262,7 @@ Partial Public Class fmSI
             Me.CanClose = True
 
 
-            For Each fm As Form In My.Application.OpenForms
+            For Each fm As Form In My.Application.OpenForms.Cast(Of Form).ToList()
                 If fm.Name = "fmPI" Or fm.Name = "fmSI" Then
                     fm.Close()
                 End If

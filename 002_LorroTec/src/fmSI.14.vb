@@ -23,6 +23,7 @@ Partial Public Class fmSI
         ErrorProvider1.Clear()
         If Not radbtnTrade.Checked And Not radbtnRetail.Checked Then Mark(radbtnTrade, "Select a trade or a retail sale.")
         If Not IsNumeric(lblSellingPrice.Text) OrElse CDec(lblSellingPrice.Text) <= 0 Then Mark(lblSellingPrice, "A selling price above zero is needed.")
+        If Not IsNumeric(lblPurchaser_ID.Text) Then Mark(btnPurchaser, "Select or add the purchaser.")
         If IsNumeric(tbSIPXAllowance.Text) AndAlso CDec(tbSIPXAllowance.Text) > 0 AndAlso Trim(tbPXReg.Text) = "" Then Mark(tbPXReg, "The part exchanged vehicle's registration is needed.")
         If radbtnFinanceYes.Checked Then
             If lblFinanceCo.Text = "" Then Mark(btnFinanceCo, "Select the finance company.")

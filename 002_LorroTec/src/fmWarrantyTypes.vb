@@ -450,6 +450,7 @@ Public Class fmWarrantyTypes
             ' get rid of all unneccessary columns
 
             Me.dgWarranties.Columns.Clear()
+            Me.dgWarranties.DataSource = Nothing
 
             Me.dgWarranties.Columns.Add("WarrantyType", "Warranty Type")
             Me.dgWarranties.Columns.Item("WarrantyType").DataPropertyName = "WarrantyType"
@@ -480,6 +481,8 @@ Public Class fmWarrantyTypes
             Me.dgWarranties.Columns.Item("DefaultWarranty").DataPropertyName = "DefaultWarranty"
             Me.dgWarranties.Columns.Item("DefaultWarranty").Width = 115
             Me.dgWarranties.Columns.Item("DefaultWarranty").DefaultCellStyle = MyTextStyle
+            ' Bound once the columns are set up, so that they get their values (under Mono they otherwise stay empty).
+            Me.dgWarranties.AutoGenerateColumns = False : Me.dgWarranties.DataSource = WarrantiesSource
 
             Me.dgWarranties.Sort(dgWarranties.Columns(0), System.ComponentModel.ListSortDirection.Descending)
 
