@@ -223,6 +223,7 @@ Public Class fmImported
             CanClose = False
         Else
             CanClose = True
+            DialogResult = DialogResult.OK
         End If
         Me.Close()
     End Sub

@@ -121,6 +121,7 @@ Partial Public Class fmPI
             Dim localRow As MTAv3DataSet.NIDealerRow
             localRow = ds.NIDealer.FindByStockNumber(tbStockNumber.Text)
             With fmImportedData
+                .StockNumber = tbStockNumber.Text
                 .ComboBoxMode.Text = localRow.ModeOfTransport
                 .ComboBoxFrom.Text = localRow.FromPort
                 .ComboBoxTo.Text = localRow.ToPort

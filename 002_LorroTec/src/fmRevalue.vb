@@ -156,6 +156,7 @@ Public Class fmRevalue
 
         If Me.ValdidateForm Then
             Me.CanClose = True
+            Me.DialogResult = DialogResult.OK
             Me.Close()
         Else
             ' Leaving CanClose False makes FormClosing cancel the close that Save's OK

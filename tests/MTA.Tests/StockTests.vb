@@ -221,3 +221,4 @@ Public Class StockTests
         Assert.Equal("SR51 ABC", ds.PurchaseInvoice.Single().Reg)
     End Sub
 End Class
+
