@@ -56,6 +56,14 @@ Module Dealer
     End Sub
 
     Sub EndDealer(dir As String)
+        ' What one test left behind (open windows, a list's filter or order) is not seen by the next.
+        For Each window In Application.OpenForms.Cast(Of Form)().Where(Function(f) TypeOf f IsNot fm1).ToList()
+            window.Close()
+        Next
+        For Each source In {PISource, SISource, SorSource, CBInvoicesSource, CBPaymentsSource, CategoriesSource, ContactsSource, FinanceSource, WarrantiesSource, NIDealerSource, SettingsSource}
+            source.RemoveFilter()
+            source.RemoveSort()
+        Next
         ds.Clear()
         mysettings = Nothing
         MdbFolder = Nothing
