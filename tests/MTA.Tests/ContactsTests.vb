@@ -280,7 +280,8 @@ Public Class ContactsTests
                                   End If
                                   Return w.GetType().Name
                               End Function)
-        Assert.Equal("Version " & GetType(fm1).Assembly.GetName().Version.ToString() & "|True|False", about)
+        ' My.Application.Info.Version is the entry assembly's: the runner's here
+        Assert.Equal("Version " & If(Reflection.Assembly.GetEntryAssembly(), GetType(fm1).Assembly).GetName().Version.ToString() & "|True|False", about)
         Assert.Equal({"SplashScreen1", "fmPoliciesAndSecurity", "Let us help you... | Please contact the MTA Help Desk on 016"}, shown.Take(3))
     End Sub
 

@@ -145,7 +145,8 @@ Public Class SalesTests
                       list.AddRange(ExStockList().Skip(1))
                   End Sub)
         Assert.Contains("Sales invoice for email. | The sales invoice has been saved as", String.Join(vbLf, shown))
-        Assert.Equal("GB Test Motors, MTAv1.0.0.0. Ex-stock count: 1. Average days in stock: 10.", list(0))
+        ' My.Application.Info.Version is the entry assembly's: the runner's here
+        Assert.Equal("GB Test Motors, MTAv" & If(Reflection.Assembly.GetEntryAssembly(), GetType(fm1).Assembly).GetName().Version.ToString() & ". Ex-stock count: 1. Average days in stock: 10.", list(0))
         Assert.Equal("1 | " & Today.ToString("yyyy-MM-dd") & " | " & FormatCurrency(6000) & " | 20 (AB1 CDE) Blue Ford Focus (40,000 miles)", list(1))
         Reload()
         Dim SI = ds.SalesInvoice.FindByExStockNumber(1)

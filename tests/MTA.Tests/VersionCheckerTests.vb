@@ -1,12 +1,28 @@
 Imports System.IO.Compression
-Imports System.Reflection
 
 ' 003_MTAVersionChecker against the stand-in servers (stubs/Servers): MTAUpdate.zip over HTTP, Version.txt over FTP,
-' error mails over SMTP.
+' error mails over SMTP. The checker runs as its own process, as LorroTec starts it (under Mono the WinForms
+' synchronisation context posts to the first UI thread of a process, which a test's thread is not, so the download's
+' completion would never arrive in the tests' process); xdotool answers its message boxes on the X display.
 Public Class VersionCheckerTests
 
-    ' The checker's own form on a thread of its own; its message boxes are answered (and their texts kept) as they show.
-    <Fact(Skip:="Passes alone (bash tests/run -class MTA.Tests.VersionCheckerTests); in the whole run under Mono it fails and leaves its form open.")>
+    ' Starts the checker with its temporary folder (where LorroTec leaves MTAv3ApplicationLocation.txt).
+    Private Shared Function StartChecker(temp As String) As Process
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(Repo, "003_MTAVersionChecker", "src", "bin", "Debug", "MTAVersionChecker.exe") & """") With {.UseShellExecute = False}
+        start.EnvironmentVariables("TMPDIR") = temp
+        Return Process.Start(start)
+    End Function
+
+    ' Presses Return in the message box of that title once it shows; False when none shows within 60 seconds. The
+    ' box is given the keyboard first: a window of the tests' own process may hold it.
+    Private Shared Function Answer(title As String) As Boolean
+        Using xdotool = Process.Start(New ProcessStartInfo("timeout", "60 xdotool search --sync --name """ & title & """ sleep 1 windowfocus --sync %1 key Return") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            xdotool.WaitForExit()
+            Return xdotool.ExitCode = 0
+        End Using
+    End Function
+
+    <Fact>
     Public Sub V1_DownloadsAndUnpacksTheUpdateThenStartsLorroTec()
         Dim work = NewFolder("v1")
         Dim app = Path.Combine(work, "app")
@@ -21,29 +37,14 @@ Public Class VersionCheckerTests
         Directory.CreateDirectory(Path.GetDirectoryName(version))
         File.WriteAllText(version, "3.1.0.7")
         MakeLorroTec(Path.Combine(app, "LorroTec.exe"), Path.Combine(work, "old.txt"))
-        Dim location = Path.Combine(Path.GetTempPath(), "MTAv3ApplicationLocation.txt")
+        Dim location = Path.Combine(work, "MTAv3ApplicationLocation.txt")
         File.WriteAllText(location, app)
-        Dim messages As New List(Of String)
         Try
             Dim running = StartLorroTec(Path.Combine(app, "LorroTec.exe"))
-            Dim ui As New Threading.Thread(
-                Sub()
-                    Dim form As New MTAVersionChecker.MainForm()
-                    Dim answer As New Timer With {.Interval = 200, .Enabled = True}
-                    AddHandler answer.Tick, Sub()
-                                                For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) MessageText(f) IsNot Nothing).ToList()
-                                                    messages.Add(form.Controls("lblDownloadedBytes").Text & " | " & box.Text & " | " & MessageText(box))
-                                                    box.Close()
-                                                Next
-                                            End Sub
-                    Application.Run(form)
-                End Sub)
-            ui.SetApartmentState(Threading.ApartmentState.STA)
-            ui.Start()
-            Assert.True(ui.Join(60000))
-
-            Dim bytes = FormatNumber(New FileInfo(zip).Length, 0, TriState.False, TriState.False, TriState.True)
-            Assert.Equal({$"{bytes} bytes downloaded out of {bytes} | Upgrade successful. | LorroTec has successfully upgraded to version 3.1.0.7 and will now open."}, messages)
+            Using checker = StartChecker(work)
+                Assert.True(Answer("Upgrade successful."))
+                Assert.True(checker.WaitForExit(30000))
+            End Using
             Assert.True(running.HasExited)
             Assert.Equal("new", File.ReadAllText(Path.Combine(app, "ZipForge.dll")))
             Assert.False(File.Exists(Path.Combine(app, "MTAUpdate.zip")) OrElse File.Exists(location))
@@ -51,22 +52,16 @@ Public Class VersionCheckerTests
         Finally
             File.Delete(zip)
             File.Delete(version)
-            File.Delete(location)
         End Try
     End Sub
 
-    ' Run as a process (it ends itself with End); xdotool answers its message box on the X display.
-    <Fact(Skip:="Passes alone (bash tests/run -class MTA.Tests.VersionCheckerTests); in the whole run under Mono it fails and leaves its form open.")>
+    ' Without the location file it says so, mails support and ends itself (End).
+    <Fact>
     Public Sub V1_WithoutTheLocationFileSaysSoMailsSupportAndEnds()
-        Dim temp = NewFolder("v1-temp")
         Dim mail = Path.Combine(ServerRoot, "mail")
         Dim before = If(Directory.Exists(mail), Directory.GetFiles(mail).Length, 0)
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(Repo, "003_MTAVersionChecker", "src", "bin", "Debug", "MTAVersionChecker.exe") & """") With {.UseShellExecute = False}
-        start.EnvironmentVariables("TMPDIR") = temp
-        Using checker = Process.Start(start)
-            Process.Start(New ProcessStartInfo("xdotool", "search --sync --name ""Program will now close.""") With {.UseShellExecute = False, .RedirectStandardOutput = True}).WaitForExit(30000)
-            Threading.Thread.Sleep(1000)
-            Process.Start("xdotool", "key Return").WaitForExit(10000)
+        Using checker = StartChecker(NewFolder("v1-temp"))
+            Assert.True(Answer("Program will now close."))
             Assert.True(checker.WaitForExit(30000))
         End Using
 
