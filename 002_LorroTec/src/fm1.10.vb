@@ -340,7 +340,7 @@ Partial Public Class fm1
                 ShowCostsToolStripMenuItem.Checked = True
                 ' The Costs column also needs ShowPIDaysInStock = 1. Otherwise the menu item is
                 ' unchecked while ShowCosts itself stays 1.
-                If Not mysettings.IsShowPIDaysInStockNull AndAlso mysettings.ShowPIDaysInStock = 1 Then
+                If mysettings.ShowPIDaysInStock = 1 Then
                     dgInStock.Columns.Add("Costs", "Costs (ex VAT)")
                     dgInStock.Columns("Costs").DataPropertyName = ("Costs")
                     dgInStock.Columns("Costs").HeaderCell.Style.WrapMode = DataGridViewTriState.False

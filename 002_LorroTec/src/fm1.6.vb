@@ -207,7 +207,7 @@ Partial Public Class fm1
             GetCosts()
         End If
 
-        If Not mysettings.IsShowMoTNull AndAlso mysettings.ShowMoT = 1 Then
+        If mysettings.ShowMoT = 1 Then
             CheckALLPIMoTDates()
         End If
 

@@ -325,8 +325,8 @@ Partial Public Class fm1
                 .Automatic = False
             End If
             .DRIVER_POSITION = PIfm.lblDriversPosition.Text
-            .PurchaseInvoiceBottomLineOne = If(mysettings.IsPurchaseInvoiceBottomLineOneNull, "", mysettings.PurchaseInvoiceBottomLineOne)
-            .PurchaseInvoiceBottomLineTwo = If(mysettings.IsPurchaseInvoiceBottomLineTwoNull, "", mysettings.PurchaseInvoiceBottomLineTwo)
+            .PurchaseInvoiceBottomLineOne = mysettings.PurchaseInvoiceBottomLineOne
+            .PurchaseInvoiceBottomLineTwo = mysettings.PurchaseInvoiceBottomLineTwo
             .SupplierAddress = PIfm.lblSupplierAddress.Text
             ' No MOT gives a null expiry and HasMOT 0. A ticked box with a date after today stores
             ' that date and HasMOT 1. A date of today or earlier is stored as today with HasMOT 0.

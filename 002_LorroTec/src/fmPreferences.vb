@@ -340,7 +340,7 @@ Public Class fmPreferences
         ' Two decimals with no leading zero and digit grouping, e.g. 20 gives "20.00" and 0.5
         ' gives ".50".
         frmCategories.tbStandardVAT.Text = FormatNumber(mysettings.DefaultVATRate, 2, TriState.False, TriState.False, TriState.True).ToString
-        frmCategories.tbReducedVAT.Text = FormatNumber(If(mysettings.IsNull("LowerVATrate"), 0, mysettings.LowerVATrate), 2, TriState.False, TriState.False, TriState.True).ToString
+        frmCategories.tbReducedVAT.Text = FormatNumber(mysettings.LowerVATrate, 2, TriState.False, TriState.False, TriState.True).ToString
         frmCategories.ShowDialog()
     End Sub
 

@@ -49,6 +49,15 @@ Public Class fmSettings
             row = CType(ds.Settings.NewRow, MTAv3DataSet.SettingsRow)
             row.IsNewUser = True
             row.InstallDate = Today.Date
+            ' What the program reads of a dealer without asking IsNull: the UK's standard and reduced VAT rates, the
+            ' lists' optional columns off and no bottom lines on the invoices.
+            row.DefaultVATRate = 20 : row.LowerVATrate = 5
+            For Each Column In {"ShowMoT", "ShowPIDaysInStock", "ShowDaysInStock", "ShowDaysInEXStock"}
+                row(Column) = 0
+            Next
+            For Each Column In {"PurchaseInvoiceBottomLineOne", "PurchaseInvoiceBottomLineTwo", "SalesInvoiceBottomLineOne", "SalesInvoiceBottomLineTwo"}
+                row(Column) = String.Empty
+            Next
         End If
         For Each item In Boxes()
             row(item.Key) = Trim(item.Value.Text)

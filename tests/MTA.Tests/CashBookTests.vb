@@ -18,7 +18,6 @@ Public Class CashBookTests
 
     Public Sub New()
         MyAuthorisationStatus = New AuthorisationStatus With {.AllowedLookups = 1, .DDUser = 1}
-        Cursor.Position = New Point(1279, 1023) ' away from the dialogs' tool tips
         mysettings.FilterDate = GetFirstJanSixYearsAgo() ' as the start-up sets it (fm1.4.vb)
         mysettings.PostCode = "AB1 2CD" : mysettings.Telephone = "01632 960001"
     End Sub

@@ -11,7 +11,6 @@ Public Class ContactsTests
 
     Public Sub New()
         MyAuthorisationStatus = New AuthorisationStatus With {.AllowedLookups = 1, .DDUser = 1}
-        Cursor.Position = New Point(1279, 1023) ' away from the tool tips, which throw under Mono when hovered
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

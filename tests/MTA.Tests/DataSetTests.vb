@@ -34,6 +34,7 @@ Public Class DataSetTests
     Public Sub InsertAndUpdateOfPurchaseSalesSaleOrReturnAndSettingsWriteEachColumn()
         Dim dir = NewDealer("dataset")
         Try
+            FillCashbookPayments1Table(ConnectionString) ' the one table of the data file that Reload leaves
             For Each pair In {(CObj(PITableAdapter), "PurchaseInvoice"), (SITableAdapter, "SalesInvoice"), (SorTableAdapter, "SORVehicles"), (SettingsTableAdapter, "Settings")}
                 Dim adapter = pair.Item1
                 Dim before = Keys(ds.Tables(pair.Item2))

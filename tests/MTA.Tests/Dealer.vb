@@ -19,8 +19,8 @@ Module Dealer
             End Sub
     End Sub
 
-    ' Points the program at a copy of the shipped data file in a new folder, with one dealer (the Settings row, 20%
-    ' VAT) and the cash-book categories the program books to; returns the folder.
+    ' Points the program at a copy of the shipped data file in a new folder, with one dealer (the Settings row as
+    ' fmSettings makes it for a new dealer) and the cash-book categories the program books to; returns the folder.
     Function NewDealer(name As String) As String
         Dim dir = NewFolder(name)
         Cursor.Position = New Point(1279, 1023) ' away from the tool tips, which throw under Mono when hovered
@@ -30,7 +30,13 @@ Module Dealer
         Dim row = CType(ds.Settings.NewRow(), MTAv3DataSet.SettingsRow)
         row.CompanyName = "Test Motors"
         row.Email = "dealer@test.example"
-        row.DefaultVATRate = 20
+        row.DefaultVATRate = 20 : row.LowerVATrate = 5
+        For Each Column In {"ShowMoT", "ShowPIDaysInStock", "ShowDaysInStock", "ShowDaysInEXStock"}
+            row(Column) = 0
+        Next
+        For Each Column In {"PurchaseInvoiceBottomLineOne", "PurchaseInvoiceBottomLineTwo", "SalesInvoiceBottomLineOne", "SalesInvoiceBottomLineTwo"}
+            row(Column) = String.Empty
+        Next
         ds.Settings.Rows.Add(row)
         SettingsTableAdapter.Update(row)
         Reload()

@@ -196,6 +196,57 @@ Public Class SalesTests
         Assert.Contains(shown, Function(t) t.StartsWith("Current Warranty Types | ") AndAlso t.Contains("Gold 12 months"))
     End Sub
 
+    ' C11: the part exchange's registration looked up from the sale ("Lookup") fills the P/X vehicle's details; the
+    ' look-up's sound (LookUpDone.wav beside the runner) is played.
+    <Fact>
+    Public Sub C11_PartExchangeRegistrationLookUpFillsItsDetails()
+        Dim found As String = Nothing
+        Dim shown = Sell(1, Sub(s)
+                                s.tbPXReg.Text = "AB12 CDE"
+                                Later(s, s.btnGetDataCheck)
+                            End Sub,
+            Function(w)
+                If TypeOf w IsNot fmSI OrElse CType(w, fmSI).tbPXMake.Text = "" Then Return False
+                Dim f = CType(w, fmSI)
+                found = String.Join(" | ", f.tbPXMake.Text, f.tbPXModel.Text, f.ComboBoxPXColour.Text, f.tbPXFuel.Text, f.tbPXPlate.Text, f.tbPXVIN.Text)
+                Later(w, f.btnCancel)
+                Return True
+            End Function)
+        Assert.Equal("FORD | FIESTA ZETEC 1.6 | Blue | PETROL | 12 | WF0DXXGAKDCA12345", found)
+        Assert.Empty(shown)
+    End Sub
+
+    ' H1: of the warranty types, the one picked in the list is deleted (AUTH) and only it goes.
+    <Fact>
+    Public Sub H1_PickedWarrantyTypeIsDeleted()
+        For Each name In {"Bronze", "Gold", "Silver"}
+            Dim W = CType(ds.Warranty.NewRow(), MTAv3DataSet.WarrantyRow)
+            W.WarrantyType = name : W.Company = "Cover Ltd" : W.DealerPrice = 250 : W.DealerCost = 100 : W.VAT = "No"
+            ds.Warranty.Rows.Add(W) : WarrantiesTableAdapter.Update(W)
+        Next
+        Dim stage = 0
+        Dim shown = Run(Sub() Main.tsmiPreferences.PerformClick(),
+            Function(w)
+                If Not OnTop(w) Then Return Nothing
+                stage += 1
+                If TypeOf w Is fmWarrantyTypes Then
+                    Dim f = CType(w, fmWarrantyTypes)
+                    If stage > 2 Then Later(w, f.btnFinished) : Return Nothing
+                    Dim row = f.dgWarranties.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "Gold")
+                    f.dgWarranties.CurrentCell = row.Cells(0) : row.Selected = True
+                    Later(w, f.btnDeleteWarranty)
+                ElseIf stage = 1 Then
+                    Later(w, CType(w, fmPreferences).btnWarranties)
+                Else
+                    Return AnswerWindow(w)
+                End If
+                Return Nothing
+            End Function)
+        Reload()
+        Assert.Contains(shown, Function(t) t.EndsWith("PERMANENTLY delete the warranty type Gold?"))
+        Assert.Equal({"Bronze", "No warranty implied or given", "Silver"}, ds.Warranty.Select(Function(r) r.WarrantyType).OrderBy(Function(n) n))
+    End Sub
+
     ' G2, G5, G1, G3, G6, G4: a finance company added from the Finance menu with its address found by the postcode
     ' look-up, listed, edited, found by the search, deleted.
     <Fact>
