@@ -19,26 +19,20 @@ Module Dealer
             End Sub
     End Sub
 
-    ' Points the program at a copy of the shipped data file in a new folder, with one dealer (the Settings row as
-    ' fmSettings makes it for a new dealer) and the cash-book categories the program books to; returns the folder.
+    ' Points the program at a copy of the shipped data file in a new folder, with one dealer (the Settings row that
+    ' fmSettings saves for a new dealer) and the cash-book categories the program books to; returns the folder.
     Function NewDealer(name As String) As String
         Dim dir = NewFolder(name)
         Cursor.Position = New Point(1279, 1023) ' away from the tool tips, which throw under Mono when hovered
         File.Copy(Path.Combine(AppContext.BaseDirectory, "LorroTec.mdb"), Path.Combine(dir, "LorroTec.mdb"))
         MdbFolder = dir
         LoadData(False, False, "", PasswordRequest.ask)
-        Dim row = CType(ds.Settings.NewRow(), MTAv3DataSet.SettingsRow)
-        row.CompanyName = "Test Motors"
-        row.Email = "dealer@test.example"
-        row.DefaultVATRate = 20 : row.LowerVATrate = 5
-        For Each Column In {"ShowMoT", "ShowPIDaysInStock", "ShowDaysInStock", "ShowDaysInEXStock"}
-            row(Column) = 0
-        Next
-        For Each Column In {"PurchaseInvoiceBottomLineOne", "PurchaseInvoiceBottomLineTwo", "SalesInvoiceBottomLineOne", "SalesInvoiceBottomLineTwo"}
-            row(Column) = String.Empty
-        Next
-        ds.Settings.Rows.Add(row)
-        SettingsTableAdapter.Update(row)
+        mysettings = Nothing
+        Using details As New fmSettings()
+            details.tbCompanyName.Text = "Test Motors"
+            details.tbEmail.Text = "dealer@test.example"
+            details.GetType().GetMethod("btnSave_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(details, {Nothing, EventArgs.Empty})
+        End Using
         Reload()
         CheckVitalCategoriesExist()
         Return dir
