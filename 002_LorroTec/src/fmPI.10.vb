@@ -77,6 +77,7 @@ Partial Public Class fmPI
                             .DeliveryAddressPostCode = fmImportedData.tbPostCode.Text
                             .ModeOfTransport = fmImportedData.ComboBoxMode.Text
                             .DVLALogBookRefNo = fmImportedData.tbDVLARef.Text
+                            .RevaluationFigure = 0
 
                         End With
 

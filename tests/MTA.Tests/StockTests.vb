@@ -33,6 +33,7 @@ Public Class StockTests
     Private Shared Function Steps(ParamArray acts As Tuple(Of String, Action(Of Form))()) As Func(Of Form, String)
         Dim todo As New Queue(Of Tuple(Of String, Action(Of Form)))(acts)
         Return Function(w)
+                   If w.Owner IsNot Nothing Then w.Owner = Nothing ' so that Mono's finalizer of an undisposed dialog does not lay out its owner
                    Dim text = MessageText(w)
                    Dim Matches = Function(s As Tuple(Of String, Action(Of Form))) If(text Is Nothing, w.GetType().Name = s.Item1, text.Contains(s.Item1))
                    Dim newest = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Visible)
@@ -220,5 +221,188 @@ Public Class StockTests
         Assert.Empty(ds.SORVehicles)
         Assert.Equal("SR51 ABC", ds.PurchaseInvoice.Single().Reg)
     End Sub
-End Class
 
+    ' A vehicle in stock as SavePI leaves one (stock number n, bought on the day given, its purchase booked in the
+    ' cash book), taken in part exchange for PXFor when that is not 0.
+    Private Shared Sub Vehicle(n As Integer, Bought As Date, Optional PXFor As Integer = 0)
+        Dim PI = ds.PurchaseInvoice.NewPurchaseInvoiceRow()
+        PI.StockNumber = n : PI.InStock = True : PI.SIV = 1000D * n : PI.Make = "Ford" : PI.Model = "Ka" : PI.Reg = "AB" & n & " CDE"
+        PI.Supplier_ID = -1 : PI.Supplier_Name = "A Seller" : PI.DateOfPurchase = Bought : PI.VATQualifying = False : PI.DOR = #3/1/2015#
+        PI.Plate = "15" : PI.Colour = "Red" : PI.Mileage = 60000 : PI.Private_Comments = "" : PI.Public_Comments = "" : PI.PXForVehicleStockNumber = PXFor
+        ds.PurchaseInvoice.AddPurchaseInvoiceRow(PI) : PITableAdapter.Update(PI)
+        UpdatePIinCashbook(n)
+    End Sub
+
+    ' A cash-book invoice of amount on stock number n, as fmInvoice saves one; its number.
+    Private Shared Function Invoice(n As Integer, Amount As Decimal) As Integer
+        Dim i = ds.CBInvoices.NewCBInvoicesRow()
+        i.InvoiceNumber = GetNextInvoiceNumber() : i.StockNumber = n : i.Category = "VAT Exempt" : i.Description = "Valet" : i.InvoiceDate = Today
+        i.InvoiceAmount = Amount : i.Balance = Amount : i.VATRate = 0 : i.VATAmount = 0 : i.exVAT = Amount : i.InvoiceToOrFrom = "Shine Ltd" : i.Reference = "R" & Amount
+        ds.CBInvoices.AddCBInvoicesRow(i) : CBInvoicesTableAdapter.Update(i)
+        Return i.InvoiceNumber
+    End Function
+
+    ' Opens the in-stock vehicle of stock number n in fmPI, as a double-click on its row in the list does.
+    Private Shared Sub Open(fm As fm1, n As Integer)
+        fm.dgInStock.CurrentCell = fm.dgInStock.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("StockNumber").Value = n).Cells("StockNumber")
+        fm.dgInStock_CellDoubleClick(fm.dgInStock, New DataGridViewCellEventArgs(0, fm.dgInStock.CurrentRow.Index))
+    End Sub
+
+    ' B7: in a new vehicle's fmPI, Get DVLA Lookup fills its details from the look-up server; an unknown
+    ' registration is reported not found.
+    <Fact>
+    Public Sub LookUpARegistration()
+        Dim filled As String = Nothing
+        Dim shown = Answering(Sub()
+                                  Dim fm = Main()
+                                  Click(fm.btnHeaderInStock)
+                                  fm.tsmiAddPI2.PerformClick()
+                              End Sub, Steps([Do]("fmPI", Sub(w)
+                                                              Dim PI = CType(w, fmPI)
+                                                              PI.tbRegistration.Text = "AB12 CDE"
+                                                              PI.btnGetDataCheck.PerformClick()
+                                                              filled = String.Join("|", PI.tbMake.Text, PI.tbModel.Text, PI.cboxColour.Text, PI.tbEngcc.Text, PI.tbGears.Text, PI.tbPlate.Text, PI.dtpkrDateReg.Value.ToString("yyyy-MM-dd"))
+                                                              PI.tbRegistration.Text = "ZZ99 ZZZ"
+                                                              PI.btnGetDataCheck.PerformClick()
+                                                          End Sub),
+                                             [Do]("fmPI", Sub(w) CType(w, fmPI).btnCancel.PerformClick())))
+        Assert.Equal("FORD|FIESTA ZETEC 1.6|Blue|1596|5 GEARS MANUAL|12|2012-03-01", filled)
+        Assert.Equal(1, shown.Where(Function(t) t.Contains("Registraton ZZ99 ZZZ was not found")).Count())
+        Assert.DoesNotContain(shown, Function(t) t.Contains("Error looking up vehicle details"))
+        Reload()
+        Assert.Empty(ds.PurchaseInvoice)
+    End Sub
+
+    ' B22, B14, B6: a sold vehicle's missing selling price asked for (fmEnterSellingPrice); its part exchange opened
+    ' from the list, and its sale from there; the part exchange deleted, with the sale it came in on and its
+    ' purchase's cash-book invoice and payment.
+    <Fact>
+    Public Sub DeleteAPartExchangeWithItsSale()
+        Vehicle(1, Today) : Vehicle(2, Today, PXFor:=1)
+        Dim Sold = ds.PurchaseInvoice.FindByStockNumber(1)
+        Sold.InStock = False : PITableAdapter.Update(Sold)
+        Dim SI = CType(ds.SalesInvoice.NewRow(), MTAv3DataSet.SalesInvoiceRow)
+        SI.ExStockNumber = 1 : SI.PXVehicle_StockNumber = 2 : SI.SaleType = "Retail" : SI.Purchaser_Name = "A Buyer" : SI("DateOfSale") = Today : SI.SIPXAllowance = 2000D
+        For Each c As DataColumn In ds.SalesInvoice.Columns ' the other figures and dates as a sale through fmSI leaves them
+            If SI.IsNull(c) AndAlso c.DataType IsNot GetType(String) Then SI(c) = If(c.DataType Is GetType(Date), CObj(Today), Convert.ChangeType(0, c.DataType))
+        Next
+        ds.SalesInvoice.Rows.Add(SI) : SITableAdapter.Update(SI)
+        Dim Paid = CType(ds.CashBookPayments.NewRow(), MTAv3DataSet.CashBookPaymentsRow)
+        Paid.InvoiceNumber = FindExistingCashbookInvoiceNumber(2, "Vehicle Purchases") : Paid.Amount = 400D : Paid.PaymentDate = Today
+        ds.CashBookPayments.Rows.Add(Paid) : CBPaymentsTableAdapter.Update(Paid)
+        Dim sale As String = Nothing
+        Dim shown = Answering(Sub()
+                                  Dim fm = Main()
+                                  CheckSellingPriceForZeroError()
+                                  Click(fm.btnHeaderInStock)
+                                  Open(fm, 2)
+                                  Open(fm, 2)
+                                  fm.tsmiDeletePI2.PerformClick()
+                              End Sub, Steps(
+            [Do]("fmEnterSellingPrice", Sub(w)
+                                            CType(w, fmEnterSellingPrice).tbSellingPrice.Text = "3000"
+                                            CType(w, fmEnterSellingPrice).radbtnTrade.Checked = True
+                                            CType(w, fmEnterSellingPrice).btnSave.PerformClick()
+                                        End Sub),
+            [Do]("fmPI", Sub(w) Click(CType(w, fmPI).lblPXStockNo)),
+            [Do]("fmSI", Sub(w)
+                             sale = CType(w, fmSI).lblStockNumber.Text & " " & CType(w, fmSI).tbSIPXAllowance.Text
+                             CType(w, fmSI).btnCancel.PerformClick()
+                         End Sub),
+            [Do]("fmPI", Sub(w) CType(w, fmPI).btnCancel.PerformClick())))
+        Assert.Equal("1 " & FormatCurrency(2000), sale)
+        Assert.Contains(shown, Function(t) t.Contains("this stock number 2 was taken in part exchange for 1"))
+        Reload()
+        Assert.Equal(3000D, ds.PurchaseInvoice.FindByStockNumber(1).TradePrice)
+        Assert.Equal(1, ds.PurchaseInvoice.Single().StockNumber)
+        Assert.True(ds.PurchaseInvoice.Single().InStock)
+        Assert.Empty(ds.SalesInvoice)
+        Assert.Equal(1, ds.CBInvoices.Single().StockNumber)
+        Assert.Empty(ds.CashBookPayments)
+    End Sub
+
+    ' B9, B18: in a vehicle's margin analysis (fmMargin) one of its cash-book invoices is edited and another deleted;
+    ' then In Stock > Print a list for a particular date.
+    <Fact>
+    Public Sub EditAndDeleteInvoicesInTheMarginAnalysisThenPrintStockOnADate()
+        Vehicle(1, Today)
+        Dim Edited = Invoice(1, 120D), Deleted = Invoice(1, 80D)
+        Dim shown = Answering(Sub()
+                                  Dim fm = Main()
+                                  Click(fm.btnHeaderInStock)
+                                  Open(fm, 1)
+                                  fm.MTAiPrintInStockList.PerformClick()
+                              End Sub, Steps(
+            [Do]("fmPI", Sub(w)
+                             CType(w, fmPI).tbRRP.Text = "2000"
+                             CType(w, fmPI).btnRetailMargin.PerformClick()
+                         End Sub),
+            [Do]("fmMargin", Sub(w)
+                                 CType(w, fmMargin).dgMargin.CurrentCell = CType(w, fmMargin).dgMargin.Rows(0).Cells("Description")
+                                 CType(w, fmMargin).EditTheHighlightedInvoiceToolStripMenuItem.PerformClick()
+                             End Sub),
+            [Do]("fmInvoice", Sub(w)
+                                  CType(w, fmInvoice).tbDescription.Text = "Valet and polish"
+                                  CType(w, fmInvoice).btnSave.PerformClick()
+                              End Sub),
+            [Do]("fmMargin", Sub(w)
+                                 CType(w, fmMargin).dgMargin.CurrentCell = CType(w, fmMargin).dgMargin.Rows(1).Cells("Description")
+                                 CType(w, fmMargin).DeleteTheHighlightedInvoiceToolStripMenuItem.PerformClick()
+                             End Sub),
+            [Do]("fmPI", Sub(w) CType(w, fmPI).btnCancel.PerformClick()),
+            [Do]("fmSelectDate", Sub(w) CType(w, fmSelectDate).btnSave.PerformClick()),
+            [Do]("fmGetInStockReportParams", Sub(w)
+                                                 CType(w, fmGetInStockReportParams).chkbxRetailValues.Checked = True
+                                                 CType(w, fmGetInStockReportParams).btnPrintReport.PerformClick()
+                                             End Sub)))
+        Assert.Contains(shown, Function(t) t.Contains("Row successfully deleted."))
+        Assert.Contains(shown, Function(t) t.Contains("TitleText = Vehicle Stock Held on " & FormatDateTime(Today, DateFormat.LongDate) & " (1 vehicles)"))
+        Reload()
+        Assert.Equal("Valet and polish", ds.CBInvoices.FindByInvoiceNumber(Edited).Description)
+        Assert.Null(ds.CBInvoices.FindByInvoiceNumber(Deleted))
+    End Sub
+
+    ' Vehicle 1's fmPI opened from the list and "Imported (GB->NI)" pressed, then the steps; what is left open is closed.
+    Private Shared Function ImportOpened(ParamArray acts As Tuple(Of String, Action(Of Form))()) As List(Of String)
+        Return Answering(Sub()
+                             Dim fm = Main()
+                             Click(fm.btnHeaderInStock)
+                             Open(fm, 1)
+                         End Sub, Steps({[Do]("fmPI", Sub(w) CType(w, fmPI).btnImported.PerformClick())}.Concat(acts).ToArray()))
+    End Function
+
+    ' B12: an NI dealer's vehicle bought six months ago: "Imported (GB->NI)" records its import, the delivery address
+    ' found by the postcode look-up; opened again, it is revalued (fmRevalue); opened once more, the revaluation undone.
+    <Fact>
+    Public Sub RecordRevalueAndUndoAnImportToNorthernIreland()
+        mysettings.NIDealer = True : SettingsTableAdapter.Update(mysettings)
+        Vehicle(1, Today.AddMonths(-6))
+        Dim shown As New List(Of String)
+        shown.AddRange(ImportOpened([Do]("fmImported", Sub(w)
+                                      Dim f = CType(w, fmImported)
+                                      f.tbPostCode.Text = "BT1 1AA"
+                                      f.btnGetAddress.PerformClick()
+                                      f.listbox1.SelectedIndex = 0
+                                      GetType(Control).GetMethod("OnMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.listbox1, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
+                                      f.ComboBoxFrom.Text = "Cairnryan" : f.ComboBoxTo.Text = "Belfast" : f.tbDVLARef.Text = "V5C 123"
+                                      f.btnSave.PerformClick()
+                                  End Sub)))
+        shown.AddRange(ImportOpened([Do]("fmImported", Sub(w) CType(w, fmImported).btnRevaluation.PerformClick()),
+               [Do]("fmRevalue", Sub(w)
+                                     CType(w, fmRevalue).radbtnDepreciation.Checked = True
+                                     CType(w, fmRevalue).tbAmount.Text = "800"
+                                     CType(w, fmRevalue).btnSave.PerformClick()
+                                 End Sub)))
+        Reload()
+        Dim revalued = ds.NIDealer.Single().RevaluationFigure & " " & ds.NIDealer.Single().RevaluationReason
+        shown.AddRange(ImportOpened([Do]("fmImported", Sub(w) CType(w, fmImported).btnUndo.PerformClick())))
+        Assert.Contains(shown, Function(t) t.Contains("Import record created successfuly."))
+        Assert.Contains(shown, Function(t) t.Contains("Revaluation cancelled successfully."))
+        Assert.Equal("800 Depreciation", revalued)
+        Reload()
+        Assert.Equal(1, ds.PurchaseInvoice.Single().GBtoNI)
+        Dim NI = ds.NIDealer.Single()
+        Assert.Equal({"Cairnryan", "Belfast", "V5C 123", "BT1 1AA", "0"}, {NI.FromPort, NI.ToPort, NI.DVLALogBookRefNo, NI.DeliveryAddressPostCode, NI.RevaluationFigure.ToString("0")})
+        Assert.Contains("Belfast", NI.DeliveryAddress)
+    End Sub
+End Class
