@@ -6,19 +6,6 @@ Imports LorroTec.m1
 ' run on a UI thread of its own with the windows it opens answered.
 Module Dealer
 
-    Sub New()
-        ' When the runner unloads the tests' domain, Mono finalises every object at once, and a form finalised after
-        ' the fonts it lays out with fails in GDI+ and times the unload out. The program's forms are disposed first.
-        AddHandler AppDomain.CurrentDomain.DomainUnload,
-            Sub()
-                For Each window In Application.OpenForms.Cast(Of Form)().ToList()
-                    window.Dispose()
-                Next
-                GC.Collect()
-                GC.WaitForPendingFinalizers()
-            End Sub
-    End Sub
-
     ' Points the program at a copy of the shipped data file in a new folder, with one dealer (the Settings row that
     ' fmSettings saves for a new dealer) and the cash-book categories the program books to; returns the folder.
     Function NewDealer(name As String) As String

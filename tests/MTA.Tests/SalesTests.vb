@@ -11,10 +11,7 @@ Public Class SalesTests
 
     Public Sub New()
         MyAuthorisationStatus = New AuthorisationStatus With {.AllowedLookups = 1, .DDUser = 1}
-        ' The list settings as the first start leaves them, and the invoices' bottom lines as the preferences keep them.
-        For Each column In {"ShowMoT", "ShowPIDaysInStock", "ShowDaysInEXStock", "ShowDaysInStock"}
-            mysettings(column) = 0
-        Next
+        ' The invoices' bottom lines as the preferences keep them.
         For Each column In {"PurchaseInvoiceBottomLineOne", "PurchaseInvoiceBottomLineTwo", "SalesInvoiceBottomLineOne", "SalesInvoiceBottomLineTwo"}
             mysettings(column) = "Deposits are non-refundable."
         Next
