@@ -37,6 +37,7 @@ Partial Class fm1
     Friend WithEvents tsmiExStock2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsmiViewSor2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmiLookups2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents btnPrintCategories As System.Windows.Forms.Button

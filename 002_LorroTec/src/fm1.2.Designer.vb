@@ -1000,7 +1000,7 @@ Partial Class fm1
         '
         'MainMenuView
         '
-        Me.MainMenuView.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiContacts2, Me.tsmiFinance2, Me.tsmiCashbook2, Me.ToolStripMenuItem11, Me.tsmiReports2, Me.tsmiCategories2, Me.ToolStripSeparator31, Me.tsmiInStock2, Me.tsmiExStock2, Me.ToolStripSeparator32, Me.tsmiViewSor2})
+        Me.MainMenuView.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiContacts2, Me.tsmiFinance2, Me.tsmiCashbook2, Me.ToolStripMenuItem11, Me.tsmiReports2, Me.tsmiCategories2, Me.ToolStripSeparator31, Me.tsmiInStock2, Me.tsmiExStock2, Me.ToolStripSeparator32, Me.tsmiViewSor2, Me.tsmiLookups2})
         Me.MainMenuView.Name = "MainMenuView"
         Me.MainMenuView.ShortcutKeys = System.Windows.Forms.Keys.F6
         Me.MainMenuView.Size = New System.Drawing.Size(44, 20)
@@ -1078,6 +1078,12 @@ Partial Class fm1
         Me.tsmiViewSor2.ShortcutKeys = System.Windows.Forms.Keys.F10
         Me.tsmiViewSor2.Size = New System.Drawing.Size(210, 22)
         Me.tsmiViewSor2.Text = "SOR Vehicles in stock"
+        '
+        'tsmiLookups2
+        '
+        Me.tsmiLookups2.Name = "tsmiLookups2"
+        Me.tsmiLookups2.Size = New System.Drawing.Size(210, 22)
+        Me.tsmiLookups2.Text = "Lookup records"
         '
         'ConnectToTechnicianToolStripMenuItem
         '

@@ -8,6 +8,37 @@ Partial Public Class fm1
 
 #Region "lookups tabpage"
     ''' <summary>
+    ''' View > Lookup records shows the lookups panel. No header button stands for it, so none stays
+    ''' highlighted, and no list's menu is shown.
+    ''' </summary>
+    Private Sub tsmiLookups2_Click(sender As Object, e As EventArgs) Handles tsmiLookups2.Click
+        ButtonState = ToolButtonState.Lookups
+        SetButtonColour(btnHeaderCashBookPayments)
+        btnHeaderCashBookPayments.BackColor = Color.WhiteSmoke
+        btnHeaderCashBookPayments.ForeColor = Color.Maroon
+        SetMenu(Nothing)
+        SetVisibilities(PanelLookUps)
+    End Sub
+
+    ''' <summary>
+    ''' Lists a month's lookup log, picked in the data folder, in dgLookups: a row of date and
+    ''' registration for each line.
+    ''' </summary>
+    Private Sub btnViewLookupRecords_Click(sender As Object, e As EventArgs) Handles btnViewLookupRecords.Click
+        OpenFileDiagLookUpLog222.InitialDirectory = MdbFolder
+        OpenFileDiagLookUpLog222.Filter = "Lookup log files (*.csv)|*.csv"
+        OpenFileDiagLookUpLog222.FileName = ""
+        If OpenFileDiagLookUpLog222.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Dim Lookups As New DataTable
+        Lookups.Columns.Add("Date")
+        Lookups.Columns.Add("Registration")
+        For Each Line As String In IO.File.ReadAllLines(OpenFileDiagLookUpLog222.FileName)
+            If Line.Trim <> "" Then Lookups.Rows.Add(Line.Split(","c))
+        Next
+        dgLookups.DataSource = Lookups
+    End Sub
+
+    ''' <summary>
     ''' A click on a lookup row opens the latest purchase invoice for that registration, or else its
     ''' sale-or-return record. Header clicks are ignored.
     ''' </summary>

@@ -353,6 +353,7 @@ Partial Class fm1
         Me.tsmiExStock2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator32 = New System.Windows.Forms.ToolStripSeparator()
         Me.tsmiViewSor2 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsmiLookups2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConnectToTechnicianToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MainMenuDealerVATGuides = New System.Windows.Forms.ToolStripMenuItem()
         Me.VATAdvice = New System.Windows.Forms.ToolStripMenuItem()

@@ -94,10 +94,11 @@ Public Class StockTests
         Assert.True(mysettings.ShowMakeOnPIList)
     End Sub
 
-    ' B4, B5, B6: double-click a vehicle in the list, step to the other one in fmPI and change its SIV; delete it.
+    ' B4, B5, B6, B22: double-click a vehicle in the list, step to the other one in fmPI, change its SIV and, once
+    ' Select/Update Additional Details lets them be edited, its additional details; delete the first.
     <Fact>
     Public Sub EditStepThroughAndDeleteVehicles()
-        Dim fm As fm1 = Nothing
+        Dim fm As fm1 = Nothing, editable As Boolean
         Dim shown = Answering(Sub()
                                   fm = Main()
                                   Click(fm.btnHeaderInStock)
@@ -110,13 +111,20 @@ Public Class StockTests
                               End Sub, Steps(NewVehicle("AB12 CDE", "5000").Concat(NewVehicle("XY34 ZZZ", "7000")).Concat({
             [Do]("fmPI", Sub(w) CType(w, fmPI).btnPrevious.PerformClick()),
             [Do]("fmPI", Sub(w)
-                             CType(w, fmPI).tbSIV.Text = "4500"
-                             CType(w, fmPI).btnSave.PerformClick()
+                             Dim Form = CType(w, fmPI)
+                             Form.tbSIV.Text = "4500"
+                             editable = Form.RichTextBoxFetched.ReadOnly
+                             Form.btnOptions.PerformClick()
+                             editable = editable And Not Form.RichTextBoxFetched.ReadOnly
+                             Form.RichTextBoxFetched.Text = "Full service history"
+                             Form.btnSave.PerformClick()
                          End Sub)}).ToArray()))
         Assert.Contains(shown, Function(t) t.Contains("You are about to delete a Purchase Invoice"))
+        Assert.True(editable)
         Reload()
         Dim PI = ds.PurchaseInvoice.Single()
         Assert.Equal(4500D, PI.SIV)
+        Assert.Equal("Full service history", PI.ADDITIONAL_DETAILS)
         Assert.Equal(4500D, ds.CBInvoices.Single().InvoiceAmount)
     End Sub
     ' D1-D5, D7: SOR > Add a vehicle to SOR stock; the list; double-click it, print its agreement at a 10%
@@ -242,6 +250,11 @@ Public Class StockTests
         Return i.InvoiceNumber
     End Function
 
+    ' Whether a control of the main window is set to show (Visible also asks its parent, and the tests do not show fm1).
+    Private Shared Function SetToShow(c As Control) As Boolean
+        Return GetType(Control).GetField("is_visible", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(c)
+    End Function
+
     ' Opens the in-stock vehicle of stock number n in fmPI, as a double-click on its row in the list does.
     Private Shared Sub Open(fm As fm1, n As Integer)
         fm.dgInStock.CurrentCell = fm.dgInStock.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("StockNumber").Value = n).Cells("StockNumber")
@@ -271,6 +284,36 @@ Public Class StockTests
         Assert.DoesNotContain(shown, Function(t) t.Contains("Error looking up vehicle details"))
         Reload()
         Assert.Empty(ds.PurchaseInvoice)
+    End Sub
+
+    ' B19: a registration looked up (fmInvoiceLookup writes the month's look-up log); View > Lookup records, then
+    ' "View lookup record files." lists that log; a click on its row opens the vehicle of that registration.
+    <Fact>
+    Public Sub ListTheLookupRecordsAndOpenAVehicleFromThem()
+        Dim listed As String = Nothing, opened As String = Nothing
+        Dim shown = Answering(Sub()
+                                  Dim fm = Main()
+                                  Click(fm.btnHeaderInStock)
+                                  fm.tsmiAddPI2.PerformClick()
+                                  Using lookup As New fmInvoiceLookup()
+                                      lookup.tbRegistration.Text = "AB12 CDE"
+                                      Click(lookup.btnLookup)
+                                  End Using
+                                  fm.tsmiLookups2.PerformClick()
+                                  Click(fm.btnViewLookupRecords)
+                                  listed = SetToShow(fm.PanelLookUps) & " " & SetToShow(fm.dgInStock) & " " & fm.dgLookups.Rows(0).Cells(1).Value
+                                  fm.GetType().GetMethod("dgLookups_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fm, {fm.dgLookups, New DataGridViewCellEventArgs(1, 0)})
+                              End Sub, Steps(NewVehicle("AB12 CDE", "5000").Concat({
+            [Do]("DialogForm", Sub(w)
+                                   w.Controls.OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = Directory.GetFiles(dir, "*.csv").Single()
+                                   Press(w, "Open")
+                               End Sub),
+            [Do]("fmPI", Sub(w)
+                             opened = CType(w, fmPI).tbRegistration.Text & " " & CType(w, fmPI).tbSIV.Text
+                             CType(w, fmPI).btnCancel.PerformClick()
+                         End Sub)}).ToArray()))
+        Assert.Equal("True False AB12 CDE", listed)
+        Assert.Matches("^AB12 CDE .5,000.00$", opened)
     End Sub
 
     ' B22, B14, B6: a sold vehicle's missing selling price asked for (fmEnterSellingPrice); its part exchange opened
