@@ -9,7 +9,7 @@ Public Class DataFileTests
 
     ' The folder picker is answered OK (it starts at the data folder), the open-file dialog with the given file; the
     ' rest as the shared tests answer them.
-    Private Shared Function Answer(window As Form, Optional file As String = Nothing) As String
+    Friend Shared Function Answer(window As Form, Optional file As String = Nothing) As String
         If window.GetType().Name <> "DialogForm" Then Return AnswerWindow(window)
         Dim name = window.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown)
         If name IsNot Nothing Then name.Text = file

@@ -304,10 +304,7 @@ Public Class StockTests
                                   listed = SetToShow(fm.PanelLookUps) & " " & SetToShow(fm.dgInStock) & " " & fm.dgLookups.Rows(0).Cells(1).Value
                                   fm.GetType().GetMethod("dgLookups_CellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(fm, {fm.dgLookups, New DataGridViewCellEventArgs(1, 0)})
                               End Sub, Steps(NewVehicle("AB12 CDE", "5000").Concat({
-            [Do]("DialogForm", Sub(w)
-                                   w.Controls.OfType(Of ComboBox)().First(Function(b) b.DropDownStyle = ComboBoxStyle.DropDown).Text = Directory.GetFiles(dir, "*.csv").Single()
-                                   Press(w, "Open")
-                               End Sub),
+            [Do]("DialogForm", Sub(w) DataFileTests.Answer(w, Directory.GetFiles(dir, "*.csv").Single())),
             [Do]("fmPI", Sub(w)
                              opened = CType(w, fmPI).tbRegistration.Text & " " & CType(w, fmPI).tbSIV.Text
                              CType(w, fmPI).btnCancel.PerformClick()
