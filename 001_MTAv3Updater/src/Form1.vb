@@ -385,7 +385,7 @@ Public Class Form1
 
     Public Sub StartLorroTec()
         Try
-            Process.Start(My.Application.Info.DirectoryPath & "\LorroTec.exe")
+            Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "LorroTec.exe"))
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Unable to upgrade MTA")
         End Try

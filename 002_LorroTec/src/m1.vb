@@ -1876,9 +1876,9 @@ Module m1
         Try
             If UseVersionChecker Then
                 My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.SpecialDirectories.Temp & "\MTAv3ApplicationLocation.txt", My.Application.Info.DirectoryPath, False, Text.Encoding.UTF8)
-                Process.Start(My.Application.Info.DirectoryPath & "\MTAVersionChecker.exe")
+                Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "MTAVersionChecker.exe"))
             Else
-                Process.Start(My.Application.Info.DirectoryPath & "\MTAv3Updater.exe")
+                Process.Start(IO.Path.Combine(My.Application.Info.DirectoryPath, "MTAv3Updater.exe"))
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Unable to upgrade MTA.", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -45,7 +45,7 @@ Public Class MainForm
             ExpandDataFile(AppDir, (AppDir & "\MTAUpdate.zip"))
             DeleteFiles()
             MessageBox.Show("LorroTec has successfully upgraded to version " & GetVersionFromServer() & " and will now open.", "Upgrade successful.", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Process.Start(AppDir & "\lorrotec.exe")
+            Process.Start(IO.Path.Combine(AppDir, "lorrotec.exe"))
             Me.Close()
         End If
     End Sub

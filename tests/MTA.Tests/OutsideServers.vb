@@ -13,13 +13,27 @@ Module OutsideServers
         Return folder
     End Function
 
-    ' Writes a LorroTec.exe that, when run, writes "started" to the marker file and stays 20 seconds.
+    ' A copy of LorroTec's bin folder, as installed: the program with the updater and the version checker beside it.
+    Function CopyOfLorroTec(work As String) As String
+        Dim app = Path.Combine(work, "app")
+        Directory.CreateDirectory(app)
+        For Each f In Directory.GetFiles(Path.Combine(Repo, "002_LorroTec", "src", "bin", "Debug"))
+            File.Copy(f, Path.Combine(app, Path.GetFileName(f)))
+        Next
+        Return app
+    End Function
+
+    ' Writes a LorroTec.exe that, when run, loads C1.C1Zip.dll from its own folder (as LorroTec needs the assemblies
+    ' beside it), writes "started" to the marker file and stays 20 seconds.
     Sub MakeLorroTec(exe As String, marker As String)
         Directory.CreateDirectory(Path.GetDirectoryName(exe))
         Dim asm = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("LorroTec"), AssemblyBuilderAccess.Save, Path.GetDirectoryName(exe))
         Dim type = asm.DefineDynamicModule("LorroTec", Path.GetFileName(exe)).DefineType("Program")
         Dim main = type.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
         Dim il = main.GetILGenerator()
+        il.Emit(OpCodes.Ldstr, "C1.C1Zip")
+        il.Emit(OpCodes.Call, GetType(Assembly).GetMethod("Load", {GetType(String)}))
+        il.Emit(OpCodes.Pop)
         il.Emit(OpCodes.Ldstr, marker)
         il.Emit(OpCodes.Ldstr, "started")
         il.Emit(OpCodes.Call, GetType(File).GetMethod("WriteAllText", {GetType(String), GetType(String)}))

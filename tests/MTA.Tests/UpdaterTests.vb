@@ -1,22 +1,20 @@
 ' 001_MTAv3Updater run as a process against the FTP stand-in (stubs/Servers).
 Public Class UpdaterTests
 
+    ' Started as m1.CheckForUpgrade starts it, from LorroTec's folder.
     <Fact>
     Public Sub U1_EndsLorroTecDownloadsTheNewFilesAndStartsItAgain()
         Dim work = NewFolder("u1")
-        Dim app = Path.Combine(work, "app")
+        Dim app = CopyOfLorroTec(work)
         Dim ftp = Path.Combine(ServerRoot, "ftp", "httpdocs", "lorrotec", "buildupdates")
-        Directory.CreateDirectory(app)
-        For Each f In Directory.GetFiles(Path.Combine(Repo, "001_MTAv3Updater", "src", "bin", "Debug"))
-            File.Copy(f, Path.Combine(app, Path.GetFileName(f)))
-        Next
+        File.Delete(Path.Combine(app, "InStockMargins.mdb"))
         MakeLorroTec(Path.Combine(app, "LorroTec.exe"), Path.Combine(work, "old.txt"))
         MakeLorroTec(Path.Combine(ftp, "LorroTec.exe"), Path.Combine(work, "restarted.txt"))
         File.WriteAllText(Path.Combine(ftp, "ZipForge.dll"), "ZipForge " & work)
         File.WriteAllText(Path.Combine(ftp, "InStockMargins.mdb"), "InStockMargins " & work)
         Try
             Dim running = StartLorroTec(Path.Combine(app, "LorroTec.exe"))
-            Using updater = Process.Start("mono", """" & Path.Combine(app, "MTAv3Updater.exe") & """")
+            Using updater = Process.Start(Path.Combine(app, "MTAv3Updater.exe"))
                 Assert.True(updater.WaitForExit(120000))
             End Using
 

@@ -22,10 +22,12 @@ Public Class VersionCheckerTests
         End Using
     End Function
 
+    ' LorroTec, started from its folder on a dealer's data file, finds the newer version at start-up and starts the
+    ' checker from its folder (m1.CheckForUpgrade), which ends it, unpacks the update and starts the new program.
     <Fact>
     Public Sub V1_DownloadsAndUnpacksTheUpdateThenStartsLorroTec()
         Dim work = NewFolder("v1")
-        Dim app = Path.Combine(work, "app")
+        Dim app = CopyOfLorroTec(work)
         ' The new program is named as the checker starts it: lorrotec.exe (Linux names keep their case).
         MakeLorroTec(Path.Combine(work, "update", "lorrotec.exe"), Path.Combine(work, "restarted.txt"))
         File.WriteAllText(Path.Combine(work, "update", "ZipForge.dll"), "new")
@@ -36,22 +38,22 @@ Public Class VersionCheckerTests
         Dim version = Path.Combine(ServerRoot, "ftp", "updates", "Version.txt")
         Directory.CreateDirectory(Path.GetDirectoryName(version))
         File.WriteAllText(version, "3.1.0.7")
-        MakeLorroTec(Path.Combine(app, "LorroTec.exe"), Path.Combine(work, "old.txt"))
-        Dim location = Path.Combine(work, "MTAv3ApplicationLocation.txt")
-        File.WriteAllText(location, app)
+        Dim dealer = NewDealer("v1-dealer")
+        Dim start As New ProcessStartInfo(Path.Combine(Repo, "tools", "LorroTec"), $"""{Path.Combine(app, "LorroTec.exe")}"" ""{Path.Combine(dealer, "LorroTec.mdb")}""") With {.UseShellExecute = False}
+        start.EnvironmentVariables("TMPDIR") = work
+        start.EnvironmentVariables("HOME") = work
         Try
-            Dim running = StartLorroTec(Path.Combine(app, "LorroTec.exe"))
-            Using checker = StartChecker(work)
+            Using running = Process.Start(start)
                 Assert.True(Answer("Upgrade successful."))
-                Assert.True(checker.WaitForExit(30000))
+                Assert.True(running.WaitForExit(30000))
             End Using
-            Assert.True(running.HasExited)
             Assert.Equal("new", File.ReadAllText(Path.Combine(app, "ZipForge.dll")))
-            Assert.False(File.Exists(Path.Combine(app, "MTAUpdate.zip")) OrElse File.Exists(location))
+            Assert.False(File.Exists(Path.Combine(app, "MTAUpdate.zip")) OrElse File.Exists(Path.Combine(work, "MTAv3ApplicationLocation.txt")))
             Assert.True(WaitFor(Function() File.Exists(Path.Combine(work, "restarted.txt"))))
         Finally
             File.Delete(zip)
             File.Delete(version)
+            EndDealer(dealer)
         End Try
     End Sub
 
