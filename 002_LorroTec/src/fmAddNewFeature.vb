@@ -3,8 +3,8 @@ Public Class fmAddNewFeature
         If TextBox1.Text = String.Empty Then
             MessageBox.Show("A feature is required before finishing.", "Unable to save new feature.", MessageBoxButtons.OK, MessageBoxIcon.Information)
             TextBox1.Focus()
-            ' Setting None cancels the close that the button's DialogResult of OK would cause. The
-            ' Enter key also comes here because this is the accept button.
+            ' No result is set on this path, so the dialog stays open. The Enter key also comes
+            ' here because this is the accept button.
             Me.DialogResult = DialogResult.None
         Else
             Me.DialogResult = DialogResult.OK

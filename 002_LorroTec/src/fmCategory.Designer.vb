@@ -96,7 +96,6 @@ Partial Class fmCategory
         'btnFinished
         '
         Me.btnFinished.BackColor = System.Drawing.Color.LightGreen
-        Me.btnFinished.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnFinished.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.btnFinished.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnFinished.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -406,10 +406,8 @@ Public Class fmCategory
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks>
-    ''' btnFinished has its DialogResult property set to DialogResult.OK in the form designer so when the button is clicked, the
-    ''' form can close automatically. However, when an entry fails to validate, this property must be reset to DialogResult.None
-    ''' to keep the form open. See https://stackoverflow.com/questions/7187424/form-doesnt-close-when-ok-button-is-clicked for 
-    ''' more information on this process.
+    ''' The form closes with DialogResult.OK only once the entries have validated and been saved, so an entry that fails to
+    ''' validate keeps the form open.
     ''' </remarks>
     Private Sub btnFinished_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFinished.Click
 
@@ -460,6 +458,8 @@ Public Class fmCategory
                 SaveExistingCategory()
 
             End If
+
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         End If
 

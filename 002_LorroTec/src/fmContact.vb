@@ -33,6 +33,8 @@ Public Class fmContact
             MessageBox.Show("Enter a company name or a contact name to continue.", "Name required.", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ActiveControl = tbCompanyName
             DialogResult = Windows.Forms.DialogResult.None
+        Else
+            DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
 

@@ -50,7 +50,6 @@ Partial Class fmEditCBpassword
         '
         Me.btnFinished.BackColor = System.Drawing.Color.LightGreen
         Me.btnFinished.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnFinished.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnFinished.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.btnFinished.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnFinished.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

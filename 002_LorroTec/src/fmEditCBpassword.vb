@@ -24,8 +24,7 @@ Public Class fmEditCBpassword
                 Me.Close()
             Else
                 MessageBox.Show("The password entered was incorrect.", "Wrong password.", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                ' The button's DialogResult is OK, so setting it back to None keeps the dialog
-                ' open for another try.
+                ' No result is set on this path, so the dialog stays open for another try.
                 Me.DialogResult = DialogResult.None
             End If
         ElseIf Me.Text = "Enter the current start up password." Then

@@ -177,7 +177,6 @@ Partial Class fmGetInStockReportParams
         '
         Me.btnPrintReport.BackColor = System.Drawing.Color.Green
         Me.btnPrintReport.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnPrintReport.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnPrintReport.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.btnPrintReport.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnPrintReport.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

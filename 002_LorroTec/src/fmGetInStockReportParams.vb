@@ -47,8 +47,7 @@ Public Class fmGetInStockReportParams
         ' Days in stock counts as a value column here, so it alone is enough to continue.
         If (chkbxSIVValues.Checked Or chkbxTradeValues.Checked Or chkbxRetailValues.Checked Or chkbxDaysInStock.Checked) = False Then
             MessageBox.Show("At least one value column needs to be selected to continue.", "Insufficient details to produce report.", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            ' The button's DialogResult is OK in the designer, so resetting to None keeps the
-            ' dialog open after the warning.
+            ' No result is set on this path, so the dialog stays open after the warning.
             Me.DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
         End If

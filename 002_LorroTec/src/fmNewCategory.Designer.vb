@@ -143,7 +143,6 @@ Partial Class fmNewCategory
         'btnFinished
         '
         Me.btnFinished.BackColor = System.Drawing.Color.Green
-        Me.btnFinished.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnFinished.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.btnFinished.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnFinished.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

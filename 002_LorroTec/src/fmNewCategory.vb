@@ -1,8 +1,8 @@
 Public Class fmNewCategory
 
     ''' <summary>
-    ''' Set False when Finished fails validation, so FormClosing blocks the close that the button's
-    ''' OK DialogResult would cause. Cancel still closes.
+    ''' Set False when Finished fails validation, so FormClosing then blocks every close but
+    ''' Cancel's.
     ''' </summary>
     Private CanClose As Boolean = True
 
@@ -71,8 +71,8 @@ Public Class fmNewCategory
 
     Private Sub btnFinished_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFinished.Click
         If ValidateCategory() = True Then
-            Me.DialogResult = Windows.Forms.DialogResult.OK
             CanClose = True
+            Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Else
             CanClose = False

@@ -7,7 +7,7 @@ Partial Public Class fmPI
     ''' </summary>
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click, btnEnterTransaction.Click
         CanClose = ValidatePIForm(False)
-        If Not CanClose Then DialogResult = DialogResult.None
+        If CanClose Then DialogResult = If(sender Is btnEnterTransaction, DialogResult.Yes, DialogResult.OK) Else DialogResult = DialogResult.None
     End Sub
 
     ''' <summary>

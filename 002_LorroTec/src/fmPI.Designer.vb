@@ -913,7 +913,6 @@ Partial Class fmPI
         '
         Me.btnEnterTransaction.BackColor = System.Drawing.Color.Azure
         Me.btnEnterTransaction.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnEnterTransaction.DialogResult = System.Windows.Forms.DialogResult.Yes
         Me.btnEnterTransaction.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnEnterTransaction.ForeColor = System.Drawing.Color.Black
         Me.btnEnterTransaction.Location = New System.Drawing.Point(198, 515)
@@ -929,7 +928,6 @@ Partial Class fmPI
         '
         Me.btnSave.BackColor = System.Drawing.Color.LightGreen
         Me.btnSave.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnSave.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnSave.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnSave.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

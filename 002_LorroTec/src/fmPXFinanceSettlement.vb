@@ -123,6 +123,7 @@ Public Class fmPXFinanceSettlement
                            MessageBoxButtons.OK, MessageBoxIcon.Error)
             CanClose = True 'Should always close even if error.
         End Try
+        DialogResult = DialogResult.OK
     End Sub
 
     Public Sub InsertFinanceSettlementsIntoCategoriesTable()
@@ -183,8 +184,8 @@ Public Class fmPXFinanceSettlement
     End Sub
 
     ''' <summary>
-    ''' Finished carries DialogResult OK, so the form closes after its Click handler unless CanClose
-    ''' is False.
+    ''' Finished closes the form with OK once its checks pass. A failed check leaves CanClose False,
+    ''' which keeps the form open against any close.
     ''' </summary>
     Private Sub fmPXFinanceSettlement_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         'Can't close until invoice is entered successfully

@@ -39,9 +39,10 @@ Public Class fmPassword
         'Perform validation checks and record the password.
         If ValidatePassword() Then
             canCancel = False
+            DialogResult = Windows.Forms.DialogResult.OK
         Else
-            ' btnSave carries DialogResult.OK, so the click would close the form; True here makes
-            ' FormClosing cancel that close and keeps the entries for correction.
+            ' True here makes FormClosing cancel the close that Enter in the confirmation box asks
+            ' for, and keeps the entries for correction.
             canCancel = True
             ActiveControl = txtbxPassword
         End If

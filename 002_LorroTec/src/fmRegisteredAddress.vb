@@ -14,8 +14,7 @@ Public Class fmRegisteredAddress
 
     Private Sub btnFinished_Click(sender As Object, e As EventArgs) Handles btnFinished.Click
         Me.Cursor = Cursors.WaitCursor
-        ' A failed check leaves CanClose False, so the close that the OK button's DialogResult
-        ' triggers is cancelled in FormClosing.
+        ' A failed check leaves before the result is set, so the form stays open.
         If ValidateDealerROSettings() = False Then
             CanClose = False
             Me.Cursor = Me.DefaultCursor
@@ -39,6 +38,7 @@ Public Class fmRegisteredAddress
             ' This runs after a logged save failure too, so the form closes either way.
             CanClose = True
             Me.Cursor = Cursors.Default
+            DialogResult = DialogResult.OK
         End Try
     End Sub
 

@@ -14,8 +14,7 @@ Public Class fmSelectDate
         If DateTimePicker1.Value.Date > Today.Date Then
             MessageBox.Show("The date cannot be set into the future.", "Invalid date, unable to continue.", MessageBoxButtons.OK, MessageBoxIcon.Information)
             DateTimePicker1.Focus()
-            ' btnSave has DialogResult OK, so it is reset here to keep the dialog open after a
-            ' rejected date.
+            ' No result is set on this path, so the dialog stays open after a rejected date.
             Me.DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
         End If
@@ -100,7 +99,7 @@ Public Class fmSelectDate
 
         GetSIVTotal(DateTimePicker1.Value.Date)
 
-        Me.Close()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Me.Cursor = Cursors.Default
 

@@ -36,7 +36,6 @@ Partial Class fmSelectDateRange
         '
         Me.btnSave.BackColor = System.Drawing.Color.LightGreen
         Me.btnSave.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnSave.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnSave.FlatAppearance.BorderColor = System.Drawing.Color.Black
         Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnSave.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -13,8 +13,7 @@ Public Class fmSelectDateRange
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If Not ValidateToFromDates(dtFrom.Value.Date, dtTo.Value.Date) Then
             MessageBox.Show("The From Date cannot be later than the to date.", "Invalid date range.", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            ' btnSave is set to DialogResult OK in the designer, so the form would close on a bad
-            ' range unless the result is reset to None here.
+            ' No result is set on this path, so the form stays open for the range to be corrected.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
         Else
             Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -19,8 +19,7 @@ Public Class fmSelectDateRangeAndBalance
         'must make sure that from date is not after to date.
         If ValidateToFromDates(dtFrom.Value.Date, dtTo.Value.Date) = False Then
             MessageBox.Show("The from date cannot be later than the to date.", "Invalid date range.", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            ' The Done button's DialogResult is OK, which would close the dialog, so resetting it
-            ' to None keeps the form open for the dates to be corrected.
+            ' No result is set on this path, so the form stays open for the dates to be corrected.
             Me.DialogResult = System.Windows.Forms.DialogResult.None
             Exit Sub
         End If

@@ -13,8 +13,8 @@ Public Class fmSelectStockNumberRange
     End Enum
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        ' Cancels the OK DialogResult of btnSave so the range can be corrected.
-        If Not ValidateNumericValues() Then DialogResult = Windows.Forms.DialogResult.None
+        ' OK only for a valid range; otherwise the dialog stays open for it to be corrected.
+        If ValidateNumericValues() Then DialogResult = Windows.Forms.DialogResult.OK Else DialogResult = Windows.Forms.DialogResult.None
     End Sub
 
     Private Function ValidateNumericValues() As Boolean

@@ -9,10 +9,9 @@ Public Class fmSelectStockNumberRangeWithMakeModel
     End Enum
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         If ValidateNumericValues() Then
-            Close()
+            DialogResult = Windows.Forms.DialogResult.OK
         Else
-            ' Cancels the automatic close from btnSave's OK DialogResult, so the dialog stays open
-            ' for the range to be corrected.
+            ' No result is set on this path, so the dialog stays open for the range to be corrected.
             DialogResult = Windows.Forms.DialogResult.None
         End If
     End Sub

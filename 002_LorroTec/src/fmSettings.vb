@@ -70,6 +70,7 @@ Public Class fmSettings
             SettingsSource.EndEdit()
             SettingsTableAdapter.Update(row)
             mysettings = row
+            DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Unable to save the dealer details.", MessageBoxButtons.OK, MessageBoxIcon.Error)
             AddLogOnLine(ex.Message & " fmSettings-57 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)

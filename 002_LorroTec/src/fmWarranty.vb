@@ -241,7 +241,7 @@ Public Class fmWarranty
         If ValidateWarranty() = True Then
             ErrorProvider1.Clear()
             Me.CanClose = True
-            Me.Close()
+            Me.DialogResult = DialogResult.OK
         Else
             ' Keeps the dialog open so the user can correct the fields flagged by ErrorProvider1.
             Me.CanClose = False
@@ -249,8 +249,8 @@ Public Class fmWarranty
         End If
     End Sub
     Private Sub fmWarranty_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Runs on every close. btnFinished has DialogResult OK and is the AcceptButton, so a click
-        ' or Enter would close the form even when validation fails. CanClose = False blocks that.
+        ' Runs on every close. After a failed Finished, CanClose = False keeps the form open until
+        ' Cancel or a valid Finished.
         e.Cancel = Not CanClose
     End Sub
 End Class
