@@ -156,6 +156,34 @@ Public Class ContactsTests
         Assert.Equal("LS1 4AP", mysettings.RegPostCode)
     End Sub
 
+    ' L1: Dealer details saved with no company name: its message, the window still open and nothing saved; the name
+    ' given, saved.
+    <Fact>
+    Public Sub L1_DealerDetailsWithoutACompanyNameStayOpen()
+        Dim names As New Queue(Of String)({"", "Test Motors Ltd"})
+        Dim busy = False
+        Dim unsaved As String = Nothing
+        Dim shown = Answering(Sub() Main.tsmiDealerDetails2.PerformClick(),
+                              Function(w)
+                                  If Not TypeOf w Is fmSettings Then Return AnswerWindow(w)
+                                  If busy OrElse names.Count = 0 Then Return Nothing
+                                  busy = True
+                                  Dim f = CType(w, fmSettings)
+                                  If names.Count = 1 Then Reload() : unsaved = mysettings.CompanyName & "|" & mysettings.Dealer_VATNumber
+                                  f.tbCompanyName.Text = names.Dequeue()
+                                  f.tbVATNumber.Text = "GB123456789"
+                                  f.BeginInvoke(Sub()
+                                                    f.btnSave.PerformClick()
+                                                    busy = False
+                                                End Sub)
+                                  Return "fmSettings"
+                              End Function)
+        Assert.Equal({"fmSettings", "Company name required. | The company or trading name is needed on invoices and reports.", "fmSettings"}, shown)
+        Assert.Equal("Test Motors|", unsaved)
+        Reload()
+        Assert.Equal("Test Motors Ltd|GB123456789", mysettings.CompanyName & "|" & mysettings.Dealer_VATNumber)
+    End Sub
+
     ' L2: Settings > Preferences: its VAT rates window (no lower rate yet); default PI text, km, time-out and blank
     ' report headers saved and shown again on reopening.
     <Fact>

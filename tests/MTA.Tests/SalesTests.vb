@@ -244,6 +244,33 @@ Public Class SalesTests
         Assert.Equal({"Bronze", "No warranty implied or given", "Silver"}, ds.Warranty.Select(Function(r) r.WarrantyType).OrderBy(Function(n) n))
     End Sub
 
+    ' H1: a warranty type added with no type: Finished leaves the window open and nothing saved; the type given, saved.
+    <Fact>
+    Public Sub H1_WarrantyWithoutATypeStaysOpen()
+        Dim typed As New Queue(Of String)({"", "Gold 12 months"})
+        Dim unsaved As String() = Nothing
+        Dim stage = 0
+        Dim shown = Run(Sub() Main.tsmiPreferences.PerformClick(),
+            Function(w)
+                If Not OnTop(w) Then Return Nothing
+                If TypeOf w Is fmWarranty Then
+                    Dim f = CType(w, fmWarranty)
+                    If typed.Count = 1 Then unsaved = ds.Warranty.Select(Function(r) r.WarrantyType).ToArray()
+                    f.tbWarrantyType.Text = typed.Dequeue() : f.combCompany.Text = "Cover Ltd" : f.tbCost.Text = "100" : f.tbRetail.Text = "250"
+                    Later(w, f.btnFinished)
+                    Return "fmWarranty"
+                End If
+                stage += 1
+                If stage = 1 Then Later(w, CType(w, fmPreferences).btnWarranties) : Return Nothing
+                If TypeOf w Is fmWarrantyTypes Then Later(w, If(stage = 2, CType(w, fmWarrantyTypes).btnAddWarranty, CType(w, fmWarrantyTypes).btnFinished)) : Return Nothing
+                Return AnswerWindow(w)
+            End Function)
+        Assert.Equal({"fmWarranty", "fmWarranty", "fmPreferences: Set Preferences"}, shown)
+        Assert.Equal({"No warranty implied or given"}, unsaved)
+        Reload()
+        Assert.Equal({"Gold 12 months", "No warranty implied or given"}, ds.Warranty.Select(Function(r) r.WarrantyType).OrderBy(Function(n) n))
+    End Sub
+
     ' G2, G5, G1, G3, G6, G4: a finance company added from the Finance menu with its address found by the postcode
     ' look-up, listed, edited, found by the search, deleted.
     <Fact>
