@@ -115,6 +115,7 @@ Partial Class fmCategory
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         Me.ToolTip1.ShowAlways = True
         '
         'CheckBoxVAT

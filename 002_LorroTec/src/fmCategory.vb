@@ -276,7 +276,7 @@ Public Class fmCategory
 
         Catch ex As ConstraintException
 
-            If InStr(ex.Message, "Column 'Category' is constrained to be unique.", CompareMethod.Binary) > 0 Then
+            If InStr(ex.Message, "Column 'Category' is constrained to be unique.", CompareMethod.Binary) = 0 Then
 
                 'Allow the row to be added to the table.
                 ds.CashBookCategories.AddCashBookCategoriesRow(myNewRecord)

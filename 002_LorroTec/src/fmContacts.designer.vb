@@ -276,6 +276,7 @@ Partial Class fmContacts
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         '
         'btnDeleteContact
         '
@@ -294,6 +295,7 @@ Partial Class fmContacts
         'ToolTip2
         '
         Me.ToolTip2.AutomaticDelay = 0
+        Me.ToolTip2.AutoPopDelay = 5000
         '
         'fmContacts
         '

@@ -107,6 +107,7 @@ Partial Class fmFinanceCompanies
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         '
         'btnShowAll
         '
@@ -214,6 +215,7 @@ Partial Class fmFinanceCompanies
         'ToolTip2
         '
         Me.ToolTip2.AutomaticDelay = 0
+        Me.ToolTip2.AutoPopDelay = 5000
         '
         'GroupBox1
         '

@@ -315,7 +315,7 @@ Partial Class fmFinanceCompany
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
-        Me.ToolTip1.AutoPopDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         Me.ToolTip1.InitialDelay = 0
         Me.ToolTip1.ReshowDelay = 0
         Me.ToolTip1.ShowAlways = True
@@ -413,7 +413,7 @@ Partial Class fmFinanceCompany
         'ToolTip2
         '
         Me.ToolTip2.AutomaticDelay = 0
-        Me.ToolTip2.AutoPopDelay = 0
+        Me.ToolTip2.AutoPopDelay = 5000
         Me.ToolTip2.InitialDelay = 0
         Me.ToolTip2.IsBalloon = True
         Me.ToolTip2.ReshowDelay = 0

@@ -72,6 +72,7 @@ Partial Class fmHelpInvoiceEnterAPayment
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         Me.ToolTip1.IsBalloon = True
         Me.ToolTip1.ShowAlways = True
         '

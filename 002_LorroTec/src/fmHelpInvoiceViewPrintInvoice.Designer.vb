@@ -32,6 +32,7 @@ Partial Class fmHelpInvoiceViewPrintInvoice
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         Me.ToolTip1.IsBalloon = True
         Me.ToolTip1.ShowAlways = True
         '

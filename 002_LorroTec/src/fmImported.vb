@@ -616,7 +616,7 @@ Public Class fmImported
                 toolTip1.ShowAlways = True
 
                 'force toolTip text to be displayed whether Or Not control is active.
-                toolTip1.AutoPopDelay = 0
+                toolTip1.AutoPopDelay = 5000
                 toolTip1.InitialDelay = 0
                 toolTip1.ReshowDelay = 0
 

@@ -683,6 +683,7 @@ Partial Class fmInvoice
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         '
         'btnViewHistory
         '
@@ -859,7 +860,7 @@ Partial Class fmInvoice
         'ToolTip2
         '
         Me.ToolTip2.AutomaticDelay = 0
-        Me.ToolTip2.AutoPopDelay = 0
+        Me.ToolTip2.AutoPopDelay = 5000
         Me.ToolTip2.InitialDelay = 0
         Me.ToolTip2.IsBalloon = True
         Me.ToolTip2.ReshowDelay = 0

@@ -162,6 +162,7 @@ Partial Class fmNewCategory
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         Me.ToolTip1.ShowAlways = True
         '
         'StatusStrip1

@@ -1008,7 +1008,7 @@ Partial Class fmPI
         'ToolTip2
         '
         Me.ToolTip2.AutomaticDelay = 0
-        Me.ToolTip2.AutoPopDelay = 0
+        Me.ToolTip2.AutoPopDelay = 5000
         Me.ToolTip2.InitialDelay = 0
         Me.ToolTip2.IsBalloon = True
         Me.ToolTip2.ReshowDelay = 0

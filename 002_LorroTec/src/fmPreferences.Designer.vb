@@ -177,7 +177,7 @@ Partial Class fmPreferences
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
-        Me.ToolTip1.AutoPopDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         Me.ToolTip1.InitialDelay = 0
         Me.ToolTip1.ReshowDelay = 0
         Me.ToolTip1.ShowAlways = True

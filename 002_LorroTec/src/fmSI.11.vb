@@ -217,11 +217,11 @@ Partial Public Class fmSI
                                 End If
 
                                 picopy.btnRaiseSI.Enabled = False
-                                picopy.lblOverAllowance.Text = "There is an over allowance on the P/X: " & FormatCurrency(ofmOverAllowance.Difference)
+                                .ShowDialog()
+                                picopy.lblOverAllowance.Text = FormatCurrency(ofmOverAllowance.Difference)
                                 SI.PXOverAllowance = ofmOverAllowance.Difference
                                 picopy.lblOverAllowance.Show()
                                 picopy.lblOverAllowanceLabel.Show()
-                                .ShowDialog()
                                 If MessageBox.Show("Is there any finance outstanding on this vehicle?", "HP check done?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                                     btnPXFinanceOutstanding.PerformClick()
                                 End If

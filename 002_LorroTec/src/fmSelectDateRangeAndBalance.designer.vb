@@ -86,7 +86,7 @@ Partial Class fmSelectDateRangeAndBalance
         'ToolTip1
         '
         Me.ToolTip1.AutomaticDelay = 0
-        Me.ToolTip1.AutoPopDelay = 0
+        Me.ToolTip1.AutoPopDelay = 5000
         Me.ToolTip1.BackColor = System.Drawing.SystemColors.InfoText
         Me.ToolTip1.InitialDelay = 0
         Me.ToolTip1.ReshowDelay = 0

@@ -1156,6 +1156,7 @@ Module m1
             Dim SI As MTAv3DataSet.SalesInvoiceRow = CType(ds.SalesInvoice.NewRow(), MTAv3DataSet.SalesInvoiceRow)
             With SI
                 .ExStockNumber = StockNumber
+                .Purchaser_ID = -1 ' no purchaser, as GetContactID gives for none
                 .DateOfSale = Today
                 .SaleType = "Retail"
                 .SoldPrice = 0

@@ -122,7 +122,7 @@ Public Class CashBookTests
     End Sub
 
     ' E1, E3, E5: the cash book opens behind its password; an incoming invoice is added with a new category typed in
-    ' on the way, and part paid at once; the list shows its balance.
+    ' on the way, and part paid at once; the list shows its date and balance as a UK user reads them.
     <Fact>
     Public Sub E1_E3_E5_InvoiceAddedWithANewCategoryAndPartPaidShowsItsBalance()
         OpenCashBook()
@@ -132,7 +132,7 @@ Public Class CashBookTests
                                             Return If(n = 0, CType(f, fmEnterPayment).btnSave, Nothing)
                                         End Function
         Run(Sub() Main.MTAiAddInvoice.PerformClick())
-        Assert.Equal(350D, CDec(Main.dgCashbook.Rows(0).Cells("Balance").Value))
+        Assert.Equal({Format(Today, "dd/MM/yyyy"), "£350.00"}, {Main.dgCashbook.Rows(0).Cells("InvoiceDate").FormattedValue, Main.dgCashbook.Rows(0).Cells("Balance").FormattedValue})
         Reload()
         Assert.Equal("Garage2024x", DecryptString(mysettings.CBPassword))
         Assert.Equal(20D, GetVATRateFromCategory("Valeting"))
@@ -258,14 +258,14 @@ Public Class CashBookTests
         Assert.Contains(Log, Function(l) l.Contains("Payments.rpt") AndAlso l.Contains("70"))
     End Sub
 
-    ' E12-E17: the categories view with a period's totals; a category added, edited, used for a transaction, printed,
-    ' and another deleted.
+    ' E12-E17: the categories view with a period's totals; a category added, another, the first again (refused as a
+    ' duplicate); one edited, used for a transaction, printed, and the other deleted.
     <Fact>
     Public Sub E12_E17_CategoriesAddedEditedUsedPrintedAndDeleted()
         OpenCashBook()
         Fill(GetType(fmCategory)) = Function(c, n)
                                         Dim cat = CType(c, fmCategory)
-                                        If cat.IsNew Then cat.tbCategory.Text = If(Log.Any(Function(l) l.StartsWith("fmCategory")), "Parking", "Valeting")
+                                        If cat.IsNew Then cat.tbCategory.Text = {"Valeting", "Parking", "Valeting"}(Log.Where(Function(l) l.StartsWith("fmCategory")).Count())
                                         cat.tbVATRate.Text = If(cat.IsNew, "20", "5")
                                         Return If(n = 0, cat.btnFinished, Nothing)
                                     End Function
@@ -273,7 +273,9 @@ Public Class CashBookTests
                 Main.MainMenuCategories.PerformClick()
                 Main.AddANewCategoryToolStripMenuItem.PerformClick()
                 Main.AddANewCategoryToolStripMenuItem.PerformClick()
+                Main.AddANewCategoryToolStripMenuItem.PerformClick()
             End Sub)
+        Assert.Contains("Duplicate categories not allowed. | The category Valeting is already present in the categories list.", Log)
         Dim Row = Function(Name As String) Main.dgCategories.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Category").Value) = Name)
         Main.dgCategories.CurrentCell = Row("Valeting").Cells(0)
         Run(Sub() Main.MTAiEditCategory.PerformClick())

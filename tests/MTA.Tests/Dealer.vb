@@ -10,7 +10,7 @@ Module Dealer
     ' fmSettings saves for a new dealer) and the cash-book categories the program books to; returns the folder.
     Function NewDealer(name As String) As String
         Dim dir = NewFolder(name)
-        Cursor.Position = New Point(1279, 1023) ' away from the tool tips, which throw under Mono when hovered
+        Cursor.Position = New Point(1279, 1023) ' parked off the windows the tests open (Mono's hover tracking of closed windows)
         File.Copy(Path.Combine(AppContext.BaseDirectory, "LorroTec.mdb"), Path.Combine(dir, "LorroTec.mdb"))
         MdbFolder = dir
         LoadData(False, False, "", PasswordRequest.ask)

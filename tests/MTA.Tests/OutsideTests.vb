@@ -49,10 +49,13 @@ Public Class OutsideTests
     End Sub
 
     ' A11: "Check for updates" with a newer version on the server starts the version checker of the program's
-    ' folder (here one that only leaves a mark), which finds that folder in %TEMP%\MTAv3ApplicationLocation.txt.
-    <Fact>
-    Public Sub A11_NewerVersionStartsTheVersionChecker()
-        Dim checker = Path.Combine(app, "MTAVersionChecker.exe")
+    ' folder, which finds that folder in %TEMP%\MTAv3ApplicationLocation.txt; the Cashbook Payments header's check
+    ' starts the updater there (here each is one that only leaves a mark, and needs C1.C1Zip.dll beside it).
+    <Theory>
+    <InlineData("MTAVersionChecker.exe", True)>
+    <InlineData("MTAv3Updater.exe", False)>
+    Public Sub A11_NewerVersionStartsTheVersionCheckerOrTheUpdater(program As String, UseVersionChecker As Boolean)
+        Dim checker = Path.Combine(app, program)
         Dim version = Path.Combine(ServerRoot, "ftp", "updates", "Version.txt")
         Dim location = Path.Combine(Path.GetTempPath(), "MTAv3ApplicationLocation.txt")
         Dim marker = Path.Combine(dir, "started.txt")
@@ -61,10 +64,10 @@ Public Class OutsideTests
             MakeLorroTec(checker, marker)
             Directory.CreateDirectory(Path.GetDirectoryName(version))
             File.WriteAllText(version, "99.0.0.0")
-            Dim shown = Answering(Sub() CheckForUpgrade(True, False, True))
+            Dim shown = Answering(Sub() CheckForUpgrade(True, False, UseVersionChecker))
             Assert.Equal({"Update available."}, shown.Select(Function(s) s.Split("|"c)(0).Trim))
             Assert.True(WaitFor(Function() File.Exists(marker)))
-            Assert.Equal(app.TrimEnd("/"c), File.ReadAllText(location))
+            If UseVersionChecker Then Assert.Equal(app.TrimEnd("/"c), File.ReadAllText(location))
         Finally
             File.Delete(checker)
             File.Move(checker & ".kept", checker)

@@ -49,7 +49,7 @@ Public Class SalesTests
         End If
     End Sub
 
-    ' Answering, with the pointer off the windows (a ToolTip with AutomaticDelay 0 throws under Mono when hovered).
+    ' Answering, with the pointer off the windows.
     Private Shared Function Run(code As Action, Optional answer As Func(Of Form, String) = Nothing) As List(Of String)
         Return Answering(Sub()
                              Cursor.Position = Point.Empty
@@ -144,7 +144,7 @@ Public Class SalesTests
         Assert.Contains("Sales invoice for email. | The sales invoice has been saved as", String.Join(vbLf, shown))
         ' My.Application.Info.Version is the entry assembly's: the runner's here
         Assert.Equal("GB Test Motors, MTAv" & If(Reflection.Assembly.GetEntryAssembly(), GetType(fm1).Assembly).GetName().Version.ToString() & ". Ex-stock count: 1. Average days in stock: 10.", list(0))
-        Assert.Equal("1 | " & Today.ToString("yyyy-MM-dd") & " | " & FormatCurrency(6000) & " | 20 (AB1 CDE) Blue Ford Focus (40,000 miles)", list(1))
+        Assert.Equal("1 | " & Today.ToString("dd/MM/yyyy") & " | " & FormatCurrency(6000) & " | 20 (AB1 CDE) Blue Ford Focus (40,000 miles)", list(1))
         Reload()
         Dim SI = ds.SalesInvoice.FindByExStockNumber(1)
         Assert.Equal({"Retail", "A Buyer", "Test Motors"}, {SI.SaleType, SI.Purchaser_Name, SI.Dealer_CompanyName})
@@ -358,11 +358,32 @@ Public Class SalesTests
         Assert.Equal({"Gold 12 months", "250.00", "150.00", "1", "0"}, {SI.Warranty_Type, SI.Warranty_DealerPrice.ToString("0.00"), SI.RoadTax_Amount.ToString("0.00"), SI.Exported.ToString, SI.VATRate.ToString})
     End Sub
 
+    ' C3, disposal: from the vehicle's purchase invoice "Raise Sales Invoice / Dispose...", repossessed; "view it
+    ' now?" Yes opens its record.
+    <Fact>
+    Public Sub C3_RepossessedVehicleIsRecordedAndItsRecordOpens()
+        AddVehicle(1)
+        Dim raised = False, viewed As String = Nothing
+        Run(Sub() Main.EditInStockVehicle(0, False, False, 1, True, False),
+            Function(w)
+                If Not OnTop(w) Then Return Nothing
+                If TypeOf w Is fmPI AndAlso Not raised Then raised = True : Later(w, CType(w, fmPI).btnRaiseSI) : Return Nothing
+                If TypeOf w Is fmDisposalMethod Then CType(w, fmDisposalMethod).radbtnRepossessed.Checked = True : Press(w, "Done") : Return Nothing
+                If TypeOf w Is fmViewSIQuestion Then Press(w, "Yes") : Return Nothing
+                If TypeOf w Is fmSI Then viewed = CType(w, fmSI).lblStockNumber.Text : Later(w, CType(w, fmSI).btnCancel) : Return Nothing
+                Return AnswerWindow(w)
+            End Function)
+        Assert.Equal("1", viewed)
+        Reload()
+        Assert.Equal({"Repossessed", "False"}, {ds.PurchaseInvoice.FindByStockNumber(1).DisposalMethod, ds.PurchaseInvoice.FindByStockNumber(1).InStock.ToString})
+    End Sub
+
     ' C5, C8, C15: the part exchange taken into stock at its allowance with its over-allowance (fmOverAllowance) and
     ' the finance still owed on it settled (fmPXFinanceSettlement), all from the sale's Finished; then its record
     ' viewed from the sale ("View P/X record").
     <Fact>
     Public Sub C5_C8_PartExchangeGoesIntoStockWithOverAllowanceAndSettlement()
+        Dim overAllowance As String = Nothing
         Dim shown = Sell(1, Sub(s)
                                 s.tbSIPXAllowance.Text = "1000" : s.tbPXReg.Text = "PX1 ABC" : s.tbPXMake.Text = "Vauxhall" : s.tbPXModel.Text = "Astra"
                                 s.dttmpkrPXDOR.Value = #6/1/2015#
@@ -378,11 +399,14 @@ Public Class SalesTests
                     f.tbFinanceCompany.Text = "Car Loans Ltd" : f.tbAmount.Text = "300" : Later(w, f.btnFinished)
                     Return True
                 ElseIf TypeOf w Is fmPI AndAlso w.Text.StartsWith("Add a part exchanged vehicle") Then
+                    overAllowance = CType(w, fmPI).lblOverAllowance.Text
                     Later(w, CType(w, fmPI).btnSave)
                     Return True
                 End If
                 Return False
             End Function)
+        Assert.Equal("£200.00", overAllowance)
+        Assert.Equal(200.0, ds.SalesInvoice.FindByExStockNumber(1).PXOverAllowance)
         Reload()
         Dim PX = ds.PurchaseInvoice.FindByStockNumber(2)
         Assert.Equal({"PX1 ABC", "Vauxhall", "1000.00", "1", "True"}, {PX.Reg, PX.Make, PX.SIV.ToString("0.00"), PX.PXForVehicleStockNumber.ToString, PX.InStock.ToString})

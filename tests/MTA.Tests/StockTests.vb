@@ -17,7 +17,7 @@ Public Class StockTests
     End Sub
 
     ' The main window of the UI thread the program's code runs on (My.Forms is per thread); the pointer is moved
-    ' off the dialogs, as hovering a control whose ToolTip has AutomaticDelay 0 throws under Mono.
+    ' off the dialogs.
     Private Shared Function Main() As fm1
         Cursor.Position = Point.Empty
         Return LorroTec.My.MyProject.Forms.fm1
@@ -71,8 +71,9 @@ Public Class StockTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
-    ' B1, B2, B3, B8: In Stock > Add a vehicle; the supplier added in fmContacts; Finished saves the PI and its
-    ' cash-book invoice; Cancel saves nothing; the list shows the vehicle, with the make column once chosen.
+    ' B1, B2, B3, B8: In Stock > Add a vehicle, the pointer resting on a field with a tip; the supplier added in
+    ' fmContacts; Finished saves the PI and its cash-book invoice; Cancel saves nothing; the list shows the vehicle,
+    ' with the make column once chosen.
     <Fact>
     Public Sub AddVehicleWithANewSupplier()
         Dim fm As fm1 = Nothing, details As String = Nothing
@@ -83,7 +84,7 @@ Public Class StockTests
                                   fm.tsmiAddPI2.PerformClick()
                                   fm.tmsiShowMakeColum.PerformClick()
                                   details = fm.dgInStock.Rows(0).Cells("InStockDetails").Value & " " & fm.dgInStock.Rows(0).Cells("Make").Value
-                              End Sub, Steps(NewVehicle("AB12 CDE", "5000").Concat({[Do]("fmPI", Sub(w) CType(w, fmPI).btnCancel.PerformClick())}).ToArray()))
+                              End Sub, Steps({[Do]("fmPI", Sub(w) Cursor.Position = CType(w, fmPI).tbTradePrice.PointToScreen(New Point(5, 5)))}.Concat(NewVehicle("AB12 CDE", "5000")).Concat({[Do]("fmPI", Sub(w) CType(w, fmPI).btnCancel.PerformClick())}).ToArray()))
         Assert.Equal(1, fm.dgInStock.Rows.Count)
         Assert.Equal("20 (AB12 CDE) N/A Ford Focus (52,000 miles) Ford", details)
         Reload()

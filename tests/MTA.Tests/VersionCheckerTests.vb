@@ -14,9 +14,10 @@ Public Class VersionCheckerTests
     End Function
 
     ' Presses Return in the message box of that title once it shows; False when none shows within 60 seconds. The
-    ' box is given the keyboard first: a window of the tests' own process may hold it.
+    ' box is given the keyboard first: a window of the tests' own process may hold it. xdotool is tried again when a
+    ' window closes while it searches (BadWindow).
     Private Shared Function Answer(title As String) As Boolean
-        Using xdotool = Process.Start(New ProcessStartInfo("timeout", "60 xdotool search --sync --name """ & title & """ sleep 1 windowfocus --sync %1 key Return") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using xdotool = Process.Start(New ProcessStartInfo("timeout", "60 sh -c ""until xdotool search --sync --name '" & title & "' sleep 1 windowfocus --sync %1 key Return; do sleep 1; done""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             xdotool.WaitForExit()
             Return xdotool.ExitCode = 0
         End Using
