@@ -3522,6 +3522,13 @@ Partial Public Class MTAv3DataSet
             Me.Columns("InvoiceTo").Expression = "IIF(UserInvoice, InvoiceToOrFrom, '')"
         End Sub
 
+        ' Every invoice's VAT amount and ex-VAT amount follow its amount, VAT flag and rate (fmMargin lists them).
+        Private Sub CBInvoicesDataTable_ColumnChanged(ByVal sender As Object, ByVal e As DataColumnChangeEventArgs) Handles Me.ColumnChanged
+            If Not {"InvoiceAmount", "VAT", "VATRate"}.Contains(e.Column.ColumnName) OrElse e.Row.IsNull("InvoiceAmount") Then Exit Sub
+            e.Row("VATAmount") = If(e.Row("VAT") AndAlso Not e.Row.IsNull("VATRate"), GetVATAmountFromIncVATAmount(e.Row("InvoiceAmount"), e.Row("VATRate")), 0D)
+            e.Row("exVAT") = e.Row("InvoiceAmount") - e.Row("VATAmount")
+        End Sub
+
         Public Function FindByInvoiceNumber(ByVal InvoiceNumber As Integer) As CBInvoicesRow
             Return CType(Me.Rows.Find(New Object() {InvoiceNumber}), CBInvoicesRow)
         End Function

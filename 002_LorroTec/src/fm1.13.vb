@@ -698,10 +698,11 @@ Partial Public Class fm1
             .VAT = False
             .VATRate = mysettings.DefaultVATRate
             .StockNumber = MPI.StockNumber
-            ' The entry is only added to ds.CBInvoices here. A row with errors is reported and not
+            ' The entry is added to ds.CBInvoices and saved. A row with errors is reported and not
             ' added.
             If Not .HasErrors Then
                 ds.CBInvoices.Rows.Add(MCashBookRow)
+                CBInvoicesTableAdapter.Update(MCashBookRow)
             Else
                 MessageBox.Show("Error adding a Cashbook entry for the purchase of Sor vehicle, registration " & row.Reg & ".", "Cashbook item NOT created for this Sor purchase.", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If

@@ -165,10 +165,10 @@ Partial Public Class fm1
 
     ''' <summary>
     ''' A right click on the header switches to the column menu, and any click on a data row
-    ''' switches to the row menu. A left click on the header leaves the menu as it was. Header
-    ''' clicks never reach CellMouseDown.
+    ''' switches to the row menu. A left click on the header leaves the menu as it was. Under
+    ''' Mono header clicks reach it only as ColumnHeaderMouseClick, raised before the menu opens.
     ''' </summary>
-    Private Sub dgInStock_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgInStock.CellMouseDown
+    Private Sub dgInStock_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgInStock.CellMouseDown, dgInStock.ColumnHeaderMouseClick
         If e.Button = Windows.Forms.MouseButtons.Right And e.RowIndex = -1 Then
             dgInStock.ContextMenuStrip = ContextMenuStripColumns
         ElseIf e.RowIndex <> -1 Then
@@ -218,7 +218,7 @@ Partial Public Class fm1
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub dgExStock_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgExStock.CellMouseDown
+    Private Sub dgExStock_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgExStock.CellMouseDown, dgExStock.ColumnHeaderMouseClick
 
         If e.Button = Windows.Forms.MouseButtons.Right And e.RowIndex = -1 Then
             dgExStock.ContextMenuStrip = ContextMenuExStockHeader
@@ -291,7 +291,7 @@ Partial Public Class fm1
         End If
     End Sub
 
-    Private Sub dgSorStock_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgSorStock.CellMouseDown
+    Private Sub dgSorStock_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgSorStock.CellMouseDown, dgSorStock.ColumnHeaderMouseClick
 
         If e.Button = Windows.Forms.MouseButtons.Right And e.RowIndex = -1 Then
             dgSorStock.ContextMenuStrip = ContextMenuSORStockColumns

@@ -438,8 +438,8 @@ Public Class fmCashBookReferences
 
     Private Sub GoFind()
 
-        ' Only the boxes listed in CheckBoxesTicked count here. Ticking just payment method,
-        ' reconciled or unreconciled does not pass this check.
+        ' Only the boxes listed in CheckBoxesTicked count here. Ticking just reconciled or
+        ' unreconciled does not pass this check.
         If CheckBoxesTicked() = False Then Exit Sub
         If CBSearchByAmountPaid.CheckState = CheckState.Checked And tbAmount.Text = "" Then
             If tbAmount.CanFocus Then tbAmount.Focus()
@@ -531,8 +531,8 @@ Public Class fmCashBookReferences
     End Sub
 
     ''' <summary>
-    ''' True when at least one listed search box is ticked. The payment method and reconciled boxes
-    ''' are not in the list.
+    ''' True when at least one listed search box is ticked. The reconciled boxes are not in the
+    ''' list.
     ''' </summary>
     Private Function CheckBoxesTicked() As Boolean
         If CBSearchByAmountPaid.CheckState = CheckState.Unchecked _
@@ -543,7 +543,7 @@ Public Class fmCashBookReferences
             And CBSearchByPaymentNumber.CheckState = CheckState.Unchecked _
             And cbShowBankTransfer.CheckState = CheckState.Unchecked _
             And cbInvoiceNo.CheckState = CheckState.Unchecked _
-            And CBSearchByPaymentNumber.CheckState = CheckState.Unchecked _
+            And cbSearchByPaymentMethod.CheckState = CheckState.Unchecked _
             And cbCash.CheckState = CheckState.Unchecked _
             And cbDirectDebit.CheckState = CheckState.Unchecked _
             And CBSearchByRef.CheckState = CheckState.Unchecked Then

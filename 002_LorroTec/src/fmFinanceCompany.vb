@@ -247,8 +247,9 @@ Public Class fmFinanceCompany
             Try
                 ThisFinanceCompany.Address = ConvertMultiLineToAddressString(tbAddress.Lines)
                 ThisFinanceCompany.CompanyName = tbFinanceCompanyName.Text
-                ' The bound hidden box follows, so that EndEdit (which under Mono writes every bound box back) keeps the new name.
+                ' The bound hidden boxes follow, so that EndEdit (which under Mono writes every bound box back) keeps the new name and address.
                 tbHiddenFinanceCompanyName.Text = tbFinanceCompanyName.Text
+                tbHiddenAddress.Text = ThisFinanceCompany.Address
                 FinanceSource.EndEdit()
                 FinanceTableAdapter.Update(ThisFinanceCompany)
                 ' Each Replace swaps non-overlapping runs, so the chain narrows spaces in steps.

@@ -136,6 +136,9 @@ Partial Public Class fmPI
         Try
             MarginForm.OverallMarginString = MarginString
             MarginForm.StockNumber = StockNumber
+            MarginForm.SIV = SIV
+            MarginForm.Trade = TradePrice
+            MarginForm.Retail = RRP
             MarginForm.DrawMarginGrid(StockNumber.ToString, MarginString)
             MarginForm.ColourMarginGrid()
         Catch ex As Exception

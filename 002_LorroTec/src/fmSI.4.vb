@@ -285,6 +285,9 @@ Partial Public Class fmSI
         If IsExported = Exported.IsExport Then
             Dim fmMargin As fmMargin = New fmMargin
             fmMargin.StockNumber = StockNumber
+            fmMargin.SIV = BuyingPriceIncVAT
+            fmMargin.Trade = If(PI.IsTradePriceNull, 0, PI.TradePrice)
+            fmMargin.Retail = If(PI.IsPriceNull, 0, PI.Price)
             fmMargin.Text = "Sales analysis for stock number " & StockNumber.ToString & "."
 
             CBMargins = m1.GetInvoiceExVATTotalForStockNumber(StockNumber)
@@ -326,6 +329,9 @@ Partial Public Class fmSI
             Dim ExStockNumber As Integer
 
             fmMargin.StockNumber = StockNumber
+            fmMargin.SIV = BuyingPriceIncVAT
+            fmMargin.Trade = If(PI.IsTradePriceNull, 0, PI.TradePrice)
+            fmMargin.Retail = If(PI.IsPriceNull, 0, PI.Price)
             fmMargin.Text = "Sales analysis for stock number " & StockNumber.ToString & "."
 
             CBMargins = m1.GetInvoiceExVATTotalForStockNumber(StockNumber)

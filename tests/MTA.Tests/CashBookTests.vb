@@ -258,6 +258,29 @@ Public Class CashBookTests
         Assert.Contains(Log, Function(l) l.Contains("Payments.rpt") AndAlso l.Contains("70"))
     End Sub
 
+    ' E10: payments searched by payment method alone: Go Find lists the card payment, not the cash one.
+    <Fact>
+    Public Sub E10_PaymentsSearchedByPaymentMethod()
+        OpenCashBook()
+        For Each Card In {True, False}
+            Invoice("70", "Vehicle Sales")
+            Fill(GetType(fmEnterPayment)) = Function(f, n)
+                                                CType(f, fmEnterPayment).radbtnCard.Checked = Card
+                                                Return If(n = 0, CType(f, fmEnterPayment).btnSave, Nothing)
+                                            End Function
+            Run(Sub() Main.MTAiAddInvoice.PerformClick())
+        Next
+        Dim Found As String = Nothing
+        Fill(GetType(fmCashBookReferences)) = Function(f, n)
+                                                  Dim r = CType(f, fmCashBookReferences)
+                                                  If n = 0 Then r.cbSearchByPaymentMethod.Checked = True : r.tbPaymentMethod.Text = "Card"
+                                                  If n = 1 Then Found = String.Join(",", r.dgCashBookSearch.Rows.Cast(Of DataGridViewRow).Select(Function(row) row.Cells("PaymentMethod").Value))
+                                                  Return {r.btnGoFind, r.btnCancel, Nothing}(Math.Min(n, 2))
+                                              End Function
+        Run(Sub() Main.ViewSearchCashBookPaymentsToolStripMenuItem.PerformClick())
+        Assert.Equal("Card", Found)
+    End Sub
+
     ' E12-E17: the categories view with a period's totals; a category added, another, the first again (refused as a
     ' duplicate); one edited, used for a transaction, printed, and the other deleted.
     <Fact>

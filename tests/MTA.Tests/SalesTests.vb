@@ -322,6 +322,29 @@ Public Class SalesTests
         Assert.Equal(0, ds.FinanceCompanies.Count)
     End Sub
 
+    ' G3: a finance company opened from the list, its address changed and saved: the new address is kept.
+    <Fact>
+    Public Sub G3_FinanceCompanysNewAddressIsKept()
+        Dim Lender = CType(ds.FinanceCompanies.NewRow(), MTAv3DataSet.FinanceCompaniesRow)
+        Lender.CompanyName = "Car Loans Ltd" : Lender.Address = "2 Bank St, Leeds"
+        ds.FinanceCompanies.Rows.Add(Lender) : FinanceTableAdapter.Update(Lender)
+        Dim edited = False
+        Run(Sub()
+                Main.tsmiFinance.PerformClick()
+                Main.dgFinance.CurrentCell = Main.dgFinance.Rows(0).Cells(0)
+                Main.tsmiEditFinance.PerformClick()
+            End Sub,
+            Function(w)
+                If Not OnTop(w) OrElse edited Then Return Nothing
+                edited = True
+                CType(w, fmFinanceCompany).tbAddress.Lines = {"7 New Road", "York"}
+                Later(w, CType(w, fmFinanceCompany).btnSave)
+                Return Nothing
+            End Function)
+        Reload()
+        Assert.Equal("7 New Road, York", ds.FinanceCompanies.Single().Address)
+    End Sub
+
     ' C5, C9, H3, C14: a sale on finance (the company picked in fmFinanceCompanies), with a warranty, road tax and a
     ' deposit, exported VAT-exempt (no VAT on the sale).
     <Fact>

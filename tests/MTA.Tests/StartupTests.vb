@@ -104,6 +104,35 @@ Public Class StartupTests
         EndDealer(dir)
     End Sub
 
+    ' B2, C2, D2: in the started program, a right click with the pointer on the column header of the in-stock, ex-stock
+    ' and sale-or-return lists opens each list's column menu.
+    <Fact>
+    Public Sub B2_C2_D2_ARightClickOnAListsColumnHeaderOpensItsColumnMenu()
+        Dim dir = DealerWithACar("b2")
+        Dim columnMenus As New List(Of Boolean)
+        Start(AddressOf LogIn, Sub(main)
+                                   For Each list In {(main.btnHeaderInStock, main.dgInStock, main.ContextMenuStripColumns),
+                                                     (main.btnHeaderEXStock, main.dgExStock, main.ContextMenuExStockHeader),
+                                                     (main.btnHeaderSorStock, main.dgSorStock, main.ContextMenuSORStockColumns)}
+                                       list.Item1.PerformClick()
+                                       Application.DoEvents()
+                                       Dim first = list.Item2.GetCellDisplayRectangle(list.Item2.FirstDisplayedScrollingColumnIndex, -1, True)
+                                       Dim header = list.Item2.PointToScreen(New Point(first.X + first.Width \ 2, first.Y + first.Height \ 2))
+                                       Process.Start("xdotool", $"mousemove {header.X} {header.Y} click 3").Dispose()
+                                       Dim until = Now.AddSeconds(10)
+                                       While Not list.Item2.ContextMenuStrip.Visible AndAlso Now < until
+                                           Application.DoEvents()
+                                           Threading.Thread.Sleep(20)
+                                       End While
+                                       columnMenus.Add(list.Item2.ContextMenuStrip Is list.Item3)
+                                       list.Item2.ContextMenuStrip.Close()
+                                   Next
+                                   Cursor.Position = New Point(1279, 1023)
+                               End Sub)
+        Assert.Equal({True, True, True}, columnMenus)
+        EndDealer(dir)
+    End Sub
+
     ' The shipped empty data file: fmFirstUse (a new user), fmSettings, the start-up password set, the main window; then
     ' Exit, declining the online backups.
     <Fact>

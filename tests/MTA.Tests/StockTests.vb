@@ -163,8 +163,9 @@ Public Class StockTests
         Reload()
         Assert.Empty(ds.SORVehicles)
     End Sub
-    ' B9, B10, B11, B17, B21: in a vehicle's fmPI, the retail margin analysis and its print, the PDI sheet, the
-    ' purchase-invoice report and the further-checks window; then the in-stock list printed as displayed.
+    ' B9, B10, B11, B17, B21: in a vehicle's fmPI, the retail margin analysis and its print (with the vehicle's SIV and
+    ' retail price), the PDI sheet, the purchase-invoice report and the further-checks window; then the in-stock list
+    ' printed as displayed.
     <Fact>
     Public Sub PrintMarginPDIPurchaseInvoiceAndTheInStockList()
         Dim shown = Answering(Sub()
@@ -181,7 +182,7 @@ Public Class StockTests
             [Do]("fmPI", Sub(w) CType(w, fmPI).btnViewPurchaseInvoice.PerformClick()),
             [Do]("fmPI", Sub(w) CType(w, fmPI).btnAdditionalChecks.PerformClick()),
             [Do]("fmPI", Sub(w) CType(w, fmPI).btnSave.PerformClick())}).ToArray()))
-        For Each report In {"OverallMarginExVAT = 833.33", "PDI.rpt", "PurchaseInvoice.rpt", "fmAdditionalDetails"}
+        For Each report In {"SIV = 5000", "Retail = 6000", "OverallMarginExVAT = 833.33", "PDI.rpt", "PurchaseInvoice.rpt", "fmAdditionalDetails"}
             Assert.Contains(shown, Function(t) t.Contains(report))
         Next
         Assert.Contains("StockList.rpt", shown.Last())
@@ -215,7 +216,8 @@ Public Class StockTests
         Assert.Equal("1 vehicle(s) found.", found)
     End Sub
 
-    ' D6: a sold SOR vehicle taken into stock from its fmPI: its PI is raised and the SOR record goes.
+    ' D6: a sold SOR vehicle taken into stock from its fmPI: its PI is raised, its purchase saved in the cash book and
+    ' the SOR record goes.
     <Fact>
     Public Sub TakeASoldSaleOrReturnVehicleIntoStock()
         Dim shown = Answering(Sub()
@@ -229,6 +231,7 @@ Public Class StockTests
         Reload()
         Assert.Empty(ds.SORVehicles)
         Assert.Equal("SR51 ABC", ds.PurchaseInvoice.Single().Reg)
+        Assert.Equal(4000D, ds.CBInvoices.Single(Function(i) i.Category = "Vehicle Purchases").InvoiceAmount)
     End Sub
 
     ' A vehicle in stock as SavePI leaves one (stock number n, bought on the day given, its purchase booked in the
@@ -242,13 +245,19 @@ Public Class StockTests
         UpdatePIinCashbook(n)
     End Sub
 
-    ' A cash-book invoice of amount on stock number n, as fmInvoice saves one; its number.
+    ' A valeting invoice of amount (inc. VAT at 20 %) on stock number n, entered in the cash book's fmInvoice for that
+    ' stock number and saved, no payment taken; its number.
     Private Shared Function Invoice(n As Integer, Amount As Decimal) As Integer
-        Dim i = ds.CBInvoices.NewCBInvoicesRow()
-        i.InvoiceNumber = GetNextInvoiceNumber() : i.StockNumber = n : i.Category = "VAT Exempt" : i.Description = "Valet" : i.InvoiceDate = Today
-        i.InvoiceAmount = Amount : i.Balance = Amount : i.VATRate = 0 : i.VATAmount = 0 : i.exVAT = Amount : i.InvoiceToOrFrom = "Shine Ltd" : i.Reference = "R" & Amount
-        ds.CBInvoices.AddCBInvoicesRow(i) : CBInvoicesTableAdapter.Update(i)
-        Return i.InvoiceNumber
+        Dim Number = GetNextInvoiceNumber()
+        Answering(Sub() fm1.AddInvoice("Valeting", n, Nothing), Steps(
+            [Do]("fmInvoice", Sub(w)
+                                  CType(w, fmInvoice).tbDescription.Text = "Valet"
+                                  CType(w, fmInvoice).tbInvoiceToOrFrom.Text = "Shine Ltd"
+                                  CType(w, fmInvoice).tbInvoiceAmount.Text = Amount.ToString()
+                                  CType(w, fmInvoice).btnSave.PerformClick()
+                              End Sub),
+            [Do]("enter a payment on this new invoice", Sub(w) Press(w, "No"))))
+        Return Number
     End Function
 
     ' Whether a control of the main window is set to show (Visible also asks its parent, and the tests do not show fm1).
@@ -362,11 +371,15 @@ Public Class StockTests
         Assert.Empty(ds.CashBookPayments)
     End Sub
 
-    ' B9, B18: in a vehicle's margin analysis (fmMargin) one of its cash-book invoices is edited and another deleted;
-    ' then In Stock > Print a list for a particular date.
+    ' B9, B13, B18: in a vehicle's margin analysis (fmMargin) its cash-book invoices show ex VAT and VAT, one is edited
+    ' and another deleted; then In Stock > Print a list for a particular date.
     <Fact>
     Public Sub EditAndDeleteInvoicesInTheMarginAnalysisThenPrintStockOnADate()
         Vehicle(1, Today)
+        Dim Valeting = ds.CashBookCategories.NewCashBookCategoriesRow()
+        Valeting.Category = "Valeting" : Valeting.VATRate = 20 : Valeting.IncludeOnVATReport = True : Valeting.IncludeOnProfitAndLoss = True
+        ds.CashBookCategories.AddCashBookCategoriesRow(Valeting) : CategoriesTableAdapter.Update(Valeting)
+        Dim Costs As String = Nothing
         Dim Edited = Invoice(1, 120D), Deleted = Invoice(1, 80D)
         Dim shown = Answering(Sub()
                                   Dim fm = Main()
@@ -379,6 +392,7 @@ Public Class StockTests
                              CType(w, fmPI).btnRetailMargin.PerformClick()
                          End Sub),
             [Do]("fmMargin", Sub(w)
+                                 Costs = CType(w, fmMargin).dgMargin.Rows(0).Cells("ExVAT").Value & " " & CType(w, fmMargin).dgMargin.Rows(0).Cells("VAT").Value
                                  CType(w, fmMargin).dgMargin.CurrentCell = CType(w, fmMargin).dgMargin.Rows(0).Cells("Description")
                                  CType(w, fmMargin).EditTheHighlightedInvoiceToolStripMenuItem.PerformClick()
                              End Sub),
@@ -396,6 +410,7 @@ Public Class StockTests
                                                  CType(w, fmGetInStockReportParams).chkbxRetailValues.Checked = True
                                                  CType(w, fmGetInStockReportParams).btnPrintReport.PerformClick()
                                              End Sub)))
+        Assert.Equal("100.00 20.00", Costs)
         Assert.Contains(shown, Function(t) t.Contains("Row successfully deleted."))
         Assert.Contains(shown, Function(t) t.Contains("TitleText = Vehicle Stock Held on " & FormatDateTime(Today, DateFormat.LongDate) & " (1 vehicles)"))
         Reload()
