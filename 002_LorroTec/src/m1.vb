@@ -965,8 +965,6 @@ Module m1
             .AmountTo = SIV
             .VAT = Rate > 0
             .VATRate = Rate
-            .VATAmount = GetVATAmountFromIncVATAmount(SIV, Rate)
-            .exVAT = SIV - .VATAmount
         End With
         Try
             If Number = 0 Then ds.CBInvoices.AddCBInvoicesRow(Invoice)
