@@ -14,6 +14,8 @@ Partial Public Class fmInvoice
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
+        ' Read now: under Mono the focus does not come back to the button once a question or dialog below closes.
+        Dim ClosesWhenDone As Boolean = btnSave.Focused Or btnCancel.Focused
         Try
             If Not fm1.CheckAuthorisations(mysettings.Dealer_ID) Then
                 Exit Sub
@@ -438,9 +440,9 @@ Partial Public Class fmInvoice
 
         Me.Cursor = Cursors.Default
         Try
-            ' Closes only when save or cancel has focus, and then closes every open form named
-            ' fmInvoice.
-            If btnSave.Focused Or btnCancel.Focused Then
+            ' Closes only when save or cancel had focus as Finished was clicked, and then closes every
+            ' open form named fmInvoice.
+            If ClosesWhenDone Then
                 For Each MyForm As Form In My.Application.OpenForms
                     If MyForm.Name = "fmInvoice" Then
                         MyForm.Close()

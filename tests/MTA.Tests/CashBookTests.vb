@@ -132,6 +132,7 @@ Public Class CashBookTests
                                             Return If(n = 0, CType(f, fmEnterPayment).btnSave, Nothing)
                                         End Function
         Run(Sub() Main.MTAiAddInvoice.PerformClick())
+        Assert.Equal(2, Log.Where(Function(l) l.StartsWith("fmInvoice")).Count()) ' Add Category, then Finished: closed after the payment
         Assert.Equal({Format(Today, "dd/MM/yyyy"), "£350.00"}, {Main.dgCashbook.Rows(0).Cells("InvoiceDate").FormattedValue, Main.dgCashbook.Rows(0).Cells("Balance").FormattedValue})
         Reload()
         Assert.Equal("Garage2024x", DecryptString(mysettings.CBPassword))
@@ -139,6 +140,18 @@ Public Class CashBookTests
         Assert.Equal(600D, ds.CBInvoices.Single().InvoiceAmount)
         Assert.Equal(250D, ds.CashBookPayments.Single().Amount)
     End Sub
+
+    ' E3: a new invoice Finished with the focus a click gives the button, the payment question answered No: the window
+    ' closes (fmInvoice is answered once) and the invoice is saved once.
+    <Fact>
+    Public Sub E3_NewInvoiceFinishedAnsweringNoClosesItsWindow()
+        OpenCashBook()
+        AddInvoices(False, "60")
+        Assert.Single(Log, Function(l) l.StartsWith("fmInvoice"))
+        Reload()
+        Assert.Equal(60D, ds.CBInvoices.Single().InvoiceAmount)
+    End Sub
+
     ' E2: the contact and paid/unpaid filters, then Fetch.
     <Fact>
     Public Sub E2_FiltersNarrowTheListOnFetch()
