@@ -14,7 +14,8 @@ Partial Public Class fmInvoice
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        ' Read now: under Mono the focus does not come back to the button once a question or dialog below closes.
+        ' Read now: under Mono the focus does not come back to the button once a question or
+        ' dialog below closes.
         Dim ClosesWhenDone As Boolean = btnSave.Focused Or btnCancel.Focused
         Try
             If Not fm1.CheckAuthorisations(mysettings.Dealer_ID) Then
