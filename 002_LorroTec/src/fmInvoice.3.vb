@@ -14,9 +14,9 @@ Partial Public Class fmInvoice
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        ' Read now: under Mono the focus does not come back to the button once a question or
-        ' dialog below closes.
-        Dim ClosesWhenDone As Boolean = btnSave.Focused Or btnCancel.Focused
+        ' Read now, from the control a click on Finished made active: under Mono the form gets no
+        ' keyboard focus back after a dialog, so Focused stays False; a dialog below takes it too.
+        Dim ClosesWhenDone As Boolean = ActiveControl Is btnSave Or ActiveControl Is btnCancel
         Try
             If Not fm1.CheckAuthorisations(mysettings.Dealer_ID) Then
                 Exit Sub
@@ -441,8 +441,8 @@ Partial Public Class fmInvoice
 
         Me.Cursor = Cursors.Default
         Try
-            ' Closes only when save or cancel had focus as Finished was clicked, and then closes every
-            ' open form named fmInvoice.
+            ' Closes only when save or cancel was the active control as Finished was clicked, and
+            ' then closes every open form named fmInvoice.
             If ClosesWhenDone Then
                 For Each MyForm As Form In My.Application.OpenForms
                     If MyForm.Name = "fmInvoice" Then

@@ -48,4 +48,10 @@ Partial Public Class fmInvoice
         End With
     End Sub
 
+    ' Under Mono the box takes the mouse capture after its Enter opened fmContacts on a mouse-down, so the next
+    ' click anywhere on the form would be the box's and open fmContacts again.
+    Private Sub tbInvoiceToOrFrom_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles tbInvoiceToOrFrom.MouseDown
+        tbInvoiceToOrFrom.Capture = False
+    End Sub
+
 End Class

@@ -141,15 +141,40 @@ Public Class CashBookTests
         Assert.Equal(250D, ds.CashBookPayments.Single().Amount)
     End Sub
 
-    ' E3: a new invoice Finished with the focus a click gives the button, the payment question answered No: the window
-    ' closes (fmInvoice is answered once) and the invoice is saved once.
+    ' E3: a new invoice as a user enters it with the mouse: a click in the To/From box opens fmContacts (its Enter) and
+    ' a contact is picked, a new category is added by a click on Add Category, then a click on Finished and No to the
+    ' payment question: fmContacts opens once, the window closes (Cancel is never needed) and the invoice is saved once.
     <Fact>
-    Public Sub E3_NewInvoiceFinishedAnsweringNoClosesItsWindow()
+    Public Sub E3_NewInvoiceEnteredWithTheMouseClosesAfterFinished()
         OpenCashBook()
-        AddInvoices(False, "60")
-        Assert.Single(Log, Function(l) l.StartsWith("fmInvoice"))
+        Dim Contact = CType(ds.Contacts.NewRow(), MTAv3DataSet.ContactsRow)
+        Contact.Name = "" : Contact.CompanyName = "Belfast Motor Ltd" : Contact.Address = "1 Quay St"
+        ds.Contacts.Rows.Add(Contact)
+        ContactsTableAdapter.Update(Contact)
+        Replies("enter a payment on this new invoice") = "No"
+        Invoice("84", "Valeting", NewCategory:=True) ' for fmCategory's answer
+        Fill(GetType(fmContacts)) = Function(f, n) If(n = 0, CType(f, fmContacts).btnSelectContact, Nothing)
+        Dim Clicks = 0, Clicked = Date.MinValue
+        Fill(GetType(fmInvoice)) = Function(f, n)
+                                       Dim i = CType(f, fmInvoice)
+                                       If Now < Clicked.AddSeconds(2) Then Return Nothing ' the click's windows come first
+                                       If Clicks = 3 Then Return i.btnCancel ' closed if it stays open after saving
+                                       If Clicks = 2 Then
+                                           i.combxCategory.Text = "Valeting" : i.tbInvoiceAmount.Text = "84"
+                                           i.tbDescription.Text = "Valet" : i.tbReference.Text = "NI-202"
+                                       End If
+                                       Dim Target As Control = {i.tbInvoiceToOrFrom, i.BtnAddCategory, i.btnSave}(Clicks)
+                                       Dim Centre = Target.PointToScreen(New Point(Target.Width \ 2, Target.Height \ 2))
+                                       Process.Start("xdotool", $"mousemove {Centre.X} {Centre.Y} click 1").Dispose()
+                                       Clicks += 1 : Clicked = Now
+                                       Return Nothing
+                                   End Function
+        Run(Sub() Main.MTAiAddInvoice.PerformClick())
+        Assert.Single(Log, Function(l) l.StartsWith("fmContacts"))
+        Assert.DoesNotContain(Log, Function(l) l.StartsWith("fmInvoice"))
         Reload()
-        Assert.Equal(60D, ds.CBInvoices.Single().InvoiceAmount)
+        Assert.Equal(84D, ds.CBInvoices.Single().InvoiceAmount)
+        Assert.Equal("Belfast Motor Ltd", ds.CBInvoices.Single().InvoiceToOrFrom)
     End Sub
 
     ' E2: the contact and paid/unpaid filters, then Fetch.
