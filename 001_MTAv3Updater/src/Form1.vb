@@ -373,14 +373,18 @@ Public Class Form1
 
     Public Sub Download_InStockMargins_mdb()
         If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\InStockMargins.mdb") Then Exit Sub
-        Dim address As New Uri("ftp://ftp.updates.example/httpdocs/lorrotec/buildupdates/InStockMargins.mdb")
+        Try
+            Dim address As New Uri("ftp://ftp.updates.example/httpdocs/lorrotec/buildupdates/InStockMargins.mdb")
 
-        My.Computer.Network.DownloadFile(
+            My.Computer.Network.DownloadFile(
                 address,
                 My.Application.Info.DirectoryPath & "\InStockMargins.mdb",
                 MTAUSERNAME,
                 MTAPASSWORD,
                 False, 5000, True)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Public Sub StartLorroTec()
