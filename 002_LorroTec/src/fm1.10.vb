@@ -340,7 +340,7 @@ Partial Public Class fm1
                 ShowCostsToolStripMenuItem.Checked = True
                 ' The Costs column also needs ShowPIDaysInStock = 1. Otherwise the menu item is
                 ' unchecked while ShowCosts itself stays 1.
-                If mysettings.ShowPIDaysInStock = 1 Then
+                If Not mysettings.IsShowPIDaysInStockNull AndAlso mysettings.ShowPIDaysInStock = 1 Then
                     dgInStock.Columns.Add("Costs", "Costs (ex VAT)")
                     dgInStock.Columns("Costs").DataPropertyName = ("Costs")
                     dgInStock.Columns("Costs").HeaderCell.Style.WrapMode = DataGridViewTriState.False
@@ -362,6 +362,7 @@ Partial Public Class fm1
             ' absence gives the first-use title.
             regkey = My.Computer.Registry.CurrentUser.OpenSubKey("Software\ObvoNix\LorroTec\mdbFolder")
             If Not regkey Is Nothing Then
+                regkey.Close()
                 CheckFirstUse = IsFirstUse.NotFirstUse
                 SetMainPageText()
             Else
@@ -436,6 +437,7 @@ Partial Public Class fm1
         Using r
             Do While r.MoveNext
                 p = r.Current
+                If p.RowState = DataRowState.Deleted Then Continue Do
                 If p.InStock = True Then
                     ' There is no Try here, so a failure in the invoice total reaches the caller.
                     ' Using disposes the enumerator even on error.
@@ -455,7 +457,7 @@ Partial Public Class fm1
                 If p.RowState = DataRowState.Deleted Then Continue Do
                 ' #12/30/1899# is the value an OLE Automation date of zero converts to. A stored
                 ' zero date is therefore treated as "no MoT date".
-                If DateTime.Compare(p.MOTExpiryDate, #12/30/1899#) = 0 Then
+                If Not p.IsMOTExpiryDateNull AndAlso DateTime.Compare(p.MOTExpiryDate, #12/30/1899#) = 0 Then
                     p.SetMOTExpiryDateNull()
                 End If
 
