@@ -152,8 +152,9 @@ Partial Public Class fm1
         Dim FoundInvoice As MTAv3DataSet.CBInvoicesRow = Nothing
         Try
             If stocknumber > 0 Then
-                Do Until InvoiceToDelete = 0
+                Do
                     InvoiceToDelete = FindExistingCashbookInvoiceNumber(stocknumber, "Vehicle Deposits")
+                    If InvoiceToDelete = 0 Then Exit Do
                     FoundInvoice = ds.CBInvoices.FindByInvoiceNumber(InvoiceToDelete)
                     'Check this is a deposit and not a deposit applied toward a sale.
                     If InStr(FoundInvoice.Reference, "Deposit  Stock no.") <> 0 Or FoundInvoice.Reference = "" Then
@@ -168,6 +169,8 @@ Partial Public Class fm1
                         End If
                         CBInvoicesSource.EndEdit()
                         CBInvoicesTableAdapter.Update(FoundInvoice)
+                    Else
+                        Exit Do
                     End If
                 Loop
             End If
@@ -323,7 +326,9 @@ Partial Public Class fm1
 
                 Else
                     CBF.Delete()
-                    CBF.AcceptChanges()
+                    If Not (CBF.RowState = DataRowState.Deleted) Then
+                        CBF.AcceptChanges()
+                    End If
                     CBInvoicesTableAdapter.Update(CBF)
                 End If
             End If
