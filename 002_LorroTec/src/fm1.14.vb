@@ -220,9 +220,9 @@ Partial Public Class fm1
 
                     Me.DrawContactGrid(Me.dgContacts)
 
-                    ' The grid row is added before the DataTable row is saved, so it stays on
-                    ' screen even if the save below fails.
-                    Me.dgContacts.Rows.Add(NewContactsRow.ContactNumber, NewContactsRow.Name,
+                    ' The grid row is added before the DataTable row is saved, and is removed
+                    ' again if the save below fails.
+                    Dim NewGridRowIndex As Integer = Me.dgContacts.Rows.Add(NewContactsRow.ContactNumber, NewContactsRow.Name,
                                          NewContactsRow.CompanyName, NewContactsRow.Address,
                                          NewContactsRow.Telephone, NewContactsRow.Mobile,
                                          NewContactsRow.Email, NewContactsRow.SupplierVATReg)
@@ -235,6 +235,8 @@ Partial Public Class fm1
                         Return NewContactsRow.ContactNumber
                     Catch ex As Exception
                         AddLogOnLine(ex.Message & "Error on adding contact. fm1-5683 Version" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+                        Me.dgContacts.Rows.RemoveAt(NewGridRowIndex)
+                        If NewContactsRow.RowState <> DataRowState.Detached Then ds.Contacts.Rows.Remove(NewContactsRow)
                         Return 0
                     End Try
 
@@ -317,6 +319,7 @@ Partial Public Class fm1
 
                 Catch ex As Exception
                     AddLogOnLine(ex.Message & "ColourCashGrid-2273 Version:" & My.Application.Info.Version.ToString(), ex.ToString, LogCode.CodeError, 0)
+                    BalanceAmount = 0
                 End Try
 
                 ' Only an exact zero is black. Any other balance, positive or negative, is red.
