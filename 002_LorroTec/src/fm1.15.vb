@@ -214,6 +214,7 @@ Partial Public Class fm1
                         Me.Cursor = Cursors.Default
                         Exit Sub
                     Else
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                 End If
@@ -244,6 +245,7 @@ Partial Public Class fm1
                             End If
                         End If
                     Else
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                 Else
@@ -252,6 +254,7 @@ Partial Public Class fm1
                         SetInvoiceCountLabel()
                         Me.Cursor = Cursors.Default
                     Else
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
                 End If
