@@ -29,7 +29,6 @@ Partial Public Class fm1
                 SettingsTableAdapter.Update(CType(mysettings, DataRow))
                 UpdateMdbFileStructure() 'run to ensure updated properly
             Catch ex As Exception
-                RestoreDToolStripMenuItem_Click(Nothing, Nothing)
                 AddLogOnLine(ex.Message & " Error setting computer name to nil on load another data file. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError)
                 Exit Try
             End Try
@@ -65,6 +64,8 @@ Partial Public Class fm1
 
             splash1.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error restoring data file.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            AddLogOnLine(ex.Message & " Error restoring data file. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError)
         End Try
         ' Runs whether or not the try block failed, so the wait cursor is always cleared.
         Cursor = Cursors.Default 'set back to normal
@@ -173,8 +174,10 @@ Partial Public Class fm1
                                     & "The existing data has now been replaced by the data in the selected backup file.", "Data file replaced.", MessageBoxButtons.OK,
                                     MessageBoxIcon.Information)
 
-                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\ObvoNix\LorroTec\mdbFolder", "mdbFolder", lcaseSelectedFile, Microsoft.Win32.RegistryValueKind.String)
-                    MdbFolder = lcaseSelectedFile
+                    IO.File.Copy(IO.Path.Combine(MdbFolder, "LorroTec.mdb"), IO.Path.Combine(ExistingFolder, "LorroTec.mdb"), True)
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\ObvoNix\LorroTec\mdbFolder", "mdbFolder", ExistingFolder, Microsoft.Win32.RegistryValueKind.String)
+                    MdbFolder = ExistingFolder
+                    LoadData(True, True, ThisFileName, PasswordRequest.ask)
                 Else
                     MessageBox.Show("The data file location has been changed and is now at " & lcaseSelectedFile & "." _
                                      & vbCrLf & vbCrLf _
