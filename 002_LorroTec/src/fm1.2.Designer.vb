@@ -986,7 +986,7 @@ Partial Class fm1
         '
         Me.MainMenuCBPayments.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ViewSearchCashBookPaymentsToolStripMenuItem})
         Me.MainMenuCBPayments.Name = "MainMenuCBPayments"
-        Me.MainMenuCBPayments.ShortcutKeys = System.Windows.Forms.Keys.F2
+        Me.MainMenuCBPayments.ShortcutKeys = System.Windows.Forms.Keys.F5
         Me.MainMenuCBPayments.Size = New System.Drawing.Size(89, 20)
         Me.MainMenuCBPayments.Text = "CB Payments"
         '
