@@ -401,7 +401,11 @@ Partial Public Class fm1
                 End Try
             End If
 
-        Catch
+        Catch ex As Exception
+            radbtnFinance.Checked = False
+            Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "Unable to display finance companies table.", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            AddLogOnLine(ex.Message & " Print report failed. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
 
     End Sub
@@ -522,6 +526,7 @@ Partial Public Class fm1
                         frmRpt1.Height = 745
                         frmRpt1.ShowDialog()
                         rpt1.Dispose()
+                        frmRpt1.Dispose()
                         frmRpt1 = Nothing
                         radbtnRetailStockList.Checked = False
                     End With
@@ -530,19 +535,27 @@ Partial Public Class fm1
                     ' the user to restart. Exit Sub here still runs the Finally, so the cursor is
                     ' restored.
                     If InStr(ex.Message, "Load report failed") > 0 Then
-                        DownloadReportNI("RetailList.rpt")
+                        If mysettings.NIDealer Then
+                            DownloadReportNI("RetailLista.rpt")
+                        Else
+                            DownloadReportGB("RetailList.rpt")
+                        End If
                         MessageBox.Show("The report failed to load and a replacement downloaded from the MTA server." & vbCrLf & vbCrLf & "Please close MTA and then try again to print this report.  Sorry for your inconvenience.", "Automatic repair attempted.", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
 
                     Else : AddLogOnLine(ex.Message & "Print report failed. fm1-9128. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                     End If
                 Finally
+                    rpt1.Dispose()
+                    If frmRpt1 IsNot Nothing Then frmRpt1.Dispose()
+                    radbtnRetailStockList.Checked = False
                     Cursor = Cursors.Default
 
                 End Try
             End If
 
         Catch ex As Exception
+            radbtnRetailStockList.Checked = False
             ' Errors naming the Crystal Reports engine assembly go to the not-installed notice
             ' rather than the generic error box.
             If InStr(ex.Message, "Could not load file or assembly 'CrystalDecisions.CrystalReports.Engine") > 0 Then
