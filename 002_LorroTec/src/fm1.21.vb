@@ -41,6 +41,7 @@ Partial Public Class fm1
                         AddLogOnLine(ex.Message & "Print report failed. fm1-9183. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                     End If
                 Finally
+                    CryRpt.Dispose()
                     radbtnWarranties.Checked = False
                     Me.Cursor = Cursors.Default
                 End Try
@@ -93,8 +94,12 @@ Partial Public Class fm1
                     Catch ex As System.Exception
                         If InStr(ex.Message, "Could not load file or assembly 'CrystalDecisions.CrystalReports.Engine") > 0 Then
                             NotifyCrystalReportsNotInstalled(ex.Message, "")
+                        Else
+                            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            AddLogOnLine(ex.Message & " Print report failed. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                         End If
                     Finally
+                        fmp.Dispose()
                         radbtnVehicleSalesData.Checked = False
                         Me.Cursor = Cursors.Default
                     End Try
@@ -147,6 +152,8 @@ Partial Public Class fm1
                 Catch ex As System.Exception
                     If InStr(ex.Message, "Could not load file or assembly 'CrystalDecisions.CrystalReports.Engine") > 0 Then
                         NotifyCrystalReportsNotInstalled(ex.Message, "")
+                    Else
+                        AddLogOnLine(ex.Message & " Print report failed. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                     End If
                 Finally
                     radbtnCategories.Checked = False
