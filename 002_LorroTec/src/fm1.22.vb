@@ -106,7 +106,8 @@ Partial Public Class fm1
                         Try
                             SubmitMTDVATReturn(VATReturnFileName)
                         Catch exMTDReturn As Exception
-                            MessageBox.Show(exMTDReturn.Message, "Debug info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(exMTDReturn.Message, "VAT return not submitted.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Exit Sub
                         End Try
                         VATCryRpt.Dispose()
 
@@ -141,6 +142,7 @@ Partial Public Class fm1
                     If My.Computer.Name = "MTA_LAPTOP" Or My.Computer.Name = "Dev-Laptop" Or My.Computer.Name = "DEVDELLLAPTOP1" Or My.Computer.Name = "DEVDELLLAPTOP2" Or My.Computer.Name = "2023DELL" Then MessageBox.Show(exDelete.ToString, "For MTA use only")
                 End Try
                 VATCryRpt.Dispose()
+                VATt.Dispose()
                 radbtnVAT.Checked = False
             End Try
         Else
@@ -179,6 +181,9 @@ Partial Public Class fm1
             'VB9 = total goods acquired
             VB9 = GetBoxFigure(VAT_Return_String, "<Field Name=""Box91"" FieldName=""{@Box9}""><FormattedValue>£")
             VB9 = CInt(VB9).ToString
+            If VB1 = "Error" OrElse VB2 = "Error" OrElse VB3 = "Error" OrElse VB4 = "Error" OrElse VB5 = "Error" Then
+                Throw New Exception("A VAT box figure could not be read. The return was not submitted.")
+            End If
 
             Dim VRN As String
 
@@ -283,7 +288,11 @@ Partial Public Class fm1
 
 
                 Try
-                    If InStr(exUpdate.Message, "Violation of PRIMARY KEY constraint") > 0 Then VATSubmissionsTableAdapter.Update(DsAuthorisations1.VATSubmissions)
+                    If InStr(exUpdate.Message, "Violation of PRIMARY KEY constraint") > 0 Then
+                        VATSubmissionsTableAdapter.Update(DsAuthorisations1.VATSubmissions)
+                    Else
+                        AddLogOnLine(exUpdate.Message & " Register VAT Submission error fm1-9524 Version:" & My.Application.Info.Version.ToString, exUpdate.ToString, LogCode.CodeError, 0)
+                    End If
                 Catch ex As Exception
                     AddLogOnLine(exUpdate.Message & " Register VAT Submission error fm1-9524 Version:" & My.Application.Info.Version.ToString, exUpdate.ToString, LogCode.CodeError, 0)
                 End Try
@@ -420,6 +429,7 @@ Partial Public Class fm1
                     AddLogOnLine(exReport.Message & "Print report failed. fm1-9758. Version:" & My.Application.Info.Version.ToString, exReport.ToString, LogCode.CodeError, 0)
                 Finally
                     Me.Cursor = Cursors.Default
+                    ChequeRpt.Dispose()
                     radbtnCheques.Checked = False
                 End Try
 

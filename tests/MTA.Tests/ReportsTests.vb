@@ -184,7 +184,7 @@ Public Class ReportsTests
     End Sub
 
     ' Submitting: the XML and PDF exports, then the box figures, which come from VAT.rpt's formulas (the stand-in
-    ' computes none), so each box is a read error and box 6 fails to convert; the backup copy is still made.
+    ' computes none), so each box is a read error and box 6 fails to convert; no backup is named as submitted.
     <Fact>
     Public Sub I2_SubmittingTheReturnStopsAtTheBoxFigures()
         mysettings.Dealer_VATNumber = "GB 123 4567 89"
@@ -194,9 +194,9 @@ Public Class ReportsTests
         Dim made = Directory.GetFiles(AppContext.BaseDirectory).Except(before).ToList
         Try
             Assert.Equal(6, shown.Where(Function(s) s = "Read error. | Error reading box value").Count)
-            Assert.Equal("Debug info | Conversion from string ""Error"" to type 'Integer' is not valid.", shown.Last)
+            Assert.Equal("VAT return not submitted. | Conversion from string ""Error"" to type 'Integer' is not valid.", shown.Last)
             Assert.Contains("\Reports\VAT.rpt", File.ReadAllText(made.Single(Function(m) m.EndsWith(".pdf"))))
-            Assert.Contains(made, Function(m) Path.GetFileName(m).StartsWith("VAT data file submitted on ") AndAlso m.EndsWith(".mta3"))
+            Assert.DoesNotContain(made, Function(m) Path.GetFileName(m).StartsWith("VAT data file submitted on "))
         Finally
             made.ForEach(AddressOf File.Delete)
         End Try
