@@ -432,7 +432,7 @@ Partial Public Class fm1
                 AddLogOnLine(ex.Message & " Error on search contacts for PI or SOR. fm1-11716" & " Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError)
             End Try
 
-            If tbSearchContacts.Text = "" Then
+            If SearchString = "" Then
                 Me.Text = "Contacts List - All records displayed (" & dg.Rows.Count.ToString & ")"
             Else
                 If dg.Rows.Count > 1 Then
