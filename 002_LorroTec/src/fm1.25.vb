@@ -95,7 +95,7 @@ Partial Public Class fm1
         ' The name carries the weekday, day, month, year and a 12-hour time with a dot between
         ' hours and minutes, since a colon is not allowed in a Windows file name. Two exports in
         ' the same minute produce the same path.
-        ThisFolder &= "\Exported MTA data file for " & mysettings.CompanyName & " on " & Format(Now, "ddd d-MM-yyyy 'at' h.mm tt") & ".mta3"
+        ThisFolder &= "\Exported MTA data file for " & String.Join("_", mysettings.CompanyName.Split(IO.Path.GetInvalidFileNameChars().Concat("\:").ToArray())) & " on " & Format(Now, "ddd d-MM-yyyy 'at' h.mm tt") & ".mta3"
         CreateBackUp(EnumIsProgramClosing.No, IsUpload.No, ThisFolder, False, ShowDoneWindow.No, True)
         Me.Cursor = Cursors.Default
     End Sub
@@ -152,7 +152,8 @@ Partial Public Class fm1
                 Try
                     DrawCBGrid(DtTmPkrFrom.Value.Date, DtTmPkrTo.Value.Date, tbStockNumber.Text, combCategory.Text, tbReference.Text, tbDescription.Text, tbContact.Text, radbtnPaid.Checked, radbtnIncoming.Checked, radbtnBothInOut.Checked, radbtnBothPaidUnpaid.Checked, cbExport.Checked, mysettings.GlobalFilter)
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "Error drawing Cashbook grid.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    AddLogOnLine(ex.Message & " Error drawing Cashbook grid. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                 End Try
             End If
             ' Repaints the grid before the row count is read and any message box opens.
@@ -311,9 +312,11 @@ Partial Public Class fm1
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCashbook.Click
+        Dim ThisReportWindow As fmReport = Nothing
+        Dim CRep As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Try
-            Dim ThisReportWindow As New fmReport
-            Dim CRep As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            ThisReportWindow = New fmReport
+            CRep = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Me.Cursor = Cursors.WaitCursor
             Dim oSF As CrystalDecisions.CrystalReports.Engine.FieldDefinition
             With ThisReportWindow
@@ -502,6 +505,8 @@ Partial Public Class fm1
                 AddLogOnLine(ex.Message & "Print report failed. fm1-12161. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
             End If
         Finally
+            If CRep IsNot Nothing Then CRep.Dispose()
+            If ThisReportWindow IsNot Nothing Then ThisReportWindow.Dispose()
             Me.Cursor = Cursors.Default
         End Try
     End Sub
