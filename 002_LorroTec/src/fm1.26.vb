@@ -280,6 +280,8 @@ Partial Public Class fm1
             ' Only Yes continues; No and Cancel both abort.
             If SISource.Count > 100 Then
                 If MessageBox.Show("This operation may take a few minutes to complete." & vbCrLf & vbCrLf & "Do you want to continue?", "Be advised please.", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information) <> Windows.Forms.DialogResult.Yes Then
+                    SISource.Filter = OldSISearch
+                    PISource.Filter = OldPISearch
                     Me.Cursor = Cursors.Default
                     radbtnExStockMargins.Checked = False
                     Exit Sub
@@ -573,6 +575,7 @@ Partial Public Class fm1
                 radbtnCategories.Checked = False
 
             Catch ex As Exception
+                myreport.Dispose()
                 ' A missing Crystal Reports runtime is detected by the message text. Any other
                 ' error is shown and logged.
                 If InStr(ex.Message, "Could not load file or assembly 'CrystalDecisions.CrystalReports.Engine") > 0 Then
