@@ -106,7 +106,8 @@ Partial Public Class fm1
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            AddLogOnLine(ex.Message & " Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
     End Sub
     Private Sub AddANewCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddANewCategoryToolStripMenuItem.Click, MTAiAddCategory2.Click
@@ -253,14 +254,16 @@ Partial Public Class fm1
                             .ShowDialog()
 
                             MyReport.Dispose()
+                            HMRCReport.Dispose()
                             HMRCReport = Nothing
-                            radbtnStockBook.Checked = False
+                            radbtnHMRCStockBook.Checked = False
                         End With
                     Catch ex As Exception
                         AddLogOnLine(ex.Message & "Print report failed. fm1-9334. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                     Finally
                         Cursor = Cursors.Default
                         MyReport.Dispose()
+                        If HMRCReport IsNot Nothing Then HMRCReport.Dispose()
                         radbtnHMRCStockBook.Checked = False
                         Try
                             ' A failure to delete the temp file is shown only on the listed
