@@ -63,7 +63,7 @@ Partial Public Class fm1
         '
         Me.tsmiView.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiFinance, Me.tsmiCashbook, Me.tsmiContacts, Me.tsmiReports, Me.tsmiCategories, Me.tssView1, Me.tsmiInStock, Me.tsmiExStock, Me.tssView2, Me.tsmiViewSor})
         Me.tsmiView.Name = "tsmiView"
-        Me.tsmiView.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.tsmiView.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.tsmiView.Size = New System.Drawing.Size(41, 20)
         Me.tsmiView.Text = "View"
         '
