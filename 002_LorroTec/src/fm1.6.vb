@@ -166,7 +166,7 @@ Partial Public Class fm1
                 ' shuts the invoice.
                 MySI.ShowDialog()
 
-                For Each frm As Form In System.Windows.Forms.Application.OpenForms
+                For Each frm As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form).ToList()
                     If Not frm.Name Is "fm1" And Not frm.Name Is "fmStockMargins" Then
                         frm.Close()
                     End If
@@ -338,8 +338,8 @@ Partial Public Class fm1
         '**************************************************************************
         '   SII show Days In Stock
         '**************************************************************************
-        If mysettings.IsShowDaysInStockNull Then
-            mysettings.ShowDaysInStock = 0
+        If mysettings.IsShowDaysInEXStockNull Then
+            mysettings.ShowDaysInEXStock = 0
         End If
         If mysettings.ShowDaysInEXStock = 1 Then
             dgExStock.Columns.Add("DaysINStock", "Days in Stock")
@@ -455,7 +455,7 @@ Partial Public Class fm1
 
             ColourCashGrid()
         Catch ex As Exception
-
+            AddLogOnLine(ex.Message & " Error reselecting or colouring ex-stock grid. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
 
     End Sub
