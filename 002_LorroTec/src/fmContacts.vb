@@ -313,6 +313,7 @@ Public Class fmContacts
             Finally
                 frmReport.Cursor = Cursors.Default
                 crReportDocument.Dispose()
+                frmReport.Dispose()
             End Try
         Catch ex As Exception
             If InStr(ex.Message, "Could not load file or assembly 'CrystalDecisions.CrystalReports.Engine") > 0 Then
@@ -345,7 +346,10 @@ Public Class fmContacts
             .tbURL.Text = ContactsRow.URL
             .tbPostCode.Text = ContactsRow.PostCode
         End With
-        frm.ShowDialog()
+        If frm.ShowDialog() = DialogResult.Cancel Then
+            frm.Dispose()
+            Return DialogResult.Cancel
+        End If
         With ContactsRow
             ' A multi-line address is stored on one line, e.g. "1 High St" CRLF "Town" becomes "1
             ' High St, Town".
@@ -369,6 +373,7 @@ Public Class fmContacts
             .SetPostCodeNull()
             .PostCode = frm.tbPostCode.Text
         End With
+        frm.Dispose()
         Try
             ' Pending binding edits are committed first. Update is given only this row, so other
             ' modified rows in ds.Contacts are not written here.
@@ -538,8 +543,8 @@ Public Class fmContacts
                 ' RemoveContactsRow takes the row out of the DataTable instead of marking it
                 ' Deleted, so a TableAdapter Update would not remove it from the database. The
                 ' DELETE command below does that.
-                ds.Contacts.RemoveContactsRow(ContactsRow)
                 CreateOleDbCommand("DELETE FROM Contacts WHERE ContactNumber = " & ContactNumber.ToString, ConnectionString)
+                ds.Contacts.RemoveContactsRow(ContactsRow)
 
                 ' With MultiSelect off and full-row selection, SelectedRows(0) is the row whose
                 ' ContactNumber was read by the caller.

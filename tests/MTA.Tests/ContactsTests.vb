@@ -82,10 +82,11 @@ Public Class ContactsTests
         Assert.Contains("Contacts (2 rows)", report)
     End Sub
 
-    ' F6: the contact picker (as the cash book's To/From box opens it): add, edit, print, search, delete, pick.
+    ' F6: the contact picker (as the cash book's To/From box opens it): add, edit, print, search, delete, an edit
+    ' cancelled, pick.
     <Fact>
     Public Sub F6_ContactPicker()
-        Dim companies As New Queue(Of String)({"Acme Cars", "Bodgit Motors", "Bodgit Car Sales"})
+        Dim companies As New Queue(Of String)({"Acme Cars", "Bodgit Motors", "Bodgit Car Sales", Nothing})
         Dim steps As New Queue(Of Action(Of fmContacts))(New Action(Of fmContacts)() {
             Sub(p) p.btnAddContact.PerformClick(),
             Sub(p) p.btnAddContact.PerformClick(),
@@ -95,6 +96,7 @@ Public Class ContactsTests
             Sub(p) p.tbSearch.Text = "acme",
             Sub(p) p.btnDeleteContact.PerformClick(),
             Sub(p) p.btnShowAll.PerformClick(),
+            Sub(p) p.btnEditContact.PerformClick(),
             Sub(p) p.btnSelectContact.PerformClick()})
         Dim busy = False
         Dim picked As String = Nothing
@@ -103,6 +105,12 @@ Public Class ContactsTests
                                   If picker.ShowDialog() = DialogResult.OK Then picked = picker.ContactRow.CompanyName
                               End Sub,
                               Function(w)
+                                  If TypeOf w Is fmContact AndAlso companies.Peek() Is Nothing Then
+                                      companies.Dequeue()
+                                      CType(w, fmContact).tbCompanyName.Text = "Changed Motors"
+                                      CType(w, fmContact).btnCancel.PerformClick()
+                                      Return "fmContact cancelled"
+                                  End If
                                   If TypeOf w Is fmContact Then Return SaveContact(companies.Dequeue())(w)
                                   If Not TypeOf w Is fmContacts Then Return AnswerWindow(w)
                                   If busy OrElse steps.Count = 0 Then Return Nothing
