@@ -39,9 +39,8 @@ Public Class fmEnterCBPassword
     End Sub
     Private Sub btnForgotPassword_Click(sender As Object, e As EventArgs) Handles btnForgotPassword.Click
         Cursor = Cursors.WaitCursor
-        Me.Close()
-        ' ForgotPassword ends the program on every path except being offline or a failed email
-        ' send, so the two lines below run only in those cases.
+        ' ForgotPassword ends the program on every path except being offline, a failed password
+        ' save or a failed email send, so the two lines below run only in those cases.
         ForgotPassword()
         ActiveControl = TextBox1
         Cursor = Cursors.Default
@@ -64,6 +63,7 @@ Public Class fmEnterCBPassword
         End If
 
         Dim newPassword As String = generatePassword()
+        Dim oldPassword As String = mysettings.HMRCPassword
         'encrypt the newPassword and save it in the settings.
         Try
             ' Only the encrypted form is written to the settings. The plain password is used only
@@ -75,7 +75,10 @@ Public Class fmEnterCBPassword
             SettingsSource.EndEdit()
             SettingsTableAdapter.Update(mysettings)
         Catch ex As Exception
+            mysettings.HMRCPassword = oldPassword
             AddLogOnLine(ex.Message & " Error saving new password.  m14286 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+            MessageBox.Show("The new startup password could not be saved, so no email has been sent. Please try again.", "Password reset failed.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         ' Send Email to User's Email Address
         Dim email As String = mysettings.Email
