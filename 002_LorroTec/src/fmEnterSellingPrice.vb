@@ -18,7 +18,7 @@ Public Class fmEnterSellingPrice
                 ' below never read a null column.
                 If mypi.IsPriceNull Then mypi.Price = 0
                 If mypi.IsTradePriceNull Then mypi.TradePrice = 0
-                If Not (mypi.Price > 0 Or mypi.TradePrice > 0) Then
+                If (mypi.Price > 0 Or mypi.TradePrice > 0) Then
                     If radbtnRetail.Checked Then SellingPrice = mypi.Price Else SellingPrice = mypi.TradePrice
                 Else SellingPrice = 0
                 End If
