@@ -12,6 +12,7 @@ Public Class fmFinanceCompanies
 
     Private Sub btnDeleteFinanceCompany_Click(sender As Object, e As EventArgs) Handles btnDeleteFinanceCompany.Click, DeleteTheSelectedContactToolStripMenuItem.Click
         Dim CurrentFinanceNumber As Integer
+        Dim DeleteRow As MTAv3DataSet.FinanceCompaniesRow = Nothing
 
         If dgFinanceCompanies.SelectedRows.Count = 0 Then
             MessageBox.Show("A finance company needs to be selected in order to continue.", "No finance company selected.", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -21,7 +22,7 @@ Public Class fmFinanceCompanies
                 CurrentFinanceNumber = dgFinanceCompanies.SelectedRows(0).Cells(0).Value
 
                 ' If no row has this number, DeleteRow is Nothing and the exception is logged.
-                Dim DeleteRow As MTAv3DataSet.FinanceCompaniesRow = ds.FinanceCompanies.FindByFinanceNumber(CurrentFinanceNumber)
+                DeleteRow = ds.FinanceCompanies.FindByFinanceNumber(CurrentFinanceNumber)
                 DeleteRow.Delete()
 
                 ' Delete only marks the row; Update writes the deletion to the database.
@@ -35,6 +36,8 @@ Public Class fmFinanceCompanies
 
             Catch ex As Exception
                 AddLogOnLine(ex.Message & " Error on delete finance.  fmFinanceCompanies-77 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+                If DeleteRow IsNot Nothing AndAlso DeleteRow.RowState = DataRowState.Deleted Then DeleteRow.RejectChanges()
+                MessageBox.Show("The finance company could not be deleted." & vbCrLf & ex.Message, "Delete failed.", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
@@ -187,26 +190,24 @@ Public Class fmFinanceCompanies
                         If FinanceRow.RowState = DataRowState.Deleted Then Continue While
 
                         With FinanceRow
-                            ' Typed accessors throw on a null column, so nulls are replaced before
-                            ' LCase reads them. These are writes to the row, so an Unchanged row
-                            ' becomes Modified and stores String.Empty, which the next adapter
-                            ' Update sends to the database.
-                            If .IsAddressNull Then .Address = String.Empty
-                            If .IsCommentsNull Then .Comments = String.Empty
-                            If .IsCompanyNameNull Then .CompanyName = String.Empty
-                            If .IsEmailNull Then .Email = String.Empty
-                            If .IsFaxNull Then .Fax = String.Empty
-                            If .IsNameNull Then .Name = String.Empty
-                            If .IsTelephoneNull Then .Telephone = String.Empty
-                            If .IsURLNull Then .URL = String.Empty
+                            ' Nulls are read as String.Empty into locals before LCase reads them.
+                            ' The row itself is not written.
+                            Dim sAddress As String = If(.IsAddressNull, String.Empty, .Address)
+                            Dim sComments As String = If(.IsCommentsNull, String.Empty, .Comments)
+                            Dim sCompanyName As String = If(.IsCompanyNameNull, String.Empty, .CompanyName)
+                            Dim sEmail As String = If(.IsEmailNull, String.Empty, .Email)
+                            Dim sFax As String = If(.IsFaxNull, String.Empty, .Fax)
+                            Dim sName As String = If(.IsNameNull, String.Empty, .Name)
+                            Dim sTelephone As String = If(.IsTelephoneNull, String.Empty, .Telephone)
+                            Dim sURL As String = If(.IsURLNull, String.Empty, .URL)
 
                             ' The match is a case-insensitive substring test over eight fields.
                             ' InStr is 1-based and returns 0 when absent. For example, "smith"
                             ' matches "J Smith & Co".
-                            If (InStr(LCase(.Address), f)) > 0 Or (InStr(LCase(.Comments), f)) > 0 Or (InStr(LCase(.CompanyName), f)) > 0 _
-                                Or (InStr(LCase(.Email), f)) > 0 Or (InStr(LCase(.Fax), f)) > 0 Or (InStr(LCase(.Name), f)) > 0 Or (InStr(LCase(.Telephone), f)) > 0 Or (InStr(LCase(.URL), f)) > 0 _
+                            If (InStr(LCase(sAddress), f)) > 0 Or (InStr(LCase(sComments), f)) > 0 Or (InStr(LCase(sCompanyName), f)) > 0 _
+                                Or (InStr(LCase(sEmail), f)) > 0 Or (InStr(LCase(sFax), f)) > 0 Or (InStr(LCase(sName), f)) > 0 Or (InStr(LCase(sTelephone), f)) > 0 Or (InStr(LCase(sURL), f)) > 0 _
                                 Then
-                                dgFinanceCompanies.Rows.Add(.FinanceNumber, .CompanyName, .Name, .Address, .Telephone, .Email)
+                                dgFinanceCompanies.Rows.Add(.FinanceNumber, sCompanyName, sName, sAddress, sTelephone, sEmail)
                             End If
                         End With
                     End While
@@ -245,7 +246,7 @@ Public Class fmFinanceCompanies
                     If FinanceNumber < 1 Then Continue While
 
                     Dim cName As String
-                    ' The full list copies fields into locals and never writes to the row, unlike
+                    ' The full list copies fields into locals and never writes to the row, like
                     ' the search branch above.
                     If .IsNameNull Then cName = "" Else cName = .Name
 
@@ -273,8 +274,10 @@ Public Class fmFinanceCompanies
     Private Sub dgFinanceCompanies_KeyDown(sender As Object, e As KeyEventArgs) Handles dgFinanceCompanies.KeyDown
         ' The save button carries DialogResult OK, so clicking it closes the dialog as a
         ' selection.
-        If e.KeyCode = Keys.Enter Then btnSaveFinance.PerformClick()
-        e.SuppressKeyPress = True
+        If e.KeyCode = Keys.Enter Then
+            btnSaveFinance.PerformClick()
+            e.SuppressKeyPress = True
+        End If
     End Sub
 
     Private Sub ToolTip1_Popup(sender As Object, e As PopupEventArgs) Handles ToolTip1.Popup
