@@ -13,11 +13,15 @@ Public Class fmFinanceCompany
     Public NewFinanceCompanyName As String
 
     ''' <summary>
-    ''' Every listed box accepts any drag as a copy, and the drop handlers read it as text.
+    ''' Every listed box accepts a text drag as a copy, and the drop handlers read it as text.
     ''' </summary>
     Private Sub txtbxName_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles tbAddress.DragEnter, tbName.DragEnter, tbTelephone.DragEnter, tbFinanceCompanyName.DragEnter, txtbxFax.DragEnter, tbURL.DragEnter, tbEmail.DragEnter, txtbxComments.DragEnter
         'Allow the text to be dropped on the box.
-        e.Effect = DragDropEffects.Copy
+        If e.Data.GetDataPresent(DataFormats.Text) Then
+            e.Effect = DragDropEffects.Copy
+        Else
+            e.Effect = DragDropEffects.None
+        End If
     End Sub
 
     Private Sub txtbxName_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles tbName.DragDrop
@@ -62,7 +66,7 @@ Public Class fmFinanceCompany
                 lblEmail.Enabled = False
             End If
         End If
-        If tbURL.Text <> String.Empty And (tbURL.Text.StartsWith("http://www.") Or tbURL.Text.StartsWith("www.")) Then
+        If tbURL.Text <> String.Empty And (tbURL.Text.StartsWith("http://www.") Or tbURL.Text.StartsWith("https://www.") Or tbURL.Text.StartsWith("www.")) Then
             lblWebSite.Enabled = True
         Else
             lblWebSite.Enabled = False
@@ -80,8 +84,8 @@ Public Class fmFinanceCompany
     Private Sub lblWebSite_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblWebSite.LinkClicked
         Dim ErrMsg As String
         ' ErrMsg is never assigned, and VB compares Nothing as an empty string. This test
-        ' therefore passes for any non-empty URL with one of the two prefixes.
-        If Not ErrMsg = tbURL.Text And (tbURL.Text.StartsWith("www.") Or tbURL.Text.StartsWith("http://www.")) Then
+        ' therefore passes for any non-empty URL with one of the listed prefixes.
+        If Not ErrMsg = tbURL.Text And (tbURL.Text.StartsWith("www.") Or tbURL.Text.StartsWith("http://www.") Or tbURL.Text.StartsWith("https://www.")) Then
             Process.Start(tbURL.Text)
         End If
     End Sub
@@ -242,6 +246,7 @@ Public Class fmFinanceCompany
                 Exit Sub
             End If
             If ThisFinanceCompany Is Nothing Then
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             Try
@@ -287,9 +292,11 @@ Public Class fmFinanceCompany
                 End If
 
                 Dim i As Integer
-                For i = 0 To tbAddress.Lines.Length - 1
-                    tbAddress.Lines(i) = Trim(tbAddress.Lines(i))
+                Dim addressLines() As String = tbAddress.Lines
+                For i = 0 To addressLines.Length - 1
+                    addressLines(i) = Trim(addressLines(i))
                 Next
+                tbAddress.Lines = addressLines
 
                 ' The row is fetched again by its number before the final write. The address
                 ' rebuilt from tbAddress and the postcode then go to the row held by the table.
@@ -302,6 +309,7 @@ Public Class fmFinanceCompany
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Error updating Finance Company.", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 AddLogOnLine(ex.Message & " fc197" & " Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End Try
             NewFinanceCompanyName = ThisFinanceCompany.CompanyName
@@ -499,10 +507,11 @@ Public Class fmFinanceCompany
             Dim strmReader As StreamReader = New StreamReader(theResponseStream, theEncode)
             Dim buff(128) As Char
             ' Reads the body as UTF-8 in chunks of up to 128 characters until Read returns 0.
-            Dim xx As Integer = strmReader.Read(buff, 0, 128)
+            Dim xx As Integer = 0
             Dim strTemp As String = ""
             Dim strMsg As String = ""
             Try
+                xx = strmReader.Read(buff, 0, 128)
                 While xx > 0
                     strTemp = New String(buff, 0, xx)
                     strMsg = strMsg & strTemp
@@ -549,7 +558,7 @@ Public Class fmFinanceCompany
                 'Invalid search criteria.
                 MessageBox.Show("Postcode not found.", "Is the postcode correct?", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
-            ElseIf ex.Message = "The remote server returned an error: (500)" Then
+            ElseIf ex.Message.StartsWith("The remote server returned an error: (500)") Then
                 'Internal error.
                 MessageBox.Show("Internal error on postcode server.", "Please try again later.", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Return False
