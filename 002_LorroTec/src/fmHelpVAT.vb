@@ -11,7 +11,7 @@ Public Class fmHelpVAT
         m1.EnterGreenButton(CType(sender, Button))
     End Sub
 
-    Private Sub btnFinished_MouseMove(sender As Object, e As MouseEventArgs) Handles btnFinished.MouseMove
+    Private Sub btnFinished_MouseLeave(sender As Object, e As EventArgs) Handles btnFinished.MouseLeave
         m1.LeaveGreenButton(CType(sender, Button))
     End Sub
 
