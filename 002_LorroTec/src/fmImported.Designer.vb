@@ -522,7 +522,7 @@ Partial Class fmImported
         'tbDVLARef
         '
         Me.tbDVLARef.AutoCompleteCustomSource.AddRange(New String() {"Liverpool", "Heysham", "Cairnryan", "Holyhead", "Fishguard", "Pembroke"})
-        Me.tbDVLARef.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.tbDVLARef.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.None
         Me.tbDVLARef.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
         Me.tbDVLARef.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tbDVLARef.Location = New System.Drawing.Point(755, 254)
