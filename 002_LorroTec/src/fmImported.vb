@@ -184,7 +184,7 @@ Public Class fmImported
         ' holds ", ".
         If InStr(tbDeliveryAddress.Text, ", ") > 0 Then
             'change the address to a multiline address and place in the land address textbox
-            tbDeliveryAddress.Lines = GetAddressForMultiLineBox(listbox1.Text)
+            tbDeliveryAddress.Lines = GetAddressForMultiLineBox(tbDeliveryAddress.Text)
         End If
     End Sub
 
@@ -334,6 +334,7 @@ Public Class fmImported
     Private Sub fmImported_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Every close path depends on CanClose being set first.
         e.Cancel = Not CanClose
+        If Not e.Cancel Then labelTimer.Stop()
     End Sub
 
     Private Sub btnGetAddress_MouseEnter(sender As Object, e As EventArgs) Handles btnGetAddress.MouseEnter, btnRevaluation.MouseEnter, btnUndo.MouseEnter
@@ -408,7 +409,7 @@ Public Class fmImported
                 FillAddressBox(selectedLine, tbDeliveryAddress, tbPostCode)
 
                 tbDeliveryAddress.BringToFront()
-                ' The only place the flashing started by FlashLabel is stopped.
+                ' Stops the flashing started by FlashLabel.
                 labelTimer.Stop()
                 lblSelectAddress.Hide()
             End If
@@ -419,8 +420,9 @@ Public Class fmImported
     End Sub
     Public labelTimer As Timer = New Timer()
     Private Sub FlashLabel()
-        ' 650 ms per toggle. It runs until an address is double-clicked.
+        ' 650 ms per toggle. It runs until an address is double-clicked or the form closes.
         labelTimer.Interval = 650
+        RemoveHandler labelTimer.Tick, AddressOf labelTimer_Tick
         AddHandler labelTimer.Tick, AddressOf labelTimer_Tick
         labelTimer.Start()
     End Sub
@@ -539,20 +541,11 @@ Public Class fmImported
 
         f.Text = "Revaluation for Stock number " & StockNumber.ToString & "."
         f.lblCurrentSIV.Text = FormatCurrency(it.SIV, 2, True, False, True)
-        f.tbAmount.Text = FormatCurrency(ni.RevaluationFigure, 2, True, False, True)
-        If fmRevalue.radbtnDepreciation.Checked Then
-            ni.RevaluationReason = "Depreciation"
-            fmRevalue.tbAmount.Hide()
-        Else
-            If fmRevalue.radbtnOther.Checked Then
-                fmRevalue.tbAmount.Show()
-                ni.RevaluationReason = f.tbReason.Text
-            End If
-        End If
+        If Not ni.IsRevaluationFigureNull Then f.tbAmount.Text = FormatCurrency(ni.RevaluationFigure, 2, True, False, True)
 
 
         ' On OK, the figure, reason and today's date are written to the row and saved. The form
-        ' closes whichever button was pressed.
+        ' closes whichever button was pressed, unless the save fails.
         If f.ShowDialog = DialogResult.OK Then
             ni.RevaluationFigure = CDec(f.tbAmount.Text)
             If f.radbtnDepreciation.Checked Then
@@ -568,7 +561,8 @@ Public Class fmImported
                 NIDealerSource.EndEdit()
                 NIDealerTableAdapter.Update(ni)
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
         End If
         CanClose = True
@@ -602,13 +596,16 @@ Public Class fmImported
         End If
     End Sub
 
+    Private hoverToolTip As ToolTip
     Private Sub lbl3Months_MouseHover(sender As Object, e As EventArgs) Handles lbl3Months.MouseHover
         Dim ni As NIDealerRow = ds.NIDealer.FindByStockNumber(StockNumber)
         If ni.IsRevaluationFigureNull Then
         Else
             ' The hover tooltip is only built for a positive revaluation figure.
             If ni.RevaluationFigure > 0 Then
+                If hoverToolTip IsNot Nothing Then hoverToolTip.Dispose()
                 Dim toolTip1 As New ToolTip()
+                hoverToolTip = toolTip1
                 toolTip1.ToolTipTitle = "Revaluation reason: -"
                 toolTip1.UseFading = True
                 toolTip1.UseAnimation = True
