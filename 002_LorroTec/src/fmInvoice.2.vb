@@ -45,7 +45,7 @@ Partial Public Class fmInvoice
         ' "abc", bAmount is already True from the empty check, but bNotZero stays False, so the
         ' form still fails.
         If IsNumeric((tbInvoiceAmount.Text)) And tbInvoiceAmount.Text <> "" Then
-            If CInt(tbInvoiceAmount.Text) = 0 Then
+            If CDbl(tbInvoiceAmount.Text) = 0 Then
                 ErrorProvider1.SetError(tbInvoiceAmount, "An invoice amount is required to continue.")
             Else
                 ErrorProvider1.SetError(tbInvoiceAmount, String.Empty)
@@ -106,7 +106,7 @@ Partial Public Class fmInvoice
         If m1.CBPaymentsSource.Count = 0 Then
             MessageBox.Show("No payments on this invoice have been made yet.", "No payments to display", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
-            Dim iPaymentHistory As New fmPaymentHistory
+            Using iPaymentHistory As New fmPaymentHistory
             iPaymentHistory.InvoiceNumber = InvoiceNumber
             With iPaymentHistory
                 .Text = "Invoice details and payment history for invoice number " + InvoiceNumber.ToString()
@@ -180,7 +180,7 @@ Partial Public Class fmInvoice
 
                     ' Runs after StockNumber may have been updated, so both columns end up the
                     ' same.
-                    .VehicleInvoiceNumber = .StockNumber
+                    If Not .IsStockNumberNull Then .VehicleInvoiceNumber = .StockNumber
                     ' Incoming maps to UserInvoice False, which matches the from/to labelling
                     ' above.
                     If radbtnIncoming.Checked = True Then
@@ -231,6 +231,7 @@ Partial Public Class fmInvoice
                 End Try
 
             End With
+            End Using
             m1.CBPaymentsSource.Filter = originalFilter
         End If
 
