@@ -177,16 +177,23 @@ Partial Public Class fmInvoice
             newInvoicerow.AmountTo = If(newInvoicerow.UserInvoice, dcmPaymentamount, 0D)
             Try
                 ' The row must be in the table before the adapter can insert it. A duplicate
-                ' invoice number stops the save with a message. Any other error is only logged,
-                ' and the steps below still run.
+                ' invoice number stops the save with a message. Any other error is logged and
+                ' also stops the save with a message.
                 ds.CBInvoices.Rows.Add(newInvoicerow)
                 CBInvoicesTableAdapter.Update(newInvoicerow)
             Catch ex As Exception
+                If newInvoicerow.RowState <> DataRowState.Detached Then
+                    ds.CBInvoices.Rows.Remove(newInvoicerow)
+                End If
+                Me.Cursor = Cursors.Default
+                Me.DialogResult = Windows.Forms.DialogResult.None
                 If InStr(ex.Message, "not successful because they would create duplicate values") > 0 Then
                     MessageBox.Show("The value you entered was already present", "No changes made.")
                     Exit Sub
                 Else
                     AddLogOnLine(ex.Message & " Error adding new invoice row.  fmInvoice-452 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+                    MessageBox.Show("The invoice could not be saved.", "No changes made.")
+                    Exit Sub
                 End If
             End Try
             ' Moves the binding source onto the new row so the grid shows it selected.
@@ -428,7 +435,10 @@ Partial Public Class fmInvoice
                 CBInvoicesTableAdapter.Update(InvoiceToAmend)
             Catch ex As Exception
                 AddLogOnLine(ex.Message & " fmInvoice-587b Version:" & My.Application.Info.Version.ToString, "", LogCode.CodeError, 0)
+                InvoiceToAmend.RejectChanges()
                 Me.Cursor = Cursors.Default
+                Me.DialogResult = Windows.Forms.DialogResult.None
+                MessageBox.Show("The invoice changes could not be saved.", "No changes made.")
                 Exit Sub
             End Try
 
@@ -515,9 +525,9 @@ Partial Public Class fmInvoice
         If rowassy2.Length > 0 Then
             For J As Integer = 0 To rowassy2.Length - 1
                 If rowassy2(J).Item("Category").ToString = "Vehicle Finance" Then
-                    ' For each category, the last matching row in Select order decides its flag.
-                    ' For example, two "Vehicle Deposits" rows with balances 100 then 0 leave the
-                    ' deposit flag True.
+                    ' For finance and outstanding-payment rows, the last matching row in Select
+                    ' order decides the flag. Any "Vehicle Deposits" row with a balance leaves the
+                    ' deposit flag False.
                     If CDec(rowassy2(J).Item("Balance")) = 0 Then
                         VehFinanceResult = True
                     Else
@@ -525,9 +535,7 @@ Partial Public Class fmInvoice
                     End If
                 End If
                 If rowassy2(J).Item("Category").ToString = "Vehicle Deposits" Then
-                    If CDec(rowassy2(J).Item("Balance")) = 0 Then
-                        VehDepResult = True
-                    Else
+                    If CDec(rowassy2(J).Item("Balance")) <> 0 Then
                         VehDepResult = False
                     End If
                 End If
