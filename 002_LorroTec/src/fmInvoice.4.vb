@@ -85,6 +85,7 @@ Partial Public Class fmInvoice
             ' The paid labels are refreshed from the balance held on the row once the modal
             ' payment form closes.
             SetPaidLabelsDisplay(CbInvoice.Balance, CbInvoice.InvoiceNumber)
+            FormEnterPayment.Dispose()
 
         End With
 
@@ -109,11 +110,12 @@ Partial Public Class fmInvoice
 
         Try
             ' The invoice is saved before printing so the report reads the stored row. Any
-            ' exception from either step is discarded without a message.
+            ' exception from either step is shown to the user and logged.
             btnSave.PerformClick()
             PrintCBInvoice(CInt(lblInvoiceNumber.Text), tbInvoiceToOrFrom.Text)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "The invoice could not be saved or printed.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            AddLogOnLine(ex.Message & " Error on saving or printing the invoice. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
 
     End Sub
@@ -130,6 +132,8 @@ Partial Public Class fmInvoice
             combxCategory.Text = categoryForm.tbCategory.Text
         Catch ex As Exception
             AddLogOnLine(ex.Message & " Error on adding a category.  fmCategories-131. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+        Finally
+            categoryForm.Dispose()
         End Try
     End Sub
 
