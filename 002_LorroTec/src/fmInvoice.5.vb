@@ -142,12 +142,12 @@ Partial Public Class fmInvoice
     Private Sub radbtnOutgoing_CheckedChanged(sender As Object, e As EventArgs) Handles radbtnOutgoing.CheckedChanged
 
         If radbtnOutgoing.Checked Then
+            lblSupplier.Text = mysettings.CompanyName
 
             ' A blank or "0" stock number means no stock item, so show-on-sales-invoice stays
             ' disabled.
             If tbStockNumber.Text <> "" And tbStockNumber.Text <> "0" Then
                 ChbxShowSI.Enabled = True
-                lblSupplier.Text = mysettings.CompanyName
 
             Else
                 ChbxShowSI.Enabled = False
