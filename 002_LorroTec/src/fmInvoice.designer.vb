@@ -899,7 +899,7 @@ Partial Class fmInvoice
         Me.Name = "fmInvoice"
         Me.ShowInTaskbar = False
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Edit invoice or Credit Note"
         Me.ToolTip1.SetToolTip(Me, " ")
         Me.GroupBox1.ResumeLayout(False)
