@@ -189,8 +189,7 @@ Public Class fmInvoiceLookup
         If cc <> "" Then
             descr = descr & " " & cc & " cc"
         End If
-        ' The line break after the registration is added only when an engine or chassis number
-        ' follows it on the next line.
+        ' A line break is added only when an engine or chassis number follows on the next line.
         If VIN = "" And EngNo = "" Then
             If Registration <> "" Then
                 descr = descr & ", Registration " & Registration
@@ -199,6 +198,8 @@ Public Class fmInvoiceLookup
         Else
             If Registration <> "" Then
                 descr = descr & ", Registration " & Registration & vbCrLf
+            Else
+                descr = descr & vbCrLf
             End If
         End If
 
@@ -232,7 +233,7 @@ Public Class fmInvoiceLookup
                 tbFuel.Text = .FUEL
                 tbMake.Text = .Make
                 tbModel.Text = .Model
-                tbMileage.Text = FormatNumber(.Mileage, 0, False, False, True)
+                If Not .IsMileageNull Then tbMileage.Text = FormatNumber(.Mileage, 0, False, False, True)
                 tbRegistration.Text = .Reg
                 tbVIN.Text = .ChassisNumber
             End With
