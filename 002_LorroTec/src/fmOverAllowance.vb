@@ -68,7 +68,8 @@ Public Class fmOverAllowance
                             PITableAdapter.Update(rwPurchInvoiceSold)
 
                         Catch ex As Exception
-
+                            AddLogOnLine(ex.Message & " fmOverAllowance-34 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+                            MessageBox.Show("The over-allowance could not be saved. Please try again.", "Over-allowance not saved", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End If
                 End If
