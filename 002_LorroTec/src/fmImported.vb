@@ -488,7 +488,7 @@ Public Class fmImported
         ComboBoxFrom.Text = ni.FromPort
         ComboBoxTo.Text = ni.ToPort
         dtpDeparture.Value = ni.DepartureDate.Date
-        dtpArrival.Value = ni.ArrivalDate.Date
+        If ni.ArrivalDate <> Date.MinValue Then dtpArrival.Value = ni.ArrivalDate.Date
         tbDeliveryAddress.BringToFront()
         tbDeliveryAddress.Text = ni.DeliveryAddress
         tbPostCode.Text = ni.DeliveryAddressPostCode

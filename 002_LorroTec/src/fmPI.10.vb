@@ -13,7 +13,7 @@ Partial Public Class fmPI
         Dim CheckForAddingToNI As Boolean
 
         Dim localRecord As MTAv3DataSet.PurchaseInvoiceRow
-        Dim fmImportedData As New fmImported
+        Using fmImportedData As New fmImported
 
         Dim NewRecord As MTAv3DataSet.NIDealerRow
 
@@ -141,7 +141,6 @@ Partial Public Class fmPI
 
                     .dtpArrival.Value = localRow.ArrivalDate.Date
                 End If
-                .dtpArrival.Value = localRow.ArrivalDate.Date
                 .tbDVLARef.Text = localRow.DVLALogBookRefNo
                 .tbPostCode.Text = localRow.DeliveryAddressPostCode
                 .tbDeliveryAddress.Text = localRow.DeliveryAddress
@@ -198,6 +197,8 @@ Partial Public Class fmPI
                 Me.Close()
             End If
         End If
+
+        End Using
 
     End Sub
 
