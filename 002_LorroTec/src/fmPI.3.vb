@@ -11,7 +11,7 @@ Partial Public Class fmPI
         dr = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
         ' With no stored invoice the picker alone decides and nothing is saved.
         If dr Is Nothing Then
-            If DateTimePickerMOT.Value > Today.Date Then Return True Else Return False
+            If DateTimePickerMOT.Value.Date > Today.Date Then Return True Else Return False
         End If
         ' A missing stored date takes the picker's date, so the comparison below matches and no
         ' update is sent.
