@@ -298,6 +298,9 @@ Partial Public Class fmPI
                 MessageBox.Show(ex.Message, "Error fmPI-475", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 AddLogOnLine(ex.Message & " pi1344 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
             End If
+        Finally
+            report.Dispose()
+            r.Dispose()
         End Try
 
     End Sub
