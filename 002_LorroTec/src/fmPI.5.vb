@@ -131,6 +131,8 @@ Partial Public Class fmPI
                                     Else
                                         tbFuel.Text = jsonFull("result")("dvla")("vehicle")("fuel_type").ToString
                                     End If
+                                Else
+                                    tbFuel.Text = jsonFull("result")("mvris")("fuel_type").ToString
                                 End If
                             End If
                         Catch ex As Exception
@@ -157,21 +159,26 @@ Partial Public Class fmPI
                         End Try
                         tbChassisNo.BackColor = Color.LemonChiffon
 
-                        If IsNothing(jsonFull("result")("mvris")("gears_count")) Then
-                            tbGears.Text = "N/A"
-                        Else
-                            If jsonFull("result")("mvris")("transmission").ToString = "AUTOMATIC" Then
-                                tbGears.Text = jsonFull("result")("mvris")("gears_count").ToString & " GEARS AUTOMATIC"
+                        Try
+                            If IsNothing(jsonFull("result")("mvris")("gears_count")) Then
+                                tbGears.Text = "N/A"
                             Else
-                                tbGears.Text = jsonFull("result")("mvris")("gears_count").ToString & " GEARS MANUAL"
+                                If jsonFull("result")("mvris")("transmission").ToString = "AUTOMATIC" Then
+                                    tbGears.Text = jsonFull("result")("mvris")("gears_count").ToString & " GEARS AUTOMATIC"
+                                Else
+                                    tbGears.Text = jsonFull("result")("mvris")("gears_count").ToString & " GEARS MANUAL"
+                                End If
                             End If
-                        End If
+                        Catch ex As Exception
+                        End Try
                         tbGears.BackColor = Color.LemonChiffon
 
                         Try
                             If IsNothing(jsonFull("result")("mvris")("seat_count")) Then
-                                If jsonFull("result")("dvla")("vehicle")("seat_count").ToString = "0 " Then
+                                If jsonFull("result")("dvla")("vehicle")("seat_count").ToString = "0" Then
                                     tbSeats.Text = "N/A"
+                                Else
+                                    tbSeats.Text = jsonFull("result")("dvla")("vehicle")("seat_count").ToString
                                 End If
                             Else
                                 tbSeats.Text = jsonFull("result")("mvris")("seat_count").ToString
