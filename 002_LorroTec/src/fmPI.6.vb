@@ -117,13 +117,13 @@ Partial Public Class fmPI
 
             'Overallowance
             If IsNumeric(lblOverAllowance.Text) And lblOverAllowance.Text <> "" Then
-                ' CInt rounds to a whole number, so an over-allowance below 0.50 counts as zero
-                ' and adds no paragraph. Larger values are rounded before being subtracted.
-                If CInt(lblOverAllowance.Text) <> 0 Then
-                    MarginForm.lblExplanation.Text = MarginForm.lblExplanation.Text & vbCrLf & vbCrLf & "However, bear in mind that an over-allowance was given for the SIV of this part exchanged vehicle of " & FormatCurrency(CDec(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True) & " which leaves an effective margin of " & FormatCurrency(MarginBeforeCashbook - CInt(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True) & ", i.e., the base net margin of " & FormatCurrency(MarginBeforeCashbook) & " -  the Cashbook items total of " & FormatCurrency(CBMargins, 2, TriState.True, TriState.False, TriState.True) & " - the over-allowance of " & FormatCurrency(CDec(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True) & " = " & FormatCurrency(MarginBeforeCashbook - CInt(lblOverAllowance.Text) - CBMargins, 2, TriState.True, TriState.False, TriState.True) & "."
+                ' The over-allowance keeps its pence, so any non-zero amount adds a paragraph
+                ' and is subtracted as entered.
+                If CDec(lblOverAllowance.Text) <> 0 Then
+                    MarginForm.lblExplanation.Text = MarginForm.lblExplanation.Text & vbCrLf & vbCrLf & "However, bear in mind that an over-allowance was given for the SIV of this part exchanged vehicle of " & FormatCurrency(CDec(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True) & " which leaves an effective margin of " & FormatCurrency(MarginBeforeCashbook - CDec(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True) & ", i.e., the base net margin of " & FormatCurrency(MarginBeforeCashbook) & " -  the Cashbook items total of " & FormatCurrency(CBMargins, 2, TriState.True, TriState.False, TriState.True) & " - the over-allowance of " & FormatCurrency(CDec(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True) & " = " & FormatCurrency(MarginBeforeCashbook - CDec(lblOverAllowance.Text) - CBMargins, 2, TriState.True, TriState.False, TriState.True) & "."
 
                     ' Continuing the example, an over-allowance of 200.00 leaves 2,000.00.
-                    MarginString = FormatCurrency(MarginBeforeCashbook - CBMargins - CInt(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True)
+                    MarginString = FormatCurrency(MarginBeforeCashbook - CBMargins - CDec(lblOverAllowance.Text), 2, TriState.True, TriState.False, TriState.True)
                     If TradeOrRetail <> "Trade" Then
                         RetailMargin = MarginString
                     End If
@@ -332,7 +332,9 @@ Partial Public Class fmPI
             Exit Sub
         End If
 
-        lblRRPMargin.Text = FormatCurrency(GetFullMarginsForPI(CInt(tbStockNumber.Text), True), 2, TriState.True, TriState.False, TriState.True)
+        If IsNumeric(tbStockNumber.Text) And tbStockNumber.Text <> "" Then
+            lblRRPMargin.Text = FormatCurrency(GetFullMarginsForPI(CInt(tbStockNumber.Text), True), 2, TriState.True, TriState.False, TriState.True)
+        End If
 
         Dim StockNumber As Integer
         If IsNumeric(tbStockNumber.Text) And tbStockNumber.Text <> "" Then
