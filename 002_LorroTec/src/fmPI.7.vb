@@ -24,7 +24,7 @@ Partial Public Class fmPI
         If IsNewPI Or IsNewSOR Or tbTradePrice.Text = "Not entered   " Then
             lblTradeMargin.Text = "No margin available."
         Else
-            lblTradeMargin.Text = FormatCurrency(GetFullMarginsForPI(CInt(tbStockNumber.Text), True), 2, TriState.True, TriState.False, TriState.True)
+            If IsNumeric(tbStockNumber.Text) And tbStockNumber.Text <> "" Then lblTradeMargin.Text = FormatCurrency(GetFullMarginsForPI(CInt(tbStockNumber.Text), True), 2, TriState.True, TriState.False, TriState.True)
             ' A non-numeric stock number leaves StockNumber at zero for the cost lookup below.
             If IsNumeric(tbStockNumber.Text) And tbStockNumber.Text <> "" Then StockNumber = CInt(tbStockNumber.Text)
             ExistingCost = GetInvoiceExVATTotalForStockNumber(StockNumber)
@@ -226,10 +226,12 @@ Partial Public Class fmPI
         Dim ThisBuyer As String
         tbStaffName.Text = Trim(tbStaffName.Text)
         ThisBuyer = tbStaffName.Text
-        ' Every leave adds the trimmed name and saves settings at once, not only on close.
-        tbStaffName.AutoCompleteCustomSource.Add(ThisBuyer)
-        My.Settings.PIBuyerList = tbStaffName.AutoCompleteCustomSource
-        My.Settings.Save()
+        ' A new, non-blank trimmed name is added and settings are saved at once, not only on close.
+        If ThisBuyer <> "" AndAlso Not tbStaffName.AutoCompleteCustomSource.Contains(ThisBuyer) Then
+            tbStaffName.AutoCompleteCustomSource.Add(ThisBuyer)
+            My.Settings.PIBuyerList = tbStaffName.AutoCompleteCustomSource
+            My.Settings.Save()
+        End If
 
         tbRegistration.Focus()
         tbStaffName.Text = ThisBuyer
@@ -483,7 +485,7 @@ Partial Public Class fmPI
 
     ''' <summary>
     ''' Only a positive whole stock number is followed, and any error while loading the sale is
-    ''' swallowed.
+    ''' shown and logged.
     ''' </summary>
     Private Sub lblPXStockNo_Click(sender As Object, e As EventArgs) Handles lblPXStockNo.Click
         Try
@@ -514,7 +516,8 @@ Partial Public Class fmPI
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error opening part-exchange sale, fmPI", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Call AddLogOnLine(ex.Message & " Error opening part-exchange sale. fmPI Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
 
     End Sub
