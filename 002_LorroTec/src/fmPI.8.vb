@@ -273,6 +273,7 @@ Partial Public Class fmPI
         If tbStockNumber.Text = String.Empty Then
             MessageBox.Show("A stock number is required to continue.  Enter a number or cancel." + vbCrLf + vbCrLf + "Please note that whatever number is entered now, all future invoice numbers will be incremented by one but you may always enter a stock number that is not already taken (e.g. after deletion of a stock record.)", "Enter a stock number or cancel.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             If tbStockNumber.CanFocus Then tbStockNumber.Focus()
+            Exit Sub
         End If
 
         If Not IsNumeric(tbStockNumber.Text) Then
@@ -371,10 +372,11 @@ Partial Public Class fmPI
     ''' <summary>
     ''' Toggles between "Miles" and "Km" and saves at once; any other label text becomes "Miles".
     ''' Purchase invoices are found by stock number and sale-or-return vehicles by registration.
-    ''' Errors are dropped without a message.
+    ''' Errors are logged and the label restored.
     ''' </summary>
     Private Sub lblMilesKm_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblMilesKm.MouseClick
         If IsPIorSor = PIorSor.PI Then
+            Dim OldUnits As String = lblMilesKm.Text
             Try
                 Dim rowPI As MTAv3DataSet.PurchaseInvoiceRow = Nothing
                 If IsNumeric(tbStockNumber.Text) And tbStockNumber.Text <> "" Then
@@ -398,10 +400,12 @@ Partial Public Class fmPI
                 End If
                 Exit Sub
             Catch ex As Exception
+                lblMilesKm.Text = OldUnits
+                AddLogOnLine(ex.Message + " Error changing miles or km on PI. Version:" + My.Application.Info.Version.ToString, "", LogCode.CodeError, 0)
                 Return
             End Try
         Else
-
+            Dim OldUnits As String = lblMilesKm.Text
             Try
                 Dim rowSOR As MTAv3DataSet.SORVehiclesRow = ds.SORVehicles.FindByReg(tbRegistration.Text)
                 If lblMilesKm.Text = "Miles" Then
@@ -417,6 +421,8 @@ Partial Public Class fmPI
 
 
             Catch ex As Exception
+                lblMilesKm.Text = OldUnits
+                AddLogOnLine(ex.Message + " Error changing miles or km on SOR. Version:" + My.Application.Info.Version.ToString, "", LogCode.CodeError, 0)
                 Exit Sub
             End Try
         End If
@@ -438,6 +444,7 @@ Partial Public Class fmPI
         Dim report As New fmReport
         Dim crystReport As New ReportDocument
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         ' Button.ToString returns the type name followed by the button's Text, so this tests the
         ' caption of the clicked button. With a numeric stock number the PDI sheet is printed with
@@ -472,6 +479,7 @@ Partial Public Class fmPI
                 Exit Sub
             End If
             rowSOR = ds.SORVehicles.FindByReg(tbRegistration.Text)
+            If rowSOR Is Nothing Then Exit Sub
             rowSOR.Mileage = Mileage
             Try
                 m1.SorSource.EndEdit()
@@ -536,8 +544,8 @@ Partial Public Class fmPI
         Dim fmCommission As New fmSORCommission
 
         ' Cancelling the commission form prints nothing. Each choice sets one of CommissionRate,
-        ' FixedFee or FixedPrice to the entered value and the other two to 0. For a rate or a
-        ' fixed fee, a blank or non-numeric entry ends without printing.
+        ' FixedFee or FixedPrice to the entered value and the other two to 0. For any of the
+        ' three, a blank or non-numeric entry ends without printing.
         If fmCommission.ShowDialog = Windows.Forms.DialogResult.OK Then
             If fmCommission.radbtnRate.Checked Then
                 If IsNumeric(fmCommission.tbRate.Text) And fmCommission.tbRate.Text <> "" Then
@@ -588,6 +596,9 @@ Partial Public Class fmPI
                     crystReport.SetParameterValue("FixedFee", 0)
                     crystReport.SetParameterValue("CommissionRate", 0)
                     crystReport.SetParameterValue("FixedPrice", FixedPrice)
+                Else
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
                 End If
             Else
                 MessageBox.Show("Type of Agreement not supplied.", "Unable to continue.", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -616,7 +627,11 @@ Partial Public Class fmPI
         repSORAg = Nothing
 
         Me.Cursor = Cursors.Default
-
+        Finally
+            crystReport.Dispose()
+            report.Dispose()
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
