@@ -58,8 +58,8 @@ Partial Public Class fmPI
                     ' returned, whether or not the database was changed.
                     chboxMOT.CheckState = CheckState.Unchecked
                     ' Hiding the picker raises DateTimePickerMOT_VisibleChanged. That handler
-                    ' writes today's date into the row's MOTExpiryDate in memory. On the Yes path
-                    ' this comes after the same field was set to null and saved above.
+                    ' sets the row's MOTExpiryDate to null in memory, since the MOT box is now
+                    ' unchecked.
                     MOTPicker.Hide()
                     lblMOTExpiryDate.Hide()
                     Return False
@@ -206,11 +206,13 @@ Partial Public Class fmPI
                     ' Both options are cleared, leaving neither Yes nor No chosen, while raising a
                     ' sales invoice stays enabled.
                     radbtnYes.Checked = False
-                    ' radbtnNo is still the active control, so setting its Checked to False raises
-                    ' this handler again. The nested call runs the Else branch below, setting
-                    ' VATQualifying True and saving, before this call goes on.
+                    ' radbtnNo is still the active control, so this handler is detached while its
+                    ' Checked is set to False, and nothing is saved for the refused choice.
+                    RemoveHandler radbtnNo.CheckedChanged, AddressOf radbtnNo_CheckedChanged
                     radbtnNo.Checked = False
+                    AddHandler radbtnNo.CheckedChanged, AddressOf radbtnNo_CheckedChanged
                     btnRaiseSI.Enabled = True
+                    Exit Sub
                 End If
             End If
             If tmpSIRow Is Nothing Then
@@ -400,10 +402,12 @@ Partial Public Class fmPI
                     DateTimePickerMOT.Value = tmpSIRow.MOTExpiryDate.Date
                 End If
             Else
-                ' Hiding the picker puts today's date into the row in memory only. No adapter
-                ' Update runs here, so the value reaches the database only if a later Update on
-                ' this row sends it.
-                tmpSIRow.MOTExpiryDate = Today.Date
+                ' Hiding the picker with the MOT box unchecked clears the date in the row in
+                ' memory only. No adapter Update runs here, so the value reaches the database
+                ' only if a later Update on this row sends it.
+                If chboxMOT.CheckState = CheckState.Unchecked Then
+                    tmpSIRow.SetMOTExpiryDateNull()
+                End If
             End If
         Else
 
@@ -583,6 +587,8 @@ Partial Public Class fmPI
                     PITableAdapter.Update(tmpSIRow)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message, "debug")
+                    Me.CanClose = False
+                    Exit Sub
                 End Try
                 'check the user has saved the record before proceeding to raise SI
 
