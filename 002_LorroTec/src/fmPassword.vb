@@ -128,12 +128,15 @@ Public Class fmPassword
                 Exit Sub
         End Select
 
+        Dim OldCBPassword As String = mysettings.CBPassword
+        Dim Saved As Boolean = False
         Try
             ' The setting is saved before the email and log, so both report a stored removal; a
             ' failure here skips them through the Catch.
             mysettings.CBPassword = ""
             SettingsSource.EndEdit()
             SettingsTableAdapter.Update(mysettings)
+            Saved = True
 
             MessageBox.Show("Cashbook password successfully removed.")
 
@@ -141,12 +144,17 @@ Public Class fmPassword
 
             AddLogOnLine(mysettings.CompanyName & "The Cashbook password was deleted on " & Format(Now(), "dddd dd/MM/yyyy 'at' h.mm tt") & ".", "", LogCode.Other, 0)
 
-            ' Close does not end this handler; the user-password row below is still cleared, and
-            ' that step is also reached when the Try fails.
+            ' Close does not end this handler; the user-password row below is still cleared, also
+            ' when the email or the log fails.
             Close()
 
         Catch ex As Exception
             AddLogOnLine(ex.Message & " Error on remove password.  fmPassword-118. Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+            If Not Saved Then
+                mysettings.CBPassword = OldCBPassword
+                MessageBox.Show("The Cashbook password could not be removed.", "Password not removed.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
         End Try
 
         UserPasswordsTableAdapter.Fill(ds.UserPasswords)
