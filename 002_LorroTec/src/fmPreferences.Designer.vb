@@ -231,7 +231,7 @@ Partial Class fmPreferences
         '
         Me.tbSalesInvoiceBottomLineTwo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tbSalesInvoiceBottomLineTwo.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.tbSalesInvoiceBottomLineTwo.Location = New System.Drawing.Point(0, 0)
+        Me.tbSalesInvoiceBottomLineTwo.Location = New System.Drawing.Point(6, 45)
         Me.tbSalesInvoiceBottomLineTwo.MaxLength = 254
         Me.tbSalesInvoiceBottomLineTwo.Name = "tbSalesInvoiceBottomLineTwo"
         Me.tbSalesInvoiceBottomLineTwo.Size = New System.Drawing.Size(744, 20)
