@@ -310,6 +310,8 @@ Public Class fmPreferences
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 Exit Sub
             Catch eximmi As Exception
+                MessageBox.Show(eximmi.Message, "The preferences could not be saved.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                AddLogOnLine(eximmi.Message & " error saving preferences. Version:" & My.Application.Info.Version.ToString, eximmi.ToString, LogCode.CodeError, 0)
 
             End Try
         Finally
@@ -476,13 +478,14 @@ Public Class fmPreferences
                                     MessageBox.Show("The data file has been copied over to the new location.", "Succcessful copy made.", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     lblmdbFileLocation.Text = FolderBrowserDialog1.SelectedPath & "\LorroTec.mdb"
                                     Try 'Change the reg entry to the new folder location
-                                        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MTA Software Solutions\LorroTec\mdbFolder", lblmdbFileLocation.Text, MdbFolder, Microsoft.Win32.RegistryValueKind.String)
+                                        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\MTA Software Solutions\LorroTec\mdbFolder", "mdbFolder", FolderBrowserDialog1.SelectedPath, Microsoft.Win32.RegistryValueKind.String)
                                     Catch ex As Exception
                                         AddLogOnLine(ex.Message & " fm-pref 281 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                                     End Try
                                 Catch ex As Exception
                                     MessageBox.Show(ex.Message, "LorroTec.mdb file copy operation failed.", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                     AddLogOnLine(ex.Message & " pref351 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+                                    Exit Sub
                                 End Try
                             Else
                                 MessageBox.Show("The location of the data file has not been changed.", "No action taken.", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -602,6 +605,7 @@ Public Class fmPreferences
                     Catch ex As Exception
                         AddLogOnLine(ex.Message & " Error on change data file.  fmPreferences-452 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
                     End Try
+                    Exit Sub
                 End If
             Else
                 MessageBox.Show("The operation to change the data file location has been aborted.", "The data file location has not been changed.", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -782,7 +786,7 @@ Public Class fmPreferences
     Private Sub tbTimeOut_Leave(sender As Object, e As System.EventArgs) Handles tbTimeOut.Leave
         ' Accepts whole minutes from 1 to 60. On failure the box is emptied and focus kept, so
         ' Finished then logs a non-numeric value and keeps the stored setting.
-        If Not IsNumeric(tbTimeOut.Text) OrElse CInt(tbTimeOut.Text) > 60 Or CInt(tbTimeOut.Text) <= 0 Then
+        If Not IsNumeric(tbTimeOut.Text) OrElse CInt(tbTimeOut.Text) > 60 OrElse CInt(tbTimeOut.Text) <= 0 Then
             MessageBox.Show("The timer needs to be set above zero and up to 60 minutes.", "Time out period needs to be set.", MessageBoxButtons.OK, MessageBoxIcon.Information)
             tbTimeOut.Clear()
             ActiveControl = tbTimeOut
