@@ -2,7 +2,7 @@ Option Explicit On
 Public Class fmRegisteredAddress
     ''' <summary>
     ''' FormClosing reads this flag, so every path that closes the form must set it first; False
-    ''' keeps the form open.
+    ''' keeps the form open for the next close only, after which the flag returns to True.
     ''' </summary>
     Public CanClose As Boolean = True
 
@@ -16,12 +16,12 @@ Public Class fmRegisteredAddress
         Me.Cursor = Cursors.WaitCursor
         ' A failed check leaves before the result is set, so the form stays open.
         If ValidateDealerROSettings() = False Then
-            CanClose = False
             Me.Cursor = Me.DefaultCursor
             Exit Sub
         End If
+        CanClose = True
         Try
-            ' Exit Sub inside Try still runs Finally, so with no settings row the form closes
+            ' Exit Sub inside Try leaves CanClose True, so with no settings row the form closes
             ' without saving.
             If mysettings Is Nothing Then Exit Sub
             mysettings.RegAddress1 = txtbxAddressLine1.Text
@@ -34,9 +34,10 @@ Public Class fmRegisteredAddress
             SettingsTableAdapter.Update(mysettings)
         Catch ex As Exception
             AddLogOnLine(ex.Message & " fmRegisteredAddress-32 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+            CanClose = False
+            MessageBox.Show("The registered address could not be saved." & vbCrLf & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            ' This runs after a logged save failure too, so the form closes either way.
-            CanClose = True
+            ' This runs after a logged save failure too; the form then stays open.
             Me.Cursor = Cursors.Default
             DialogResult = DialogResult.OK
         End Try
@@ -113,6 +114,7 @@ Public Class fmRegisteredAddress
             e.Cancel = False
         Else
             e.Cancel = True
+            CanClose = True
         End If
     End Sub
 
