@@ -13,7 +13,7 @@ Public Class fmRestoreFromServer
         Dim FTPreader As System.IO.StreamReader = Nothing
         Dim ftpResponse As System.Net.WebResponse = Nothing
         Try
-            FTPrequest = DirectCast(System.Net.WebRequest.Create("ftp://ftp.backup-server.example/httpdocs/UserData/" & DealerName & " ID-" & mysettings.Dealer_ID.ToString), System.Net.FtpWebRequest)
+            FTPrequest = DirectCast(System.Net.WebRequest.Create("ftp://ftp.backup-server.example/httpdocs/UserData/" & strDir), System.Net.FtpWebRequest)
             FTPrequest.UseBinary = True
             FTPrequest.Method = System.Net.WebRequestMethods.Ftp.ListDirectoryDetails
             FTPrequest.Proxy = Nothing
@@ -88,10 +88,12 @@ Has the dealer name changed since files were last backed up to the MTA server?",
 
         'first fix the file name gaps
         Line = Replace(Line, "              ", " ", 1, 1)
-        Line = Replace(Line, "  ", " ")
-        Line = Replace(Line, "  ", " ")
+        Do While Line.Contains("  ")
+            Line = Replace(Line, "  ", " ")
+        Loop
 
         PartsOfLine = Split(Line, " ", 4, CompareMethod.Text)
+        If PartsOfLine.Length < 4 Then Exit Sub
 
         ThisFileDateString = PartsOfLine(0)
         ThisFileDateString = ConvertToUKDate(ThisFileDateString)
@@ -160,7 +162,8 @@ Are you sure?", "Consider making a back up of current data first.", MessageBoxBu
                 FileToBackUp = ""
             End If
         Catch ex As Exception
-
+            FileToBackUp = ""
+            MessageBox.Show("Please select a backup file to restore.", "No file selected.", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
