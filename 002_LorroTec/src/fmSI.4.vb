@@ -323,7 +323,9 @@ Partial Public Class fmSI
             If ShowMarginForm = ShowMarginForm.DisplayMarginForm Then
                 fmMargin.ShowDialog()
             End If
-            Return fmMargin.OverallMarginString
+            Dim OverallMargin As String = fmMargin.OverallMarginString
+            fmMargin.Dispose()
+            Return OverallMargin
         Else
             Dim fmMargin As fmMargin = New fmMargin
             Dim ExStockNumber As Integer
@@ -345,6 +347,7 @@ Partial Public Class fmSI
             ' returns "" after the paragraphs are built, and no dialog is shown.
             Dim iSI As SalesInvoiceRow = m1.ds.SalesInvoice.FindByExStockNumber(StockNumber)
             If iSI Is Nothing Then
+                fmMargin.Dispose()
                 Return ""
             Else
                 ExStockNumber = iSI.PXVehicle_StockNumber
@@ -377,11 +380,8 @@ Partial Public Class fmSI
             End Try
 
             If ShowMarginForm = ShowMarginForm.DisplayMarginForm Then
-                ' The dialog figure uses FinalWarrantyMargin as it stands before the warranty
-                ' check below.
-                fmMargin.OverallMarginString = FormatCurrency(BaseNetMarginWithVAT + CBMargins + m1.FinalWarrantyMargin - OverAllowance, 2, TriState.True, TriState.False, TriState.True)
+                ' This runs before the warranty check below.
                 CalculateExStockParagraphFourMargin(Me, StockNumber, Exported.NotExported)
-                fmMargin.ShowDialog()
             End If
             ' FinalWarrantyMargin is set to zero when the warranty type is not found. It takes
             ' WarrantyMargin only when the dealer price is below the dealer cost. Otherwise it
@@ -395,7 +395,13 @@ Partial Public Class fmSI
                 End If
             End If
 
-            Return FormatCurrency(BaseNetMarginWithVAT + CBMargins + m1.FinalWarrantyMargin - OverAllowance, 2, TriState.True, TriState.False, TriState.True)
+            fmMargin.OverallMarginString = FormatCurrency(BaseNetMarginWithVAT + CBMargins + m1.FinalWarrantyMargin - OverAllowance, 2, TriState.True, TriState.False, TriState.True)
+            If ShowMarginForm = ShowMarginForm.DisplayMarginForm Then
+                fmMargin.ShowDialog()
+            End If
+            Dim OverallMargin As String = fmMargin.OverallMarginString
+            fmMargin.Dispose()
+            Return OverallMargin
         End If
     End Function
     ''' <summary>
