@@ -74,7 +74,7 @@ Partial Public Class fmSI
     Private Sub txtbxSalesPerson_Leave(sender As Object, e As EventArgs) Handles tbSalesPerson.Leave
         If tbSalesPerson.Text <> String.Empty Then
             tbSalesPerson.Text = Trim(tbSalesPerson.Text)
-            tbSalesPerson.AutoCompleteCustomSource.Add(tbSalesPerson.Text)
+            If Not tbSalesPerson.AutoCompleteCustomSource.Contains(tbSalesPerson.Text) Then tbSalesPerson.AutoCompleteCustomSource.Add(tbSalesPerson.Text)
             ' The list is written to settings on every leave, so a new name is kept for later
             ' runs.
             My.Settings.SISellersList = tbSalesPerson.AutoCompleteCustomSource
@@ -518,13 +518,12 @@ Partial Public Class fmSI
         Try
             For Each InvoiceRow As CBInvoicesRow In ds.CBInvoices
                 If InvoiceRow Is Nothing Then Continue For
-                If InvoiceRow.IsStockNumberNull Then Continue For
                 If InvoiceRow.RowState = DataRowState.Deleted Then
-                    ' A deleted row is accepted here so that it drops out of the table and is
-                    ' never matched as an existing deposit.
-                    InvoiceRow.AcceptChanges()
+                    ' A deleted row is skipped here so that it is never matched as an existing
+                    ' deposit.
                     Continue For
                 End If
+                If InvoiceRow.IsStockNumberNull Then Continue For
                 If InvoiceRow.StockNumber = StockNumber Then
                     If InvoiceRow.IsCategoryNull Then
                         Continue For
@@ -539,9 +538,10 @@ Partial Public Class fmSI
             Next
             Return False
         Catch ex As Exception
-            ' Any exception is reported as "no deposit found", so CreateCashbookDeposit goes on to
-            ' add one.
-            Return False
+            ' Any exception is logged and counted as a deposit found, so CreateCashbookDeposit does
+            ' not add a second one.
+            AddLogOnLine(ex.Message & " CheckForExistingCBDepositInvoice Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+            Return True
         End Try
     End Function
     Private Function CreateCashbookDeposit(SINumber As Integer, InvoiceToOrFromID As String) As Decimal
@@ -599,11 +599,14 @@ Partial Public Class fmSI
             ' The balance starts at the full deposit amount.
             .Balance = DepositValue
         End With
-        ' A failure to add or save the row is not reported. The deposit value is still returned.
+        ' A failure to add or save the row is reported, and 0 is returned.
         Try
             ds.CBInvoices.Rows.Add(CBrow)
             CBInvoicesTableAdapter.Update(CBrow)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "The deposit could not be saved to the cashbook.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            AddLogOnLine(ex.Message & " CreateCashbookDeposit Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+            Return 0
         End Try
         Return DepositValue
     End Function
@@ -631,6 +634,7 @@ Partial Public Class fmSI
 
             If LoanamountSI > 0 Then
                 For Each CBrow In ds.CBInvoices
+                    If CBrow.RowState = DataRowState.Deleted Then Continue For
                     If CBrow.IsStockNumberNull Then Continue For
 
                     If CBrow.StockNumber = StockNumber Then
