@@ -72,7 +72,7 @@ Partial Public Class fmSI
                 VarLessFinanceLoanAmount = 0
             End If
         Else
-            If SI.IsFinanceCompany_LoanAmountNull = True Or SI.FinanceCompany_LoanAmount = 0 Then
+            If SI.IsFinanceCompany_LoanAmountNull = True OrElse SI.FinanceCompany_LoanAmount = 0 Then
                 VarLessFinanceLoanAmount = 0
             Else
                 VarLessFinanceLoanAmount = SI.FinanceCompany_LoanAmount
