@@ -97,12 +97,11 @@ Public Class fmSORCommission
 
         ' A zero amount, shown as CurrencySymbol followed by "0.00", is cleared so that validation
         ' treats it as empty and requires an entry.
+        If tbFeeAmount.Text <> String.Empty Then
+            tbFeeAmount.Text = SetCurrencyFormat(tbFeeAmount)
+        End If
         If tbFeeAmount.Text = CurrencySymbol & "0.00" Then
             tbFeeAmount.Clear()
-        Else
-            If tbFeeAmount.Text <> String.Empty Then
-                tbFeeAmount.Text = SetCurrencyFormat(tbFeeAmount)
-            End If
         End If
 
     End Sub
@@ -169,12 +168,11 @@ Public Class fmSORCommission
     End Sub
 
     Private Sub tbPrice_Leave(sender As Object, e As EventArgs) Handles tbPrice.Leave
+        If tbPrice.Text <> String.Empty Then
+            tbPrice.Text = SetCurrencyFormat(tbPrice)
+        End If
         If tbPrice.Text = CurrencySymbol & "0.00" Then
             tbPrice.Clear()
-        Else
-            If tbPrice.Text <> String.Empty Then
-                tbPrice.Text = SetCurrencyFormat(tbPrice)
-            End If
         End If
     End Sub
 End Class
