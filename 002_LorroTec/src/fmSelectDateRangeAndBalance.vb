@@ -65,10 +65,10 @@ Public Class fmSelectDateRangeAndBalance
     End Sub
 
     Private Sub fmSelectDateRangeAndBalance_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' This range usually ends on today, but DateAdd clamps to month end: on 31 May it becomes
-        ' 28 Feb to 28 May.
+        ' This range ends on today. DateAdd clamps the start to month end: on 31 May it becomes
+        ' 28 Feb to 31 May.
         dtFrom.Value = DateAdd(DateInterval.Month, -3, Today())
-        SetToDate()
+        dtTo.Value = Today()
         ToolStripStatusLabel1.Text = "A 3 month period selected by default."
         lblBalance.Text = "Opening Balance : " & CurrencySymbol
         dtFrom.Focus()
