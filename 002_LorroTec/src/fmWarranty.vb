@@ -27,17 +27,18 @@ Public Class fmWarranty
             valid1 = True
         End If
         ' Warranty company name validation check
-        If combCompany.Text = String.Empty Then
+        If combCompany.Text = String.Empty AndAlso tbWarrantyType.Text <> "No warranty implied or given" Then
 
             Me.ErrorProvider1.SetError(Me.combCompany, "A Company name is required to continue.")
         Else
-            ' This description flags the company even when a name is present.
+            ' This description needs no company, so it is accepted with or without a name.
             If tbWarrantyType.Text <> "No warranty implied or given" Then
                 Me.ErrorProvider1.SetError(Me.combCompany, String.Empty)
                 valid2 = True
 
             Else
-                Me.ErrorProvider1.SetError(Me.combCompany, "A Company name is required to continue.")
+                Me.ErrorProvider1.SetError(Me.combCompany, String.Empty)
+                valid2 = True
 
             End If
 
@@ -222,8 +223,8 @@ Public Class fmWarranty
         LeaveRedButton(sender)
     End Sub
     Private Sub combCompany_DropDown(sender As Object, e As EventArgs) Handles combCompany.DropDown
-        ' With two or fewer warranty rows the list height is set to 1. Nothing here restores it.
-        If ds.Warranty.Rows.Count > 2 Then
+        ' With no companies in the list the list height is set to 1. Nothing here restores it.
+        If combCompany.Items.Count > 0 Then
             Exit Sub
         Else
             combCompany.DropDownHeight = 1
