@@ -112,12 +112,13 @@ Public Class fmWarrantyTypes
                     WarrantiesTableAdapter.Update(WarrantyRowToEdit)
                 Catch ex As Exception
                     ' A duplicate is recognised only by this text in the exception message. Any
-                    ' other failure is logged and the grid is still redrawn.
+                    ' other failure is logged and reported, and the grid is still redrawn.
                     If InStr(ex.Message, "constrained to be unique") > 0 Then
                         MessageBox.Show("The warranty type '" & myWarranty.tbWarrantyType.Text & "' is already present in the warranties table.", "Duplicate warranty type not allowed.", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
                     End If
                     AddLogOnLine(ex.Message & " Error editing warranty. fmWT-61. Version:" & My.Application.Info.Version.ToString, "", LogCode.CodeError, 0)
+                    MessageBox.Show(ex.Message, "The warranty changes could not be saved to the database.", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 Try
                     DrawWarrantyGrid()
@@ -145,7 +146,7 @@ Public Class fmWarrantyTypes
         'Add a new warranty entry by opening form fmWarranty in addition mode
         Dim myWarranty As New fmWarranty
         myWarranty.IsNewWarranty = True
-        myWarranty.ShowDialog()
+        If myWarranty.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         Dim WarrantyRow As MTAv3DataSet.WarrantyRow
         WarrantyRow = ds.Warranty.NewRow
@@ -174,10 +175,11 @@ Public Class fmWarrantyTypes
 
         Try
             WarrantiesSource.EndEdit()
-            ' A failed database update is only logged, and the row stays in the dataset as Added.
+            ' A failed database update is logged and reported, and the row stays in the dataset as Added.
             WarrantiesTableAdapter.Update(WarrantyRow)
         Catch ex As Exception
             AddLogOnLine(ex.Message & " Error adding new warranty.  fmWarrantyTypes-124 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+            MessageBox.Show(ex.Message, "The new warranty could not be saved to the database.", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -489,7 +491,7 @@ Public Class fmWarrantyTypes
         End If
 
         ' My.Settings decides the default. Whenever mysettings already has a value it is
-        ' overwritten from My.Settings, even if that is Nothing. The fall-back name is used only
+        ' overwritten from My.Settings, unless that is empty. The fall-back name is used only
         ' when both are Nothing.
         If mysettings.DefaultWarranty Is Nothing Then
             If My.Settings.DefaultWarranty Is Nothing Then
@@ -497,7 +499,7 @@ Public Class fmWarrantyTypes
             Else
                 mysettings.DefaultWarranty = My.Settings.DefaultWarranty
             End If
-        Else
+        ElseIf Not String.IsNullOrEmpty(My.Settings.DefaultWarranty) Then
             mysettings.DefaultWarranty = My.Settings.DefaultWarranty
         End If
 

@@ -245,9 +245,10 @@ Public Class SalesTests
     End Sub
 
     ' H1: a warranty type added with no type: Finished leaves the window open and nothing saved; the type given, saved.
+    ' Another added and cancelled adds nothing.
     <Fact>
     Public Sub H1_WarrantyWithoutATypeStaysOpen()
-        Dim typed As New Queue(Of String)({"", "Gold 12 months"})
+        Dim typed As New Queue(Of String)({"", "Gold 12 months", "Silver 6 months"})
         Dim unsaved As String() = Nothing
         Dim stage = 0
         Dim shown = Run(Sub() Main.tsmiPreferences.PerformClick(),
@@ -255,17 +256,17 @@ Public Class SalesTests
                 If Not OnTop(w) Then Return Nothing
                 If TypeOf w Is fmWarranty Then
                     Dim f = CType(w, fmWarranty)
-                    If typed.Count = 1 Then unsaved = ds.Warranty.Select(Function(r) r.WarrantyType).ToArray()
+                    If typed.Count = 2 Then unsaved = ds.Warranty.Select(Function(r) r.WarrantyType).ToArray()
                     f.tbWarrantyType.Text = typed.Dequeue() : f.combCompany.Text = "Cover Ltd" : f.tbCost.Text = "100" : f.tbRetail.Text = "250"
-                    Later(w, f.btnFinished)
+                    Later(w, If(typed.Count = 0, f.btnCancel, f.btnFinished))
                     Return "fmWarranty"
                 End If
                 stage += 1
                 If stage = 1 Then Later(w, CType(w, fmPreferences).btnWarranties) : Return Nothing
-                If TypeOf w Is fmWarrantyTypes Then Later(w, If(stage = 2, CType(w, fmWarrantyTypes).btnAddWarranty, CType(w, fmWarrantyTypes).btnFinished)) : Return Nothing
+                If TypeOf w Is fmWarrantyTypes Then Later(w, If(stage <= 3, CType(w, fmWarrantyTypes).btnAddWarranty, CType(w, fmWarrantyTypes).btnFinished)) : Return Nothing
                 Return AnswerWindow(w)
             End Function)
-        Assert.Equal({"fmWarranty", "fmWarranty", "fmPreferences: Set Preferences"}, shown)
+        Assert.Equal({"fmWarranty", "fmWarranty", "fmWarranty", "fmPreferences: Set Preferences"}, shown)
         Assert.Equal({"No warranty implied or given"}, unsaved)
         Reload()
         Assert.Equal({"Gold 12 months", "No warranty implied or given"}, ds.Warranty.Select(Function(r) r.WarrantyType).OrderBy(Function(n) n))
