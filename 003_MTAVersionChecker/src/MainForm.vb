@@ -79,15 +79,17 @@ Public Class MainForm
             'This process does not verify connection, it simply provides a login string for the FTPServer
 
             ftpRequest.Credentials = New NetworkCredential("FTP_USER", "FTP_PASSWORD")
-            Dim response As FtpWebResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
+            Using response As FtpWebResponse = DirectCast(ftpRequest.GetResponse(), FtpWebResponse)
 
-            'After creating the connection, now we need to do something with it.  We need to read back the version text
-            Dim responseStream = response.GetResponseStream
+                'After creating the connection, now we need to do something with it.  We need to read back the version text
+                Dim responseStream = response.GetResponseStream
 
-            Dim reader As New IO.StreamReader(responseStream, System.Text.Encoding.UTF8)
+                Using reader As New IO.StreamReader(responseStream, System.Text.Encoding.UTF8)
 
-            GetVersionFromServer = reader.ReadToEnd()
-            Return GetVersionFromServer
+                    GetVersionFromServer = reader.ReadToEnd()
+                    Return GetVersionFromServer
+                End Using
+            End Using
         Catch ex As Exception
             If ex.Message = "The remote server returned an error: (530) Not logged in." Then
                 'There must have been a delay in the network layer when starting the app.
@@ -118,7 +120,7 @@ Public Class MainForm
             ElseIf InStr(ex.Message, "because it is being used by another process.") > Nothing Then
                 'terminate the procedure - the app is already starting.
                 'maybe the application has been started but has hung.
-                Return String.Empty
+                End
             Else
                 'advice to user and terminate
                 MessageBox.Show(ex.Message, "Error getting data location.", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -146,17 +148,22 @@ Public Class MainForm
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error opening upgrade zip file. Please try again.", MessageBoxButtons.OK, MessageBoxIcon.Error)
             NotifySupport(ex.Message, ex.ToString, "Error opening upgrade zip file. Please try again.", "MainForm-156")
-            Exit Sub
+            End
         End Try
 
         ' Open the Zip archive.
+        Dim extracted As Boolean = False
         Try
             datafile.Open(UpdateFile)
             datafile.Entries.ExtractFolder(AppDir)
-            datafile.Close()
+            extracted = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Error extracting upgrade zip file. Please try again.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            NotifySupport(ex.Message, ex.ToString, "Error extracting upgrade zip file. Please try again.", "MainForm-165")
+        Finally
+            datafile.Close()
         End Try
+        If Not extracted Then End
     End Sub
 
     Public Sub NotifySupport(ByVal ExceptionMessage As String, ByVal ExceptionDetail As String, ByVal MessageBoxMessage As String, ByVal MessageBoxHeader As String)
@@ -208,7 +215,6 @@ Public Class MainForm
         AppDir = GetAppDir()
         Try
             Download()
-            KillLorroTec()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error updating MTA.  Please try again.", MessageBoxButtons.OK, MessageBoxIcon.Error)
             NotifySupport(ex.Message, ex.ToString, "Error updating MTA.  Please try again.", "MainForm-173")
