@@ -263,7 +263,7 @@ Partial Public Class fm1
         ' One marker file per company name, machine name and Dealer_ID, for example "Dealer Ltd
         ' WS1 ID 12.txt". It is written only when absent, so later runs add nothing. The lookup
         ' count has no decimals and uses digit grouping, so 12345 becomes "12,345".
-        Dim s As String = My.Application.Info.DirectoryPath & "\" & mysettings.CompanyName & " " & My.Computer.Name & " ID " & mysettings.Dealer_ID.ToString & ".txt"
+        Dim s As String = My.Application.Info.DirectoryPath & "\" & String.Join("_", mysettings.CompanyName.Split(IO.Path.GetInvalidFileNameChars().Concat("\:").ToArray())) & " " & My.Computer.Name & " ID " & mysettings.Dealer_ID.ToString & ".txt"
         If My.Computer.FileSystem.FileExists(s) = False Then My.Computer.FileSystem.WriteAllText(s, Format(Now, "dddd dd/MM/yyyy 'at' h.mm tt") & " Data folder at: " & MdbFolder & ". Lookups: " & FormatNumber(GlobalLookupCount, 0, TriState.False, TriState.False, TriState.True) & " Version " & My.Application.Info.Version.ToString & vbCrLf, True)
 
     End Sub

@@ -1549,7 +1549,7 @@ Module m1
         If Upload = IsUpload.Yes Then Return CreateBackUp(IsClosing, IsUpload.Yes, Name, True, ShowDoneWindow.Yes, True)
         Dim Folder As String = SetBackupFolder("Select a folder to save the backed up MTA data file to.")
         If Folder = "" Then Return False
-        Return CreateBackUp(IsClosing, IsUpload.No, IO.Path.Combine(Folder, Name), False, ShowDoneWindow.Yes, True)
+        Return CreateBackUp(IsClosing, IsUpload.No, IO.Path.Combine(Folder, String.Join("_", Name.Split(IO.Path.GetInvalidFileNameChars().Concat("\:").ToArray()))), False, ShowDoneWindow.Yes, True)
     End Function
 
     ''' <summary>Writes every change still pending in ds to the data file, then backs it up (see BackUpData).</summary>
