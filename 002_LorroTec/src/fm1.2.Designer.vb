@@ -1002,7 +1002,7 @@ Partial Class fm1
         '
         Me.MainMenuView.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmiContacts2, Me.tsmiFinance2, Me.tsmiCashbook2, Me.ToolStripMenuItem11, Me.tsmiReports2, Me.tsmiCategories2, Me.ToolStripSeparator31, Me.tsmiInStock2, Me.tsmiExStock2, Me.ToolStripSeparator32, Me.tsmiViewSor2, Me.tsmiLookups2})
         Me.MainMenuView.Name = "MainMenuView"
-        Me.MainMenuView.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.MainMenuView.ShortcutKeys = System.Windows.Forms.Keys.None
         Me.MainMenuView.Size = New System.Drawing.Size(44, 20)
         Me.MainMenuView.Text = "View"
         '
