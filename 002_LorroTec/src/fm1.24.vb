@@ -402,20 +402,6 @@ Partial Public Class fm1
         Try
             Try
                 For Each row As MTAv3DataSet.ContactsRow In ds.Contacts
-                    ' Null fields are written as empty strings into the contact row itself before
-                    ' matching, so every field can be passed to LCase and InStr. This changes the
-                    ' rows in ds.Contacts, not just the values read here.
-                    If row.IsAddressNull Then row.Address = String.Empty
-                    If row.IsCommentsNull Then row.Comments = String.Empty
-                    If row.IsCompanyNameNull Then row.CompanyName = String.Empty
-                    If row.IsEmailNull Then row.Email = String.Empty
-                    If row.IsFaxNull Then row.Fax = String.Empty
-                    If row.IsMobileNull Then row.Mobile = String.Empty
-                    If row.IsNameNull Then row.Name = String.Empty
-                    If row.IsTelephoneNull Then row.Telephone = String.Empty
-                    If row.IsURLNull Then row.URL = String.Empty
-                    If row.IsSupplierVATRegNull Then row.SupplierVATReg = String.Empty
-
                     ' The search is case-insensitive because both the field and the search text
                     ' are lower-cased. An empty search text matches every row, since InStr returns
                     ' 1 when the sought string is empty; this is the "All records displayed" case.

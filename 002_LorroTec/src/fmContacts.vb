@@ -417,43 +417,9 @@ Public Class fmContacts
 
         Try
 
-            ' Typed row accessors throw on a null column, so null text fields are set to empty
-            ' strings before LCase reads them. Writing these values marks unchanged rows as
-            ' Modified in ds.Contacts, so a later Update of the table would save the empty
-            ' strings.
+            ' A null text field reads as an empty string, so LCase reads every field without
+            ' writing to the row.
             For Each row As MTAv3DataSet.ContactsRow In ds.Contacts
-                If row.IsAddressNull Then
-                    row.Address = String.Empty
-                End If
-                If row.IsCommentsNull Then
-                    row.Comments = String.Empty
-                End If
-                If row.IsCompanyNameNull Then
-                    row.CompanyName = String.Empty
-                End If
-
-                If row.IsEmailNull Then
-                    row.Email = String.Empty
-                End If
-                If row.IsFaxNull Then
-                    row.Fax = String.Empty
-                End If
-                If row.IsMobileNull Then
-                    row.Mobile = String.Empty
-                End If
-                If row.IsNameNull Then
-                    row.Name = String.Empty
-                End If
-
-                If row.IsTelephoneNull Then
-                    row.Telephone = String.Empty
-                End If
-                If row.IsURLNull Then
-                    row.URL = String.Empty
-                End If
-                If row.IsSupplierVATRegNull Then
-                    row.SupplierVATReg = String.Empty
-                End If
 
                 ' With an empty search string InStr returns 1 for any non-empty field, so the
                 ' whole list is shown. Comments, Fax and URL are searched but not shown in the
@@ -524,9 +490,8 @@ Public Class fmContacts
                 If ContactsRow.IsNameNull Then
                     ContactName = ContactsRow.CompanyName
                 End If
-                ' CompanyName is read without a null check, since the search pass has set null
-                ' text fields to empty strings for every row of ds.Contacts. The company name is
-                ' shown in preference to the person's name.
+                ' CompanyName is read without a null check, since a null text field reads as an
+                ' empty string. The company name is shown in preference to the person's name.
                 If ContactsRow.CompanyName <> String.Empty Then
                     ContactName = ContactsRow.CompanyName
                 Else
@@ -566,9 +531,8 @@ Public Class fmContacts
     Private Sub dgContacts_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgContacts2.KeyDown
         If e.KeyCode = Keys.Enter Then
             btnSelectContact.PerformClick()
+            e.SuppressKeyPress = True
         End If
-        ' Every key is suppressed, not only Enter, so no KeyPress reaches the grid.
-        e.SuppressKeyPress = True
     End Sub
 
     Private Sub dgContacts_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgContacts2.CellDoubleClick
