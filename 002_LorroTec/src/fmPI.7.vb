@@ -464,7 +464,7 @@ Partial Public Class fmPI
     End Sub
 
     Private Sub lblSupplierURL_Click(sender As Object, e As EventArgs) Handles lblSupplierURL.Click
-        If lblSupplierURL.Text <> String.Empty And (lblSupplierURL.Text.StartsWith("www.") Or lblSupplierURL.Text.StartsWith("http://www.")) Then
+        If lblSupplierURL.Text <> String.Empty And (lblSupplierURL.Text.StartsWith("www.") Or lblSupplierURL.Text.StartsWith("http://www.") Or lblSupplierURL.Text.StartsWith("https://www.")) Then
             Process.Start(lblSupplierURL.Text)
         End If
     End Sub

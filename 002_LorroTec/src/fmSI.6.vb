@@ -231,7 +231,7 @@ Partial Class fmSI
 
     Private Sub lblPurchaserWebSite_Click(sender As Object, e As EventArgs) Handles lblPurchaserWebSite.Click
 
-        If lblPurchaserWebSite.Text <> String.Empty And (lblPurchaserWebSite.Text.StartsWith("www.") Or lblPurchaserWebSite.Text.StartsWith("http://www.")) Then
+        If lblPurchaserWebSite.Text <> String.Empty And (lblPurchaserWebSite.Text.StartsWith("www.") Or lblPurchaserWebSite.Text.StartsWith("http://www.") Or lblPurchaserWebSite.Text.StartsWith("https://www.")) Then
             Process.Start(lblPurchaserWebSite.Text)
         End If
 
