@@ -5,12 +5,12 @@ Namespace My
     ' The application events: a data file given on the command line at start-up, and what MTA does when it closes.
     Partial Friend Class MyApplication
 
-        ''' <summary>The data file MTA was started with (a double-clicked backup, fm1.4.vb:91); "" when none. fm1's Load hands it to InitialiseCYRODOR.</summary>
+        ''' <summary>The data file MTA was started with (a double-clicked backup, fm1.StartupAndRepairs.vb:91); "" when none. fm1's Load hands it to InitialiseCYRODOR.</summary>
         Public DataFileName As String = ""
 
         ''' <summary>
         ''' A backed-up data file (.mta3) or a LorroTec.mdb double-clicked: its folder becomes the data
-        ''' folder (fm1.4.vb:86) and its data the data file there, which the start-up then loads.
+        ''' folder (fm1.StartupAndRepairs.vb:86) and its data the data file there, which the start-up then loads.
         ''' </summary>
         Private Sub MyApplication_Startup(sender As Object, e As StartupEventArgs) Handles Me.Startup
             If e.CommandLine.Count = 0 Then Exit Sub

@@ -72,7 +72,7 @@ Module m1
     Public VAT_Return_String As String
     Public CurrentExStockNumber As Integer
     Public TypeOfMargin As MarginType
-    ' fmPI edits an existing record unless its opener says it is a new one (fm1.12.vb).
+    ' fmPI edits an existing record unless its opener says it is a new one (fm1.AddLoadDeleteSOR.vb).
     Public ThisNewOrThisExists As NewOrExists = NewOrExists.RecordExists
     Public TimingOut As Boolean
     Public AutoTimeOut As Boolean
@@ -118,7 +118,7 @@ Module m1
     Public Enum PasswordRequest
         ask
     End Enum
-    ' Zero is a new user; fm1.4.vb checks whether the data file is in use elsewhere only for an existing user.
+    ' Zero is a new user; fm1.StartupAndRepairs.vb checks whether the data file is in use elsewhere only for an existing user.
     Public Enum IsNewUser
         newuser
         existinguser
@@ -356,7 +356,7 @@ Module m1
     Public CheckBoxStyle As DataGridViewCellStyle = NewCellStyle(DataGridViewContentAlignment.MiddleCenter, "")
     Public LinkStyle As DataGridViewCellStyle = NewCellStyle(DataGridViewContentAlignment.MiddleCenter, "", Color.Blue, True)
     Public LUNumberStyleUnderlined As DataGridViewCellStyle = NewCellStyle(DataGridViewContentAlignment.MiddleCenter, "#0", Color.Blue, True)
-    ' Days in stock: under 30 green, 30 to 59 yellow, 60 or more red (fm1.10.vb).
+    ' Days in stock: under 30 green, 30 to 59 yellow, 60 or more red (fm1.InStockCosts.vb).
     Public DaysInStockStyleGreen As DataGridViewCellStyle = NewCellStyle(DataGridViewContentAlignment.MiddleCenter, "#0", Color.Green)
     Public DaysInStockStyleYellow As DataGridViewCellStyle = NewCellStyle(DataGridViewContentAlignment.MiddleCenter, "#0", Color.DarkOrange)
     Public DaysInStockStyleRed As DataGridViewCellStyle = NewCellStyle(DataGridViewContentAlignment.MiddleCenter, "#0", Color.Red)

@@ -18,7 +18,7 @@ Public Class CashBookTests
 
     Public Sub New()
         MyAuthorisationStatus = New AuthorisationStatus With {.AllowedLookups = 1, .DDUser = 1}
-        mysettings.FilterDate = GetFirstJanSixYearsAgo() ' as the start-up sets it (fm1.4.vb)
+        mysettings.FilterDate = GetFirstJanSixYearsAgo() ' as the start-up sets it (fm1.StartupAndRepairs.vb)
         mysettings.PostCode = "AB1 2CD" : mysettings.Telephone = "01632 960001"
     End Sub
 
