@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports LorroTec
 Imports LorroTec.m1
 
-' 002_LorroTec, the cash-book jobs (E1-E19) as a user runs them from fm1's cash-book and categories views, on a
+' 002_LorroTec, the cash-book jobs as a user runs them from fm1's cash-book and categories views, on a
 ' dealer with a copy of the shipped data file; each window the program shows is answered as a user would.
 Public Class CashBookTests
     Implements IDisposable
@@ -121,10 +121,10 @@ Public Class CashBookTests
         Next
     End Sub
 
-    ' E1, E3, E5: the cash book opens behind its password; an incoming invoice is added with a new category typed in
+    ' The cash book opens behind its password; an incoming invoice is added with a new category typed in
     ' on the way, and part paid at once; the list shows its date and balance as a UK user reads them.
     <Fact>
-    Public Sub E1_E3_E5_InvoiceAddedWithANewCategoryAndPartPaidShowsItsBalance()
+    Public Sub InvoiceAddedWithANewCategoryAndPartPaidShowsItsBalance()
         OpenCashBook()
         Invoice("600", "Valeting", NewCategory:=True)
         Fill(GetType(fmEnterPayment)) = Function(f, n)
@@ -141,11 +141,11 @@ Public Class CashBookTests
         Assert.Equal(250D, ds.CashBookPayments.Single().Amount)
     End Sub
 
-    ' E3: a new invoice as a user enters it with the mouse: a click in the To/From box opens fmContacts (its Enter) and
+    ' A new invoice as a user enters it with the mouse: a click in the To/From box opens fmContacts (its Enter) and
     ' a contact is picked, a new category is added by a click on Add Category, then a click on Finished and No to the
     ' payment question: fmContacts opens once, the window closes (Cancel is never needed) and the invoice is saved once.
     <Fact>
-    Public Sub E3_NewInvoiceEnteredWithTheMouseClosesAfterFinished()
+    Public Sub NewInvoiceEnteredWithTheMouseClosesAfterFinished()
         OpenCashBook()
         Dim Contact = CType(ds.Contacts.NewRow(), MTAv3DataSet.ContactsRow)
         Contact.Name = "" : Contact.CompanyName = "Belfast Motor Ltd" : Contact.Address = "1 Quay St"
@@ -177,9 +177,9 @@ Public Class CashBookTests
         Assert.Equal("Belfast Motor Ltd", ds.CBInvoices.Single().InvoiceToOrFrom)
     End Sub
 
-    ' E2: the contact and paid/unpaid filters, then Fetch.
+    ' The contact and paid/unpaid filters, then Fetch.
     <Fact>
-    Public Sub E2_FiltersNarrowTheListOnFetch()
+    Public Sub FiltersNarrowTheListOnFetch()
         OpenCashBook()
         AddInvoices(False, "100")
         Invoice("50", "Vehicle Sales", Contact:="Other Garage")
@@ -195,10 +195,10 @@ Public Class CashBookTests
         Assert.Equal(0, Main.dgCashbook.Rows.Count)
     End Sub
 
-    ' E4, E5, E18, E19: an outgoing invoice opened from the list is part credited (a credit note), its history viewed, the rest of it and of
-    ' the contact's other invoice paid in one go, and its description changed.
+    ' An outgoing invoice opened from the list is part credited (a credit note), its history viewed, the rest of it
+    ' and of the contact's other invoice paid in one go, and its description changed.
     <Fact>
-    Public Sub E4_E18_E19_InvoiceEditedPaidHistoryAndPaidWithTheOthersInOneGo()
+    Public Sub InvoiceEditedPaidHistoryAndPaidWithTheOthersInOneGo()
         OpenCashBook()
         AddInvoices(True, "300", "200")
         Dim History As Integer = -1, ToPay As String = ""
@@ -231,9 +231,9 @@ Public Class CashBookTests
         Assert.True(ds.CashBookPayments.Single(Function(p) p.Amount = 100D).IsCreditNote)
     End Sub
 
-    ' E6: an invoice and its payment deleted from the list.
+    ' An invoice and its payment deleted from the list.
     <Fact>
-    Public Sub E6_DeletingAnInvoiceDeletesItsPayments()
+    Public Sub DeletingAnInvoiceDeletesItsPayments()
         OpenCashBook()
         Invoice("80", "Vehicle Sales")
         Fill(GetType(fmEnterPayment)) = Function(f, n) If(n = 0, CType(f, fmEnterPayment).btnSave, Nothing)
@@ -246,10 +246,10 @@ Public Class CashBookTests
         Assert.Empty(ds.CashBookPayments)
     End Sub
 
-    ' E7, E8, E9: one invoice printed from its window, the list as shown, and one outgoing invoice over a contact's
+    ' One invoice printed from its window, the list as shown, and one outgoing invoice over a contact's
     ' unpaid invoices.
     <Fact>
-    Public Sub E7_E8_E9_InvoiceListAndCombinedInvoicePrint()
+    Public Sub InvoiceListAndCombinedInvoicePrint()
         OpenCashBook()
         AddInvoices(True, "300", "200")
         Fill(GetType(fmInvoice)) = Function(f, n) If(n = 0, CType(f, fmInvoice).btnPrintInvoice, If(n = 1, CType(f, fmInvoice).btnCancel, Nothing))
@@ -269,9 +269,9 @@ Public Class CashBookTests
         Assert.Contains(Log, Function(l) l.Contains("CashBookMultipleInvoice.rpt") AndAlso l.Contains("Thank you"))
     End Sub
 
-    ' E10, E11: payments searched by amount from the CB Payments menu, an invoice opened from the list, the report printed.
+    ' Payments searched by amount from the CB Payments menu, an invoice opened from the list, the report printed.
     <Fact>
-    Public Sub E10_E11_PaymentsSearchedOpenedAndReported()
+    Public Sub PaymentsSearchedOpenedAndReported()
         OpenCashBook()
         Invoice("70", "Vehicle Sales")
         Fill(GetType(fmEnterPayment)) = Function(f, n) If(n = 0, CType(f, fmEnterPayment).btnSave, Nothing)
@@ -296,9 +296,9 @@ Public Class CashBookTests
         Assert.Contains(Log, Function(l) l.Contains("Payments.rpt") AndAlso l.Contains("70"))
     End Sub
 
-    ' E10: payments searched by payment method alone: Go Find lists the card payment, not the cash one.
+    ' Payments searched by payment method alone: Go Find lists the card payment, not the cash one.
     <Fact>
-    Public Sub E10_PaymentsSearchedByPaymentMethod()
+    Public Sub PaymentsSearchedByPaymentMethod()
         OpenCashBook()
         For Each Card In {True, False}
             Invoice("70", "Vehicle Sales")
@@ -319,10 +319,10 @@ Public Class CashBookTests
         Assert.Equal("Card", Found)
     End Sub
 
-    ' E12-E17: the categories view with a period's totals; a category added, another, the first again (refused as a
+    ' The categories view with a period's totals; a category added, another, the first again (refused as a
     ' duplicate); one edited, used for a transaction, printed, and the other deleted.
     <Fact>
-    Public Sub E12_E17_CategoriesAddedEditedUsedPrintedAndDeleted()
+    Public Sub CategoriesAddedEditedUsedPrintedAndDeleted()
         OpenCashBook()
         Fill(GetType(fmCategory)) = Function(c, n)
                                         Dim cat = CType(c, fmCategory)

@@ -2,8 +2,8 @@ Imports System.Reflection
 Imports LorroTec
 Imports LorroTec.m1
 
-' 002_LorroTec, contacts (F1-F6), settings and passwords (L1, L2, L6), About, policies, technician (A8, A9, A12)
-' and help (M1, M2), run through fm1's menus and buttons on a dealer on a copy of the shipped data file.
+' 002_LorroTec, contacts, settings and passwords, About, policies, technician
+' and help, run through fm1's menus and buttons on a dealer on a copy of the shipped data file.
 Public Class ContactsTests
     Implements IDisposable
 
@@ -41,9 +41,9 @@ Public Class ContactsTests
         Main.dgContacts.CurrentCell = row.Cells(1)
     End Sub
 
-    ' F1-F4: Contacts list and its search hint; Add twice; search as you type; Edit the one found; Show all; Delete another.
+    ' Contacts list and its search hint; Add twice; search as you type; Edit the one found; Show all; Delete another.
     <Fact>
-    Public Sub F1_F4_AddSearchEditDeleteContacts()
+    Public Sub AddSearchEditDeleteContacts()
         Dim companies As New Queue(Of String)({"Acme Cars", "Bodgit Motors", "Acme Car Sales"})
         Dim found As String() = Nothing
         Dim shown = Answering(Sub()
@@ -67,9 +67,9 @@ Public Class ContactsTests
         Assert.Equal("Acme Car Sales", ds.Contacts.Single().CompanyName)
         Assert.Equal("1 High St, Town", ds.Contacts(0).Address)
     End Sub
-    ' F5: Contacts > Print list: the grid's count, search and sort go to the contacts report with the contacts.
+    ' Contacts > Print list: the grid's count, search and sort go to the contacts report with the contacts.
     <Fact>
-    Public Sub F5_PrintContactList()
+    Public Sub PrintContactList()
         AddContacts("Acme Cars", "Bodgit Motors")
         Dim shown = Answering(Sub()
                                   Main.MainMenuContacts.PerformClick()
@@ -82,10 +82,10 @@ Public Class ContactsTests
         Assert.Contains("Contacts (2 rows)", report)
     End Sub
 
-    ' F6: the contact picker (as the cash book's To/From box opens it): add, edit, print, search, delete, an edit
+    ' The contact picker (as the cash book's To/From box opens it): add, edit, print, search, delete, an edit
     ' cancelled, pick.
     <Fact>
-    Public Sub F6_ContactPicker()
+    Public Sub ContactPicker()
         Dim companies As New Queue(Of String)({"Acme Cars", "Bodgit Motors", "Bodgit Car Sales", Nothing})
         Dim steps As New Queue(Of Action(Of fmContacts))(New Action(Of fmContacts)() {
             Sub(p) p.btnAddContact.PerformClick(),
@@ -130,9 +130,9 @@ Public Class ContactsTests
         Assert.Equal("Bodgit Car Sales", ds.Contacts.Single().CompanyName)
     End Sub
 
-    ' L1: Settings > Dealer details: fmSettings edited, the registered office entered there, saved.
+    ' Settings > Dealer details: fmSettings edited, the registered office entered there, saved.
     <Fact>
-    Public Sub L1_DealerDetailsWithRegisteredOffice()
+    Public Sub DealerDetailsWithRegisteredOffice()
         Dim office As Boolean
         Dim shown = Answering(Sub() Main.tsmiDealerDetails2.PerformClick(),
                               Function(w)
@@ -164,10 +164,10 @@ Public Class ContactsTests
         Assert.Equal("LS1 4AP", mysettings.RegPostCode)
     End Sub
 
-    ' L1: Dealer details saved with no company name: its message, the window still open and nothing saved; the name
+    ' Dealer details saved with no company name: its message, the window still open and nothing saved; the name
     ' given, saved.
     <Fact>
-    Public Sub L1_DealerDetailsWithoutACompanyNameStayOpen()
+    Public Sub DealerDetailsWithoutACompanyNameStayOpen()
         Dim names As New Queue(Of String)({"", "Test Motors Ltd"})
         Dim busy = False
         Dim unsaved As String = Nothing
@@ -192,10 +192,10 @@ Public Class ContactsTests
         Assert.Equal("Test Motors Ltd|GB123456789", mysettings.CompanyName & "|" & mysettings.Dealer_VATNumber)
     End Sub
 
-    ' L2: Settings > Preferences: its VAT rates window (no lower rate yet); default PI text, km, time-out and blank
+    ' Settings > Preferences: its VAT rates window (no lower rate yet); default PI text, km, time-out and blank
     ' report headers saved and shown again on reopening.
     <Fact>
-    Public Sub L2_Preferences()
+    Public Sub Preferences()
         For Each column In {"ShowMoT", "ShowPIDaysInStock", "ShowDaysInEXStock", "ShowDaysInStock"}
             mysettings(column) = 0 ' as the first start leaves them
         Next
@@ -232,9 +232,9 @@ Public Class ContactsTests
         Assert.Equal("Sold as seen.|True|30|True", reopened)
     End Sub
 
-    ' L6: the cash-book password set in Settings guards the cash book: a wrong one is refused, the right one lets in.
+    ' The cash-book password set in Settings guards the cash book: a wrong one is refused, the right one lets in.
     <Fact>
-    Public Sub L6_CashBookPasswordGate()
+    Public Sub CashBookPasswordGate()
         Dim given As New Queue(Of String)({"Wrong2024x", "Garage2024x"})
         Dim opened As New List(Of Boolean)
         Dim shown = Answering(Sub()
@@ -258,7 +258,7 @@ Public Class ContactsTests
                                   End If
                                   Return w.GetType().Name
                               End Function)
-        Assert.Equal("fmPassword", shown.First()) ' (then what setting it says, as L4 has it)
+        Assert.Equal("fmPassword", shown.First()) ' (then the message saying what was set)
         Assert.Equal({"fmEnterCBPassword", "Wrong password. | The password entered was incorrect.", "fmEnterCBPassword"}, shown.Skip(shown.IndexOf("fmEnterCBPassword")))
         Assert.Equal({False, True}, opened)
         Reload()
@@ -286,10 +286,10 @@ Public Class ContactsTests
         End Try
     End Sub
 
-    ' A8, A9, A12, M2: About (the splash with its close button), policies and security with its document links,
+    ' About (the splash with its close button), policies and security with its document links,
     ' connect to a technician, the demo and help videos and the quick-start guide.
     <Fact>
-    Public Sub A8_A9_A12_M2_AboutPoliciesTechnicianVideosAndGuide()
+    Public Sub AboutPoliciesTechnicianVideosAndGuide()
         Dim about As String = Nothing
         Dim shown = Answering(Sub()
                                   Main.MTAiAbout2.PerformClick()
@@ -320,10 +320,10 @@ Public Class ContactsTests
         Assert.Equal({"SplashScreen1", "fmPoliciesAndSecurity", "Let us help you... | Please contact the MTA Help Desk on 016"}, shown.Take(3))
     End Sub
 
-    ' M1: every help page from each of its openers in the main window, the purchase and sales invoices, the
+    ' Every help page from each of its openers in the main window, the purchase and sales invoices, the
     ' cash-book invoice and payment and the NI import record; each is closed with its "OK - Got it !".
     <Fact>
-    Public Sub M1_HelpPages()
+    Public Sub HelpPages()
         Dim openers As New Dictionary(Of Func(Of Form), String()) From {
             {Function() Main(), {"PictureBox7", "PictureBox5", "PictureBox8", "PictureBox4", "PictureBox2", "PictureBox6", "MenuInStockVehiclesAdvice",
                                  "ToolStripMenuItem7", "ToolStripMenuItem8", "ToolStripMenuItem10", "ToolStripMenuItem9", "ToolStripMenuItem12", "PictureBox1",

@@ -3,8 +3,8 @@ Imports LorroTec
 Imports LorroTec.m1
 
 ' 002_LorroTec, the data file's life (m1 part 3), each job from its menu item or button with its windows answered:
-' K1 a data file for the accountant, K2 loading a local backup, K3 a backup to the MTA server, K4 a restore from it,
-' K5 a local backup, K6 moving the data file; and an older data file brought up to date.
+' a data file for the accountant, loading a local backup, a backup to the MTA server, a restore from it,
+' a local backup, moving the data file; and an older data file brought up to date.
 Public Class DataFileTests
 
     ' The folder picker is answered OK (it starts at the data folder), the open-file dialog with the given file; the
@@ -37,7 +37,7 @@ Public Class DataFileTests
     End Function
 
     <Fact>
-    Public Sub K1_CreatesADataFileForTheAccountant()
+    Public Sub CreatesADataFileForTheAccountant()
         Dim dir = NewDealer("k1")
         Dim shown = Answering(Sub() LorroTec.My.MyProject.Forms.fm1.MenuDataFileToAccountant.PerformClick(), Function(w) Answer(w))
         Dim exported = Directory.GetFiles(dir, "Exported MTA data file for Test Motors on *.mta3").Single()
@@ -47,7 +47,7 @@ Public Class DataFileTests
     End Sub
 
     <Fact>
-    Public Sub K5_SavesALocalBackup()
+    Public Sub SavesALocalBackup()
         Dim dir = NewDealer("k5")
         Answering(Sub() LorroTec.My.MyProject.Forms.fm1.tsmiBackupCurrent.PerformClick(), Function(w) Answer(w))
         Assert.Equal("Test Motors", CompanyIn(Directory.GetFiles(dir, "Test Motors ID-1 *.mta3").Single()))
@@ -55,7 +55,7 @@ Public Class DataFileTests
     End Sub
 
     <Fact>
-    Public Sub K3_BacksUpToTheServer()
+    Public Sub BacksUpToTheServer()
         Dim dir = NewDealer("k3")
         Dim server = ServerFolder()
         Try
@@ -69,7 +69,7 @@ Public Class DataFileTests
 
     ' The backup listed first is chosen, once (Finished pressed after this tick, as it asks for a confirmation).
     <Fact>
-    Public Sub K4_RestoresFromTheServer()
+    Public Sub RestoresFromTheServer()
         Dim dir = NewDealer("k4")
         Dim server = ServerFolder()
         Try
@@ -97,7 +97,7 @@ Public Class DataFileTests
 
     ' The current data goes to the MTA server first; the backup's folder then holds the data file in use.
     <Fact>
-    Public Sub K2_LoadsALocalDataFile()
+    Public Sub LoadsALocalDataFile()
         Dim dir = NewDealer("k2")
         Dim backups = NewFolder("backups")
         Dim backup = Path.Combine(backups, "Test Motors.mta3")
@@ -120,7 +120,7 @@ Public Class DataFileTests
 
     ' The data file is copied to a folder without one, which the program then works from.
     <Fact>
-    Public Sub K6_MovesTheDataFile()
+    Public Sub MovesTheDataFile()
         Dim dir = NewDealer("k6")
         For Each column As DataColumn In ds.Settings.Columns ' as the dealer details and preferences forms leave them
             If mysettings.IsNull(column) AndAlso Not column.ExtendedProperties.Contains("local") Then mysettings(column) = If(column.DataType Is GetType(String), "", If(column.DataType Is GetType(Date), CObj(Today), Convert.ChangeType(0, column.DataType)))

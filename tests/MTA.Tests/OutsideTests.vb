@@ -32,10 +32,10 @@ Public Class OutsideTests
         Directory.Delete(dir, True)
     End Sub
 
-    ' A4: the licence server refuses, so a dealer authorised before is told functionality is reduced (the notice
+    ' The licence server refuses, so a dealer authorised before is told functionality is reduced (the notice
     ' for a failed server connection) and may add nothing; the trial form then offers a mandate or an invoice.
     <Fact>
-    Public Sub A4_LicenceServerRefusesSoNothingMayBeAdded()
+    Public Sub LicenceServerRefusesSoNothingMayBeAdded()
         MyAuthorisationStatus = New AuthorisationStatus With {.AllowedLookups = 1, .DDUser = 1}
         Dim allowed As Boolean = True
         Dim shown = Answering(Sub()
@@ -48,13 +48,13 @@ Public Class OutsideTests
         Assert.Equal(New AuthorisationStatus, MyAuthorisationStatus)
     End Sub
 
-    ' A11: "Check for updates" with a newer version on the server starts the version checker of the program's
+    ' "Check for updates" with a newer version on the server starts the version checker of the program's
     ' folder, which finds that folder in %TEMP%\MTAv3ApplicationLocation.txt; the Cashbook Payments header's check
     ' starts the updater there (here each is one that only leaves a mark, and needs C1.C1Zip.dll beside it).
     <Theory>
     <InlineData("MTAVersionChecker.exe", True)>
     <InlineData("MTAv3Updater.exe", False)>
-    Public Sub A11_NewerVersionStartsTheVersionCheckerOrTheUpdater(program As String, UseVersionChecker As Boolean)
+    Public Sub NewerVersionStartsTheVersionCheckerOrTheUpdater(program As String, UseVersionChecker As Boolean)
         Dim checker = Path.Combine(app, program)
         Dim version = Path.Combine(ServerRoot, "ftp", "updates", "Version.txt")
         Dim location = Path.Combine(Path.GetTempPath(), "MTAv3ApplicationLocation.txt")
@@ -76,9 +76,9 @@ Public Class OutsideTests
         End Try
     End Sub
 
-    ' L5: a forgotten cash-book password is replaced by a new one, mailed to the dealer's address.
+    ' A forgotten cash-book password is replaced by a new one, mailed to the dealer's address.
     <Fact>
-    Public Sub L5_ForgottenPasswordIsMailedToTheDealer()
+    Public Sub ForgottenPasswordIsMailedToTheDealer()
         Dim mail = Path.Combine(ServerRoot, "mail")
         Dim before = If(Directory.Exists(mail), Directory.GetFiles(mail).Length, 0)
         Answering(AddressOf ForgotCBPassword)
@@ -88,9 +88,9 @@ Public Class OutsideTests
         Assert.Contains("Your new password is: -" & vbCrLf & vbCrLf & DecryptString(mysettings.CBPassword), sent(0))
     End Sub
 
-    ' B10: the PDI sheet of a vehicle in stock.
+    ' The PDI sheet of a vehicle in stock.
     <Fact>
-    Public Sub B10_PDISheetOfAVehicleInStock()
+    Public Sub PDISheetOfAVehicleInStock()
         AddVehicle(12)
         Dim shown = Answering(Sub() PrintPDI(12, ""))
         Assert.Contains("\Reports\PDI.rpt", shown.Single)
@@ -98,9 +98,9 @@ Public Class OutsideTests
         Assert.Contains("ChassisNumber = VIN123", shown(0))
     End Sub
 
-    ' C7: the sales invoice made as a PDF to e-mail, holding that sale only.
+    ' The sales invoice made as a PDF to e-mail, holding that sale only.
     <Fact>
-    Public Sub C7_SalesInvoiceAsPdfForEmail()
+    Public Sub SalesInvoiceAsPdfForEmail()
         For Each stock In {13, 14}
             AddVehicle(stock)
             Dim sale = CType(ds.SalesInvoice.NewRow(), MTAv3DataSet.SalesInvoiceRow)
@@ -118,9 +118,9 @@ Public Class OutsideTests
         Assert.DoesNotContain("Buyer 14", File.ReadAllText(pdf))
     End Sub
 
-    ' E7: one cash-book invoice in the viewer.
+    ' One cash-book invoice in the viewer.
     <Fact>
-    Public Sub E7_CashBookInvoiceInTheViewer()
+    Public Sub CashBookInvoiceInTheViewer()
         AddInvoice(41, "Parts supplied")
         AddInvoice(42, "Valeting")
         Dim shown = Answering(Sub() PrintCBInvoice(41, "J Smith"))
@@ -129,9 +129,9 @@ Public Class OutsideTests
         Assert.DoesNotContain("Valeting", shown(0))
     End Sub
 
-    ' R13: the list of cash-book invoices.
+    ' The list of cash-book invoices.
     <Fact>
-    Public Sub R13_CashBookInvoicesList()
+    Public Sub CashBookInvoicesList()
         AddInvoice(51, "Parts supplied")
         AddInvoice(52, "Valeting")
         Dim shown = Answering(AddressOf PrintCashBookInvoices)

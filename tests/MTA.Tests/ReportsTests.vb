@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports LorroTec
 Imports LorroTec.m1
 
-' 002_LorroTec, the Reports panel (R1-R22) and VAT / Making Tax Digital (I1-I5): each report run as a user runs it,
+' 002_LorroTec, the Reports panel and VAT / Making Tax Digital: each report run as a user runs it,
 ' by checking its radio button on fm1, its dialogs answered, and what fmReport's viewer shows (report file,
 ' parameters and rows the program handed over) read back, for a dealer on a copy of the shipped data file.
 Public Class ReportsTests
@@ -23,7 +23,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R1_Contacts()
+    Public Sub Contacts()
         Dim c = ds.Contacts.NewRow() : c("Name") = "J Smith" : ds.Contacts.Rows.Add(c)
         Dim shown = Run(Function(f) f.radbtnContacts)
         Assert.StartsWith("Contacts List. | Report: rassdk://", shown.Single)
@@ -32,7 +32,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R2_FinanceCompanies()
+    Public Sub FinanceCompanies()
         For Each name In {"Blue Finance", "Red Finance"}
             Dim c = ds.FinanceCompanies.NewRow() : c("CompanyName") = name : c("Address") = "1 High St" : ds.FinanceCompanies.Rows.Add(c)
         Next
@@ -43,7 +43,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R3_R4_WarrantiesAndCategories()
+    Public Sub WarrantiesAndCategories()
         Dim w = ds.Warranty.NewRow() : w("WarrantyType") = "Gold 12 months" : ds.Warranty.Rows.Add(w)
         ds.CashBookCategories.FindByCategory("Warranty Sales").VATRate = 5
         Dim shown = Run(Function(f) f.radbtnWarranties)
@@ -55,7 +55,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R5_HMRCStockBook()
+    Public Sub HMRCStockBook()
         Dim shown = Run(Function(f) f.radbtnHMRCStockBook)
         Assert.Equal("fmSelectDateRange", shown(0))
         Assert.Contains("\Reports\StockBookHMRC.rpt" & vbCrLf & "StartDate = " & From.ToString & vbCrLf & "EndDate = " & [To].ToString, shown(1))
@@ -63,7 +63,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R6_R10_VehicleSalesDataAndVehicleSales()
+    Public Sub VehicleSalesDataAndVehicleSales()
         Vehicle(21, #1/2/2026#, #2/3/2026#)
         For Each report In {"VehicleSalesData", "VehicleSales"}
             Dim shown = Run(Function(f) If(report = "VehicleSales", f.radbtnVehicleSales, f.radbtnVehicleSalesData))
@@ -75,7 +75,7 @@ Public Class ReportsTests
 
     ' The stock held on a date: a vehicle sold after it still counts, one bought after it does not.
     <Fact>
-    Public Sub R7_CurrentStockOnADate()
+    Public Sub CurrentStockOnADate()
         Vehicle(31, #1/2/2026#)
         Vehicle(32, #1/2/2026#, #4/3/2026#)
         Vehicle(33, #4/2/2026#)
@@ -87,7 +87,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R8_StockBook()
+    Public Sub StockBook()
         Vehicle(41, #1/2/2026#)
         Dim shown = Run(Function(f) f.radbtnStockBook)
         Assert.Equal("fmSelectStockNumberRangeWithMakeModel", shown(0))
@@ -95,7 +95,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R9_StockSuppliers()
+    Public Sub StockSuppliers()
         Vehicle(51, #1/2/2026#)
         Dim shown = Run(Function(f) f.radbtnListStock)
         Assert.Equal({"fmSelectDateRange", "fmListSupplierOptions"}, shown.Take(2))
@@ -105,7 +105,7 @@ Public Class ReportsTests
 
     ' The margins grids: ex-stock lists the sales of the date range only, in-stock the vehicles held.
     <Fact>
-    Public Sub R11_R12_StockMargins()
+    Public Sub StockMargins()
         Vehicle(71, #1/2/2026#, #2/3/2026#)
         Vehicle(72, #1/2/2026#, #5/3/2026#)
         Vehicle(73, #1/2/2026#)
@@ -119,7 +119,7 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub R14_Cheques()
+    Public Sub Cheques()
         Dim shown = Run(Function(f) f.radbtnCheques)
         Assert.Equal("fmSelectStockNumberRange", shown(0))
         Assert.Contains("\Reports\Cheques.rpt" & vbCrLf & "LowestChequeNumber = ", shown(1))
@@ -129,7 +129,7 @@ Public Class ReportsTests
     ' Debtors and creditors (the twelve months to today proposed) show each invoice's balance as at the range's
     ' end: later payments do not count.
     <Fact>
-    Public Sub R15_R16_DebtorsAndCreditors()
+    Public Sub DebtorsAndCreditors()
         Dim cb = CType(ds.CBInvoices.NewRow(), MTAv3DataSet.CBInvoicesRow)
         cb.InvoiceNumber = 81 : cb.InvoiceDate = #2/1/2026# : cb.InvoiceAmount = 1000 : cb.Description = "Bodywork"
         ds.CBInvoices.Rows.Add(cb)
@@ -146,7 +146,7 @@ Public Class ReportsTests
 
     ' Profit and loss, cards, direct debits and the staff reports take the range; payments lists those in it.
     <Fact>
-    Public Sub R17_R22_DateRangeReports()
+    Public Sub DateRangeReports()
         Vehicle(91, #1/2/2026#)
         Dim reports = {"ProfitAndLoss", "Cards", "DirectDebits", "SalesStaff", "PurchaseStaff"}
         Dim radios As Func(Of fm1, RadioButton)() = {Function(f) f.radbtnPandL, Function(f) f.radbtnCards, Function(f) f.radbtnDD, Function(f) f.radbtnSalesStaff, Function(f) f.radbtnPurchaseStaff}
@@ -164,7 +164,7 @@ Public Class ReportsTests
 
     ' The VAT report proposes the three months to today; the range chosen is kept for the return.
     <Fact>
-    Public Sub I1_VATReportGB()
+    Public Sub VATReportGB()
         Dim shown = Run(Function(f) f.radbtnVAT)
         Assert.Equal({"fmSelectDateRange", "IMPORTANT NOTICE!"}, {shown(0), shown(2)})
         Assert.Contains("\Reports\VAT.rpt" & vbCrLf & "FromDate = " & From.ToString & vbCrLf & "ToDate = " & [To].ToString, shown(1))
@@ -174,7 +174,7 @@ Public Class ReportsTests
 
     ' The VAT report of a dealer in Northern Ireland is NI's, fetched from the update server into ReportsNI.
     <Fact>
-    Public Sub I1_VATReportNIDealerTakesTheNIFile()
+    Public Sub VATReportNIDealerTakesTheNIFile()
         mysettings.NIDealer = True
         Dim ni = Path.Combine(AppContext.BaseDirectory, "ReportsNI", "NIDealerVATa.rpt")
         File.Delete(ni)
@@ -186,7 +186,7 @@ Public Class ReportsTests
     ' Submitting: the XML and PDF exports, then the box figures, which come from VAT.rpt's formulas (the stand-in
     ' computes none), so each box is a read error and box 6 fails to convert; no backup is named as submitted.
     <Fact>
-    Public Sub I2_SubmittingTheReturnStopsAtTheBoxFigures()
+    Public Sub SubmittingTheReturnStopsAtTheBoxFigures()
         mysettings.Dealer_VATNumber = "GB 123 4567 89"
         Submit = True
         Dim before = Directory.GetFiles(AppContext.BaseDirectory)
@@ -205,7 +205,7 @@ Public Class ReportsTests
     ' The JSON of a VAT return is built from the box figures of the report's XML export (commas dropped, boxes 6-9
     ' whole pounds) and uploaded; the submission is registered on the server.
     <Fact>
-    Public Sub I2_VATJsonFromTheBoxFigures()
+    Public Sub VATJsonFromTheBoxFigures()
         mysettings.Dealer_VATNumber = "GB123"
         VATFromDate = From : VATToDate = [To]
         Dim xml = Path.Combine(dir, "VAT.txt")
@@ -235,10 +235,10 @@ Public Class ReportsTests
         End Try
     End Sub
 
-    ' I3-I5: the MTD menu's "Submit VAT return" points to the VAT report; "Register as MTD user" opens the
+    ' The MTD menu's "Submit VAT return" points to the VAT report; "Register as MTD user" opens the
     ' registration window (its links, the portal links and the VAT guides hand a web address to the browser).
     <Fact>
-    Public Sub I3_I4_MTDMenu()
+    Public Sub MTDMenu()
         Dim shown = Answering(Sub()
                                   Dim f = LorroTec.My.MyProject.Forms.fm1
                                   f.SubmitVATReturnToolStripMenuItem.PerformClick()

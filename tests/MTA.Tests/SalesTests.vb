@@ -1,7 +1,7 @@
 Imports LorroTec
 Imports LorroTec.m1
 
-' 002_LorroTec, sales invoices, part exchange, finance companies and warranties (jobs C, G and H): each job run as
+' 002_LorroTec, sales invoices, part exchange, finance companies and warranties: each job run as
 ' from fm1 into fmSI, fmFinanceCompany, fmFinanceCompanies and fmWarrantyTypes, its dialogs answered, for a dealer
 ' on a copy of the shipped (empty) data file.
 Public Class SalesTests
@@ -90,8 +90,8 @@ Public Class SalesTests
                End Function
     End Function
 
-    ' C3: from the vehicle's purchase invoice "Raise Sales Invoice / Dispose...", sold, the purchaser picked (C15,
-    ' btnPurchaser), then what sale does to the new invoice before Finished.
+    ' From the vehicle's purchase invoice "Raise Sales Invoice / Dispose...", sold, the purchaser picked
+    ' (btnPurchaser), then what sale does to the new invoice before Finished.
     Private Function Sell(StockNumber As Integer, sale As Action(Of fmSI), Optional other As Func(Of Form, Boolean) = Nothing) As List(Of String)
         AddVehicle(StockNumber)
         Dim raised = False, picked = False
@@ -109,7 +109,7 @@ Public Class SalesTests
                    End Function))
     End Function
 
-    ' The ex-stock list (C1) as fm1 draws it: the title, then one line a row.
+    ' The ex-stock list as fm1 draws it: the title, then one line a row.
     Private Shared Function ExStockList() As List(Of String)
         Main.btnEXStock_Click(Nothing, Nothing)
         Dim list As New List(Of String) From {Main.Text}
@@ -119,7 +119,7 @@ Public Class SalesTests
         Return list
     End Function
 
-    ' Opens the sold vehicle's invoice from the ex-stock list's "Edit sales invoice..." (C4).
+    ' Opens the sold vehicle's invoice from the ex-stock list's "Edit sales invoice...".
     Private Shared Sub OpenSI(StockNumber As Integer)
         ExStockList()
         Dim row = Main.dgExStock.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(0).Value) = StockNumber)
@@ -128,11 +128,11 @@ Public Class SalesTests
         Main.tsmiEditSI.PerformClick()
     End Sub
 
-    ' C3, C5, C1, C2: the sale is saved with its dealer and purchaser details, the vehicle leaves stock, the sale is
+    ' The sale is saved with its dealer and purchaser details, the vehicle leaves stock, the sale is
     ' booked in the cash book, and the ex-stock list shows it with its price and details, then (from the list's
     ' header menu) with its make and days in stock too.
     <Fact>
-    Public Sub C3_C5_C1_RaisedSalesInvoiceIsSavedAndListedExStock()
+    Public Sub RaisedSalesInvoiceIsSavedAndListedExStock()
         Dim list As List(Of String) = Nothing
         Dim shown = Sell(1, Sub(f) Later(f, f.btnSave))
         Run(Sub()
@@ -152,10 +152,10 @@ Public Class SalesTests
         Assert.Contains(ds.CBInvoices, Function(i) i.StockNumber = 1 AndAlso i.InvoiceAmount = 6000D)
     End Sub
 
-    ' H1, H2: Settings > Preferences > "Set up Warranty values...": a warranty type added, edited, made the default
+    ' Settings > Preferences > "Set up Warranty values...": a warranty type added, edited, made the default
     ' and listed in the warranties report.
     <Fact>
-    Public Sub H1_H2_WarrantyTypeIsAddedEditedMadeDefaultAndReported()
+    Public Sub WarrantyTypeIsAddedEditedMadeDefaultAndReported()
         Dim stage = 0
         Dim names As New List(Of String)
         Dim shown = Run(Sub() Main.tsmiPreferences.PerformClick(),
@@ -193,10 +193,10 @@ Public Class SalesTests
         Assert.Contains(shown, Function(t) t.StartsWith("Current Warranty Types | ") AndAlso t.Contains("Gold 12 months"))
     End Sub
 
-    ' C11: the part exchange's registration looked up from the sale ("Lookup") fills the P/X vehicle's details; the
+    ' The part exchange's registration looked up from the sale ("Lookup") fills the P/X vehicle's details; the
     ' look-up's sound (LookUpDone.wav beside the runner) is played.
     <Fact>
-    Public Sub C11_PartExchangeRegistrationLookUpFillsItsDetails()
+    Public Sub PartExchangeRegistrationLookUpFillsItsDetails()
         Dim found As String = Nothing
         Dim shown = Sell(1, Sub(s)
                                 s.tbPXReg.Text = "AB12 CDE"
@@ -213,9 +213,9 @@ Public Class SalesTests
         Assert.Empty(shown)
     End Sub
 
-    ' H1: of the warranty types, the one picked in the list is deleted (AUTH) and only it goes.
+    ' Of the warranty types, the one picked in the list is deleted (AUTH) and only it goes.
     <Fact>
-    Public Sub H1_PickedWarrantyTypeIsDeleted()
+    Public Sub PickedWarrantyTypeIsDeleted()
         For Each name In {"Bronze", "Gold", "Silver"}
             Dim W = CType(ds.Warranty.NewRow(), MTAv3DataSet.WarrantyRow)
             W.WarrantyType = name : W.Company = "Cover Ltd" : W.DealerPrice = 250 : W.DealerCost = 100 : W.VAT = "No"
@@ -244,10 +244,10 @@ Public Class SalesTests
         Assert.Equal({"Bronze", "No warranty implied or given", "Silver"}, ds.Warranty.Select(Function(r) r.WarrantyType).OrderBy(Function(n) n))
     End Sub
 
-    ' H1: a warranty type added with no type: Finished leaves the window open and nothing saved; the type given, saved.
+    ' A warranty type added with no type: Finished leaves the window open and nothing saved; the type given, saved.
     ' Another added and cancelled adds nothing.
     <Fact>
-    Public Sub H1_WarrantyWithoutATypeStaysOpen()
+    Public Sub WarrantyWithoutATypeStaysOpen()
         Dim typed As New Queue(Of String)({"", "Gold 12 months", "Silver 6 months"})
         Dim unsaved As String() = Nothing
         Dim stage = 0
@@ -272,10 +272,10 @@ Public Class SalesTests
         Assert.Equal({"Gold 12 months", "No warranty implied or given"}, ds.Warranty.Select(Function(r) r.WarrantyType).OrderBy(Function(n) n))
     End Sub
 
-    ' G2, G5, G1, G3, G6, G4: a finance company added from the Finance menu with its address found by the postcode
+    ' A finance company added from the Finance menu with its address found by the postcode
     ' look-up, listed, edited, found by the search, deleted.
     <Fact>
-    Public Sub G1_G6_FinanceCompanyIsAddedListedEditedSearchedAndDeleted()
+    Public Sub FinanceCompanyIsAddedListedEditedSearchedAndDeleted()
         Dim names As New List(Of String), addresses As New List(Of String)
         Dim shown = Run(Sub()
                                   Main.tsmiAddFinance.PerformClick()
@@ -323,9 +323,9 @@ Public Class SalesTests
         Assert.Equal(0, ds.FinanceCompanies.Count)
     End Sub
 
-    ' G3: a finance company opened from the list, its address changed and saved: the new address is kept.
+    ' A finance company opened from the list, its address changed and saved: the new address is kept.
     <Fact>
-    Public Sub G3_FinanceCompanysNewAddressIsKept()
+    Public Sub FinanceCompanysNewAddressIsKept()
         Dim Lender = CType(ds.FinanceCompanies.NewRow(), MTAv3DataSet.FinanceCompaniesRow)
         Lender.CompanyName = "Car Loans Ltd" : Lender.Address = "2 Bank St, Leeds"
         ds.FinanceCompanies.Rows.Add(Lender) : FinanceTableAdapter.Update(Lender)
@@ -346,10 +346,10 @@ Public Class SalesTests
         Assert.Equal("7 New Road, York", ds.FinanceCompanies.Single().Address)
     End Sub
 
-    ' C5, C9, H3, C14: a sale on finance (the company picked in fmFinanceCompanies), with a warranty, road tax and a
+    ' A sale on finance (the company picked in fmFinanceCompanies), with a warranty, road tax and a
     ' deposit, exported VAT-exempt (no VAT on the sale).
     <Fact>
-    Public Sub C5_C9_H3_C14_ExportSaleOnFinanceWithWarrantyAndRoadTaxIsSaved()
+    Public Sub ExportSaleOnFinanceWithWarrantyAndRoadTaxIsSaved()
         Dim Lender = CType(ds.FinanceCompanies.NewRow(), MTAv3DataSet.FinanceCompaniesRow)
         Lender.CompanyName = "Car Loans Ltd" : Lender.Address = "2 Bank St, Leeds"
         ds.FinanceCompanies.Rows.Add(Lender) : FinanceTableAdapter.Update(Lender)
@@ -382,10 +382,10 @@ Public Class SalesTests
         Assert.Equal({"Gold 12 months", "250.00", "150.00", "1", "0"}, {SI.Warranty_Type, SI.Warranty_DealerPrice.ToString("0.00"), SI.RoadTax_Amount.ToString("0.00"), SI.Exported.ToString, SI.VATRate.ToString})
     End Sub
 
-    ' C3, disposal: from the vehicle's purchase invoice "Raise Sales Invoice / Dispose...", repossessed; "view it
+    ' Disposal: from the vehicle's purchase invoice "Raise Sales Invoice / Dispose...", repossessed; "view it
     ' now?" Yes opens its record.
     <Fact>
-    Public Sub C3_RepossessedVehicleIsRecordedAndItsRecordOpens()
+    Public Sub RepossessedVehicleIsRecordedAndItsRecordOpens()
         AddVehicle(1)
         Dim raised = False, viewed As String = Nothing
         Run(Sub() Main.EditInStockVehicle(0, False, False, 1, True, False),
@@ -402,11 +402,11 @@ Public Class SalesTests
         Assert.Equal({"Repossessed", "False"}, {ds.PurchaseInvoice.FindByStockNumber(1).DisposalMethod, ds.PurchaseInvoice.FindByStockNumber(1).InStock.ToString})
     End Sub
 
-    ' C5, C8, C15: the part exchange taken into stock at its allowance with its over-allowance (fmOverAllowance) and
+    ' The part exchange taken into stock at its allowance with its over-allowance (fmOverAllowance) and
     ' the finance still owed on it settled (fmPXFinanceSettlement), all from the sale's Finished; then its record
     ' viewed from the sale ("View P/X record").
     <Fact>
-    Public Sub C5_C8_PartExchangeGoesIntoStockWithOverAllowanceAndSettlement()
+    Public Sub PartExchangeGoesIntoStockWithOverAllowanceAndSettlement()
         Dim overAllowance As String = Nothing
         Dim shown = Sell(1, Sub(s)
                                 s.tbSIPXAllowance.Text = "1000" : s.tbPXReg.Text = "PX1 ABC" : s.tbPXMake.Text = "Vauxhall" : s.tbPXModel.Text = "Astra"
@@ -448,11 +448,11 @@ Public Class SalesTests
         Assert.Contains(shown, Function(t) t.StartsWith("fmPI: ") AndAlso t.Contains("2"))
     End Sub
 
-    ' C4, C7, C10, C13, C15, C12, C6: a sold vehicle's invoice opened from the ex-stock list, stepped to the other
+    ' A sold vehicle's invoice opened from the ex-stock list, stepped to the other
     ' sale, printed, analysed, its purchase invoice viewed, a cash-book invoice started for it; then that sale deleted
     ' from the list, so its vehicle is back in stock.
     <Fact>
-    Public Sub C4_C6_SalesInvoiceIsViewedSteppedPrintedAnalysedThenDeleted()
+    Public Sub SalesInvoiceIsViewedSteppedPrintedAnalysedThenDeleted()
         Sell(1, Sub(s) Later(s, s.btnSave))
         Sell(2, Sub(s) Later(s, s.btnSave))
         Dim stage = 0

@@ -41,10 +41,10 @@ Public Class SqlServerTests
                End Function
     End Function
 
-    ' A3, L3, L4: the first start-up password adds the dealer's row; changing the start-up password and setting the
+    ' The first start-up password adds the dealer's row; changing the start-up password and setting the
     ' cash-book password change it there and in Settings, and each change is mailed to the dealer.
     <Fact>
-    Public Sub A3_L3_L4_PasswordsKeptOnTheServer()
+    Public Sub PasswordsKeptOnTheServer()
         Call New fmHMRCPassword().AddToAdminPage(id)
         Assert.Equal("Startup123", Query($"SELECT Password FROM UserPasswords WHERE DealerId = {id}"))
 
@@ -65,9 +65,9 @@ Public Class SqlServerTests
         Assert.Contains("'CashBook789'", sent(1))
     End Sub
 
-    ' I2: a VAT submission is registered on the server: inserted, then updated on a repeat (the duplicate key).
+    ' A VAT submission is registered on the server: inserted, then updated on a repeat (the duplicate key).
     <Fact>
-    Public Sub I2_VATSubmissionInsertedThenUpdated()
+    Public Sub VATSubmissionInsertedThenUpdated()
         Dim f = LorroTec.My.MyProject.Forms.fm1
         For Each vrn In {"GB111", "GB222"}
             mysettings.Dealer_VATNumber = vrn

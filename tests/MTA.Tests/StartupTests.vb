@@ -89,7 +89,7 @@ Public Class StartupTests
     End Function
 
     <Fact>
-    Public Sub A1_StartsOnTheDealersDataFileAfterTheStartUpPasswordWithTheInStockList()
+    Public Sub StartsOnTheDealersDataFileAfterTheStartUpPasswordWithTheInStockList()
         Dim dir = DealerWithACar("a1")
         Dim stock As New List(Of String)
         Dim splashShownAndClosed = False
@@ -104,10 +104,10 @@ Public Class StartupTests
         EndDealer(dir)
     End Sub
 
-    ' B2, C2, D2: in the started program, a right click with the pointer on the column header of the in-stock, ex-stock
+    ' In the started program, a right click with the pointer on the column header of the in-stock, ex-stock
     ' and sale-or-return lists opens each list's column menu.
     <Fact>
-    Public Sub B2_C2_D2_ARightClickOnAListsColumnHeaderOpensItsColumnMenu()
+    Public Sub ARightClickOnAListsColumnHeaderOpensItsColumnMenu()
         Dim dir = DealerWithACar("b2")
         Dim columnMenus As New List(Of Boolean)
         Start(AddressOf LogIn, Sub(main)
@@ -136,8 +136,8 @@ Public Class StartupTests
     ' The shipped empty data file: fmFirstUse (a new user), fmSettings, the start-up password set, the main window; then
     ' Exit, declining the online backups.
     <Fact>
-    Public Sub A2_FirstStartOfANewUserTakesTheDealerDetailsAndAStartUpPassword()
-        Dim run = Ending(NameOf(A2_FirstStartOfANewUserTakesTheDealerDetailsAndAStartUpPassword),
+    Public Sub FirstStartOfANewUserTakesTheDealerDetailsAndAStartUpPassword()
+        Dim run = Ending(NameOf(FirstStartOfANewUserTakesTheDealerDetailsAndAStartUpPassword),
                          Function(w)
                              If TypeOf w Is fmFirstUse Then
                                  CType(w, fmFirstUse).radbtnNewUser.Checked = True
@@ -167,8 +167,8 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub A3_AWrongStartUpPasswordTwiceClosesTheProgram()
-        Dim answered = Ending(NameOf(A3_AWrongStartUpPasswordTwiceClosesTheProgram),
+    Public Sub AWrongStartUpPasswordTwiceClosesTheProgram()
+        Dim answered = Ending(NameOf(AWrongStartUpPasswordTwiceClosesTheProgram),
                               Function(w)
                                   If TypeOf w Is fmHMRCPassword Then
                                       CType(w, fmHMRCPassword).tbPassword.Text = "Wrong1234"
@@ -187,8 +187,8 @@ Public Class StartupTests
 
     ' The time service (here one of the test's own, on 127.0.0.1) is two days ahead of this computer's clock.
     <Fact>
-    Public Sub A5_AClockSetBackAgainstTheTimeServiceClosesTheProgram()
-        Dim answered = Ending(NameOf(A5_AClockSetBackAgainstTheTimeServiceClosesTheProgram),
+    Public Sub AClockSetBackAgainstTheTimeServiceClosesTheProgram()
+        Dim answered = Ending(NameOf(AClockSetBackAgainstTheTimeServiceClosesTheProgram),
                               Function(w)
                                   If Not TypeOf w Is fmClosingOnClockReset Then Return LogIn(w)
                                   w.BeginInvoke(New Action(AddressOf CType(w, fmClosingOnClockReset).Button1.PerformClick))
@@ -224,8 +224,8 @@ Public Class StartupTests
     ' File > Exit presses the header's Exit button: with automatic online backups off they are recommended (and here
     ' turned on), the data file is backed up to the backup server and the program ends.
     <Fact>
-    Public Sub A6_ExitRecommendsAndMakesTheOnlineBackupThenEnds()
-        Dim answered = Ending(NameOf(A6_ExitRecommendsAndMakesTheOnlineBackupThenEnds),
+    Public Sub ExitRecommendsAndMakesTheOnlineBackupThenEnds()
+        Dim answered = Ending(NameOf(ExitRecommendsAndMakesTheOnlineBackupThenEnds),
                               Function(w)
                                   If Not TypeOf w Is fmRecommendOnlineBackup Then Return LogIn(w)
                                   CType(w, fmRecommendOnlineBackup).btnSave.PerformClick()
@@ -236,8 +236,8 @@ Public Class StartupTests
 
     ' With no input for TimeOutSetting minutes (here 1.2 seconds) fmTimeOut counts down 30 seconds and ends the program.
     <Fact>
-    Public Sub A7_NoInputForTheTimeOutOpensFmTimeOutWhichEndsTheProgram()
-        Dim answered = Ending(NameOf(A7_NoInputForTheTimeOutOpensFmTimeOutWhichEndsTheProgram),
+    Public Sub NoInputForTheTimeOutOpensFmTimeOutWhichEndsTheProgram()
+        Dim answered = Ending(NameOf(NoInputForTheTimeOutOpensFmTimeOutWhichEndsTheProgram),
                               Function(w) If(TypeOf w Is fmTimeOut, "fmTimeOut", LogIn(w)),
                               after:=Sub(main)
                                          mysettings.TimeOutSetting = 0.02

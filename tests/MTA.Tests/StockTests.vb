@@ -1,7 +1,7 @@
 Imports LorroTec
 Imports LorroTec.m1
 
-' 002_LorroTec, jobs B (in-stock vehicles, purchase invoices) and D (sale-or-return vehicles), run from fm1's
+' 002_LorroTec, in-stock vehicles with their purchase invoices, and sale-or-return vehicles, run from fm1's
 ' menus and buttons into fmPI and its dialogs on a dealer made by NewDealer.
 Public Class StockTests
     Implements IDisposable
@@ -71,7 +71,7 @@ Public Class StockTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
-    ' B1, B2, B3, B8: In Stock > Add a vehicle, the pointer resting on a field with a tip; the supplier added in
+    ' In Stock > Add a vehicle, the pointer resting on a field with a tip; the supplier added in
     ' fmContacts; Finished saves the PI and its cash-book invoice; Cancel saves nothing; the list shows the vehicle,
     ' with the make column once chosen.
     <Fact>
@@ -95,7 +95,7 @@ Public Class StockTests
         Assert.True(mysettings.ShowMakeOnPIList)
     End Sub
 
-    ' B4, B5, B6, B22: double-click a vehicle in the list, step to the other one in fmPI, change its SIV and, once
+    ' Double-click a vehicle in the list, step to the other one in fmPI, change its SIV and, once
     ' Select/Update Additional Details lets them be edited, its additional details; delete the first.
     <Fact>
     Public Sub EditStepThroughAndDeleteVehicles()
@@ -128,7 +128,7 @@ Public Class StockTests
         Assert.Equal("Full service history", PI.ADDITIONAL_DETAILS)
         Assert.Equal(4500D, ds.CBInvoices.Single().InvoiceAmount)
     End Sub
-    ' D1-D5, D7: SOR > Add a vehicle to SOR stock; the list; double-click it, print its agreement at a 10%
+    ' SOR > Add a vehicle to SOR stock; the list; double-click it, print its agreement at a 10%
     ' commission and change its price; remove it.
     <Fact>
     Public Sub AddEditPrintAndRemoveASaleOrReturnVehicle()
@@ -163,7 +163,7 @@ Public Class StockTests
         Reload()
         Assert.Empty(ds.SORVehicles)
     End Sub
-    ' B9, B10, B11, B17, B21: in a vehicle's fmPI, the retail margin analysis and its print (with the vehicle's SIV and
+    ' In a vehicle's fmPI, the retail margin analysis and its print (with the vehicle's SIV and
     ' retail price), the PDI sheet, the purchase-invoice report and the further-checks window; then the in-stock list
     ' printed as displayed.
     <Fact>
@@ -188,7 +188,7 @@ Public Class StockTests
         Assert.Contains("StockList.rpt", shown.Last())
         Assert.Contains("20 (AB12 CDE) N/A Ford Focus (52,000 miles)", shown.Last())
     End Sub
-    ' B15, B16, B13: search by registration in fmSearch and open the vehicle found; go to a stock number from the
+    ' Search by registration in fmSearch and open the vehicle found; go to a stock number from the
     ' In Stock menu; Enter Invoice for the stock number goes to the cash book's new invoice.
     <Fact>
     Public Sub SearchGoToAndEnterAnInvoiceForAVehicle()
@@ -216,7 +216,7 @@ Public Class StockTests
         Assert.Equal("1 vehicle(s) found.", found)
     End Sub
 
-    ' D6: a sold SOR vehicle taken into stock from its fmPI: its PI is raised, its purchase saved in the cash book and
+    ' A sold SOR vehicle taken into stock from its fmPI: its PI is raised, its purchase saved in the cash book and
     ' the SOR record goes.
     <Fact>
     Public Sub TakeASoldSaleOrReturnVehicleIntoStock()
@@ -271,7 +271,7 @@ Public Class StockTests
         fm.dgInStock_CellDoubleClick(fm.dgInStock, New DataGridViewCellEventArgs(0, fm.dgInStock.CurrentRow.Index))
     End Sub
 
-    ' B7: in a new vehicle's fmPI, Get DVLA Lookup fills its details from the look-up server; an unknown
+    ' In a new vehicle's fmPI, Get DVLA Lookup fills its details from the look-up server; an unknown
     ' registration is reported not found.
     <Fact>
     Public Sub LookUpARegistration()
@@ -296,7 +296,7 @@ Public Class StockTests
         Assert.Empty(ds.PurchaseInvoice)
     End Sub
 
-    ' B19: a registration looked up (fmInvoiceLookup writes the month's look-up log); View > Lookup records, then
+    ' A registration looked up (fmInvoiceLookup writes the month's look-up log); View > Lookup records, then
     ' "View lookup record files." lists that log; a click on its row opens the vehicle of that registration.
     <Fact>
     Public Sub ListTheLookupRecordsAndOpenAVehicleFromThem()
@@ -323,7 +323,7 @@ Public Class StockTests
         Assert.Matches("^AB12 CDE .5,000.00$", opened)
     End Sub
 
-    ' B22, B14, B6: a sold vehicle's missing selling price asked for (fmEnterSellingPrice); its part exchange opened
+    ' A sold vehicle's missing selling price asked for (fmEnterSellingPrice); its part exchange opened
     ' from the list, and its sale from there; the part exchange deleted, with the sale it came in on and its
     ' purchase's cash-book invoice and payment.
     <Fact>
@@ -371,7 +371,7 @@ Public Class StockTests
         Assert.Empty(ds.CashBookPayments)
     End Sub
 
-    ' B9, B13, B18: in a vehicle's margin analysis (fmMargin) its cash-book invoices show ex VAT and VAT, one is edited
+    ' In a vehicle's margin analysis (fmMargin) its cash-book invoices show ex VAT and VAT, one is edited
     ' and another deleted; then In Stock > Print a list for a particular date.
     <Fact>
     Public Sub EditAndDeleteInvoicesInTheMarginAnalysisThenPrintStockOnADate()
@@ -427,7 +427,7 @@ Public Class StockTests
                          End Sub, Steps({[Do]("fmPI", Sub(w) CType(w, fmPI).btnImported.PerformClick())}.Concat(acts).ToArray()))
     End Function
 
-    ' B12: an NI dealer's vehicle bought six months ago: "Imported (GB->NI)" records its import, the delivery address
+    ' An NI dealer's vehicle bought six months ago: "Imported (GB->NI)" records its import, the delivery address
     ' found by the postcode look-up; opened again, it is revalued (fmRevalue); opened once more, the revaluation undone.
     <Fact>
     Public Sub RecordRevalueAndUndoAnImportToNorthernIreland()

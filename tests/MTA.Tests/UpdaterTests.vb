@@ -3,7 +3,7 @@ Public Class UpdaterTests
 
     ' Started as m1.CheckForUpgrade starts it, from LorroTec's folder.
     <Fact>
-    Public Sub U1_EndsLorroTecDownloadsTheNewFilesAndStartsItAgain()
+    Public Sub EndsLorroTecDownloadsTheNewFilesAndStartsItAgain()
         Dim work = NewFolder("u1")
         Dim app = CopyOfLorroTec(work)
         Dim ftp = Path.Combine(ServerRoot, "ftp", "httpdocs", "lorrotec", "buildupdates")

@@ -26,7 +26,7 @@ Public Class VersionCheckerTests
     ' LorroTec, started from its folder on a dealer's data file, finds the newer version at start-up and starts the
     ' checker from its folder (m1.CheckForUpgrade), which ends it, unpacks the update and starts the new program.
     <Fact>
-    Public Sub V1_DownloadsAndUnpacksTheUpdateThenStartsLorroTec()
+    Public Sub DownloadsAndUnpacksTheUpdateThenStartsLorroTec()
         Dim work = NewFolder("v1")
         Dim app = CopyOfLorroTec(work)
         ' The new program is named as the checker starts it: lorrotec.exe (Linux names keep their case).
@@ -60,7 +60,7 @@ Public Class VersionCheckerTests
 
     ' Without the location file it says so, mails support and ends itself (End).
     <Fact>
-    Public Sub V1_WithoutTheLocationFileSaysSoMailsSupportAndEnds()
+    Public Sub WithoutTheLocationFileSaysSoMailsSupportAndEnds()
         Dim mail = Path.Combine(ServerRoot, "mail")
         Dim before = If(Directory.Exists(mail), Directory.GetFiles(mail).Length, 0)
         Using checker = StartChecker(NewFolder("v1-temp"))
