@@ -394,21 +394,21 @@ Partial Public Class fm1
         End Try
     End Function
     Private Sub EditSORVehicle(Reg As String)
-        Dim fmr As New fmPI
+        Dim purchaseForm As New fmPI
         Dim sr As MTAv3DataSet.SORVehiclesRow = Nothing
-        LoadSORState(fmr, Reg, False)
-        fmr.lblStockNumberlbl.Text = "Registration :   "
-        fmr.btnRaiseSI.Enabled = True
-        fmr.IsPIorSor = fmPI.PIorSor.Sor
-        fmr.ShowDialog()
+        LoadSORState(purchaseForm, Reg, False)
+        purchaseForm.lblStockNumberlbl.Text = "Registration :   "
+        purchaseForm.btnRaiseSI.Enabled = True
+        purchaseForm.IsPIorSor = fmPI.PIorSor.Sor
+        purchaseForm.ShowDialog()
         ' The lookup uses the registration as it stands after the dialog closes, so the save finds
         ' the row only if that registration is in ds.SORVehicles.
-        If Not fmr.tbRegistration.Text = "" Then
-            sr = ds.SORVehicles.FindByReg(fmr.tbRegistration.Text)
+        If Not purchaseForm.tbRegistration.Text = "" Then
+            sr = ds.SORVehicles.FindByReg(purchaseForm.tbRegistration.Text)
             ' An unknown registration ends here, so the SOR grid and title are not redrawn. A
             ' cleared registration skips the save but still redraws.
             If sr Is Nothing Then Exit Sub
-            SaveSOR(sr, fmr, False)
+            SaveSOR(sr, purchaseForm, False)
         End If
         DrawSorGrid()
         ' Counts use digit grouping, so 1234 vehicles shows as "1,234". SIVTotal is shown with 2

@@ -178,13 +178,13 @@ Partial Public Class fm1
 
 
             Try
-                Dim z As String
+                Dim savedFilter As String
                 Dim NewContactsRow As MTAv3DataSet.ContactsRow
                 Dim ContactsEditForm As New fmContact
 
                 ' Keep the current filter so it can be put back if the dialog is cancelled.
                 ' RemoveFilter clears it.
-                z = ContactsSource.Filter
+                savedFilter = ContactsSource.Filter
 
                 ContactsSource.RemoveFilter()
                 ContactsEditForm.NewContact = True
@@ -244,9 +244,9 @@ Partial Public Class fm1
                     ContactsSource.CancelEdit()
                     ' In VB, comparing a String with Nothing is also True for "", so the filter is
                     ' restored only when it was non-empty.
-                    If z = Nothing Then
+                    If savedFilter = Nothing Then
                     Else
-                        ContactsSource.Filter = z
+                        ContactsSource.Filter = savedFilter
                     End If
 
                     Return 0

@@ -137,7 +137,7 @@ Partial Public Class fm1
             ' A DBNull cell gives an empty string. An empty or non-numeric stock number leaves
             ' without a message, and only a numeric value raises the invoice.
             If dgExStock.CurrentRow.Cells("StockNumber").Value.ToString <> String.Empty Then
-                If IsNumeric(dgExStock.CurrentRow.Cells("StockNumber").Value.ToString.ToString) And dgExStock.CurrentRow.Cells("StockNumber").Value.ToString.ToString <> "" Then
+                If IsNumeric(dgExStock.CurrentRow.Cells("StockNumber").Value.ToString) And dgExStock.CurrentRow.Cells("StockNumber").Value.ToString <> "" Then
                     AddInvoice("", dgExStock.CurrentRow.Cells("StockNumber").Value.ToString, Nothing)
                 Else : Exit Sub
                 End If

@@ -397,7 +397,7 @@ Partial Public Class fm1
         DrawPIGrid()
     End Sub
 
-    Private Sub tsmiBackupCurrent2_Click(sender As Object, e As EventArgs) Handles tsmiBackupCurrent.Click
+    Private Sub tsmiBackupCurrent_Click(sender As Object, e As EventArgs) Handles tsmiBackupCurrent.Click
         If MessageBox.Show("In the ordinary course of events, it should not be necessary to save data to a local file." _
            & vbCrLf & vbCrLf _
            & "Backing up data is best done via the Backup Menu and saving to the MTA server (recommeded automatically when the program closes)",

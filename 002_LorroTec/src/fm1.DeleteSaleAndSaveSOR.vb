@@ -347,158 +347,155 @@ Partial Public Class fm1
     ''' </summary>
     Public Sub SaveSOR(ByVal SOR As MTAv3DataSet.SORVehiclesRow, PIfm As fmPI, ByVal IsNewSOR As Boolean)
 
-        ' NS refers to the same row as SOR, so every assignment below changes SOR.
-        Dim NS As MTAv3DataSet.SORVehiclesRow = SOR
-
-        NS.Reg = PIfm.tbRegistration.Text
-        NS.DateOfAcquisition = PIfm.dtpkrDateOfPurchase.Value.Date
-        NS.StaffNameAcquiring = PIfm.tbStaffName.Text
-        NS.Private_Comments = PIfm.rtbPrivateComments.Text
-        NS.Supplier_Name = PIfm.lblSupplierContact.Text
-        NS.Supplier_CompanyName = PIfm.lblSupplierCompany.Text
+        SOR.Reg = PIfm.tbRegistration.Text
+        SOR.DateOfAcquisition = PIfm.dtpkrDateOfPurchase.Value.Date
+        SOR.StaffNameAcquiring = PIfm.tbStaffName.Text
+        SOR.Private_Comments = PIfm.rtbPrivateComments.Text
+        SOR.Supplier_Name = PIfm.lblSupplierContact.Text
+        SOR.Supplier_CompanyName = PIfm.lblSupplierCompany.Text
         ' The supplier is looked up by company name when one is shown, otherwise by contact name.
         If PIfm.lblSupplierCompany.Text <> "" Then
-            NS.Supplier_ID = GetContactID(PIfm.lblSupplierCompany.Text)
+            SOR.Supplier_ID = GetContactID(PIfm.lblSupplierCompany.Text)
         Else
-            NS.Supplier_ID = GetContactID(PIfm.lblSupplierContact.Text)
+            SOR.Supplier_ID = GetContactID(PIfm.lblSupplierContact.Text)
         End If
-        NS.Supplier_Telephone = PIfm.lblSupplierTel.Text
-        NS.Supplier_Fax = PIfm.lblSupplierFax.Text
-        NS.Supplier_Mobile = PIfm.lblSupplierMobile.Text
-        NS.Supplier_Email = PIfm.lblSupplierEmailAddress.Text
-        NS.Supplier_URL = PIfm.lblSupplierURL.Text
-        NS.Make = PIfm.tbMake.Text
-        NS.Model = PIfm.tbModel.Text
-        NS.Plate = PIfm.tbPlate.Text
-        NS.ChassisNumber = PIfm.tbChassisNo.Text
-        NS.EngineNumber = PIfm.tbEngineNo.Text
-        NS.Colour = PIfm.cboxColour.Text
-        NS.DOR = PIfm.dtpkrDateReg.Value.Date
+        SOR.Supplier_Telephone = PIfm.lblSupplierTel.Text
+        SOR.Supplier_Fax = PIfm.lblSupplierFax.Text
+        SOR.Supplier_Mobile = PIfm.lblSupplierMobile.Text
+        SOR.Supplier_Email = PIfm.lblSupplierEmailAddress.Text
+        SOR.Supplier_URL = PIfm.lblSupplierURL.Text
+        SOR.Make = PIfm.tbMake.Text
+        SOR.Model = PIfm.tbModel.Text
+        SOR.Plate = PIfm.tbPlate.Text
+        SOR.ChassisNumber = PIfm.tbChassisNo.Text
+        SOR.EngineNumber = PIfm.tbEngineNo.Text
+        SOR.Colour = PIfm.cboxColour.Text
+        SOR.DOR = PIfm.dtpkrDateReg.Value.Date
         ' Non-numeric mileage is stored as 0.
         If IsNumeric(PIfm.tbMileage.Text) Then
-            NS.Mileage = CInt(PIfm.tbMileage.Text)
+            SOR.Mileage = CInt(PIfm.tbMileage.Text)
         Else
-            NS.Mileage = 0
+            SOR.Mileage = 0
         End If
         Try
             ' A blank or non-numeric value is stored as 0. So is one that fails to convert, and
             ' that failure is also logged. The two prices below follow the same rule.
             If IsNumeric(PIfm.tbSIV.Text) Then
-                NS.SIV = CDec(PIfm.tbSIV.Text)
+                SOR.SIV = CDec(PIfm.tbSIV.Text)
             Else
-                NS.SIV = 0
+                SOR.SIV = 0
             End If
         Catch ex As Exception
-            NS.SIV = 0
+            SOR.SIV = 0
             AddLogOnLine(ex.Message & "SaveSOR-4252 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
 
         Try
             If IsNumeric(PIfm.tbTradePrice.Text) Then
-                NS.TradePrice = CDec(PIfm.tbTradePrice.Text)
+                SOR.TradePrice = CDec(PIfm.tbTradePrice.Text)
             Else
-                NS.TradePrice = 0
+                SOR.TradePrice = 0
             End If
         Catch ex As Exception
-            NS.TradePrice = 0                               'TradePrice is being replaced by SIV
+            SOR.TradePrice = 0                               'TradePrice is being replaced by SIV
             AddLogOnLine(ex.Message & "SaveSOR-4264 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
 
         Try
             If IsNumeric(PIfm.tbRRP.Text) Then
-                NS.Price = CDec(PIfm.tbRRP.Text)
+                SOR.Price = CDec(PIfm.tbRRP.Text)
             Else
-                NS.Price = 0
+                SOR.Price = 0
             End If
         Catch ex As Exception
-            NS.Price = 0
+            SOR.Price = 0
             AddLogOnLine(ex.Message & "SaveSOR-4274 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
-        NS.InStock = False
-        NS.Public_Comments = PIfm.rtbInvoiceComments.Text
-        NS.CC = PIfm.tbEngcc.Text
-        NS.FUEL = PIfm.tbFuel.Text
-        NS.FORWARD_GEARS_COUNT = PIfm.tbGears.Text
-        NS.ADDITIONAL_DETAILS = PIfm.RichTextBoxFetched.Text ' nb, this is being used to log the car details used when fetching details for autotrader, if this turns out to be true detailing how the added details can be converted into the full MTA specification.
+        SOR.InStock = False
+        SOR.Public_Comments = PIfm.rtbInvoiceComments.Text
+        SOR.CC = PIfm.tbEngcc.Text
+        SOR.FUEL = PIfm.tbFuel.Text
+        SOR.FORWARD_GEARS_COUNT = PIfm.tbGears.Text
+        SOR.ADDITIONAL_DETAILS = PIfm.RichTextBoxFetched.Text ' nb, this is being used to log the car details used when fetching details for autotrader, if this turns out to be true detailing how the added details can be converted into the full MTA specification.
         If PIfm.cbModelLookedUp.CheckState = CheckState.Checked Then
-            NS.MODELB = True
+            SOR.MODELB = True
         Else
-            NS.MODELB = False
+            SOR.MODELB = False
         End If
         If PIfm.cbFirstRegLookedUp.CheckState = CheckState.Checked Then
-            NS.DORB = True
+            SOR.DORB = True
         Else
-            NS.DORB = False
+            SOR.DORB = False
         End If
         If PIfm.cbEngineNoLookedUp.CheckState = CheckState.Checked Then
-            NS.ENGINENUMBERB = True
+            SOR.ENGINENUMBERB = True
         Else
-            NS.ENGINENUMBERB = False
+            SOR.ENGINENUMBERB = False
         End If
         If PIfm.cbVINlookedup.CheckState = CheckState.Checked Then
-            NS.CHASSISNUMBERB = True
+            SOR.CHASSISNUMBERB = True
         Else
-            NS.CHASSISNUMBERB = False
+            SOR.CHASSISNUMBERB = False
         End If
         If PIfm.cbColourLookedUp.CheckState = CheckState.Checked Then
-            NS.COLOURB = True
+            SOR.COLOURB = True
         Else
-            NS.COLOURB = False
+            SOR.COLOURB = False
         End If
         If PIfm.cbCCLookedUp.CheckState = CheckState.Checked Then
-            NS.CCB = True
+            SOR.CCB = True
         Else
-            NS.CCB = False
+            SOR.CCB = False
         End If
         If PIfm.cbSeatsLookedUp.CheckState = CheckState.Checked Then
-            NS.SEATSB = True
+            SOR.SEATSB = True
         Else
-            NS.SEATSB = False
+            SOR.SEATSB = False
         End If
         If PIfm.cbFuelLookedUp.CheckState = CheckState.Checked Then
-            NS.FUELB = True
+            SOR.FUELB = True
         Else
-            NS.FUELB = False
+            SOR.FUELB = False
         End If
         If PIfm.cbDoorsLookedUp.CheckState = CheckState.Checked Then
-            NS.DOOR_COUNTB = True
+            SOR.DOOR_COUNTB = True
         Else
-            NS.DOOR_COUNTB = False
+            SOR.DOOR_COUNTB = False
         End If
         ' The gears flag comes from the text box colour rather than a check box: LemonChiffon
         ' counts as looked up.
         If PIfm.tbGears.BackColor = Color.LemonChiffon Then
-            NS.FORWARD_GEARS_COUNTB = True
+            SOR.FORWARD_GEARS_COUNTB = True
         Else
-            NS.FORWARD_GEARS_COUNTB = False
+            SOR.FORWARD_GEARS_COUNTB = False
         End If
-        NS.PREVIOUS_KEEPERS = PIfm.lblPREVIOUS_KEEPERS.Text
+        SOR.PREVIOUS_KEEPERS = PIfm.lblPREVIOUS_KEEPERS.Text
         If PIfm.cbAutomatic.CheckState = CheckState.Checked Then
-            NS.Automatic = True
+            SOR.Automatic = True
         Else
-            NS.Automatic = False
+            SOR.Automatic = False
         End If
-        NS.DRIVER_POSITION = PIfm.lblDriversPosition.Text
-        NS.Diesel = False
-        NS.DESCB = False
+        SOR.DRIVER_POSITION = PIfm.lblDriversPosition.Text
+        SOR.Diesel = False
+        SOR.DESCB = False
         If PIfm.cbMakeLookedUp.CheckState = CheckState.Checked Then
-            NS.MakeB = True
+            SOR.MakeB = True
         Else
-            NS.MakeB = False
+            SOR.MakeB = False
         End If
-        NS.DOOR_COUNT = PIfm.tbDrs.Text
-        NS.Doors = PIfm.tbDrs.Text
-        NS.SEATS = PIfm.tbSeats.Text
+        SOR.DOOR_COUNT = PIfm.tbDrs.Text
+        SOR.Doors = PIfm.tbDrs.Text
+        SOR.SEATS = PIfm.tbSeats.Text
 
         ' The separate address lines are cleared, and the whole supplier address is kept in
         ' SupplierAddress only.
-        NS.Supplier_Address1 = ""
-        NS.Supplier_Address2 = ""
-        NS.Supplier_Address3 = ""
-        NS.Supplier_Address4 = ""
-        NS.Supplier_Address5 = ""
-        NS.Supplier_PostCode = ""
-        NS.SupplierAddress = PIfm.lblSupplierAddress.Text
+        SOR.Supplier_Address1 = ""
+        SOR.Supplier_Address2 = ""
+        SOR.Supplier_Address3 = ""
+        SOR.Supplier_Address4 = ""
+        SOR.Supplier_Address5 = ""
+        SOR.Supplier_PostCode = ""
+        SOR.SupplierAddress = PIfm.lblSupplierAddress.Text
 
         'MOT
         If PIfm.chboxMOT.CheckState = CheckState.Unchecked Then
@@ -506,29 +503,26 @@ Partial Public Class fm1
             ' neither branch and leaves the MOT fields as they were.
             PIfm.lblMOTExpiryDate.Hide()
             PIfm.DateTimePickerMOT.Hide()
-            NS.SetMOTExpiryDateNull()
-            NS.HasMOT = 0
+            SOR.SetMOTExpiryDateNull()
+            SOR.HasMOT = 0
 
         ElseIf PIfm.chboxMOT.CheckState = CheckState.Checked Then
             ' Only a future expiry date gives HasMOT 1. A date of today or earlier counts as no
             ' MOT: today's date is stored, and the picker is reset and hidden.
             If PIfm.DateTimePickerMOT.Value.Date > Today.Date Then
                 PIfm.chboxMOT.CheckState = CheckState.Checked
-                NS.MOTExpiryDate = PIfm.DateTimePickerMOT.Value.Date
-                NS.HasMOT = 1
+                SOR.MOTExpiryDate = PIfm.DateTimePickerMOT.Value.Date
+                SOR.HasMOT = 1
             Else
                 PIfm.DateTimePickerMOT.Value = Today.Date
                 PIfm.lblMOTExpiryDate.Hide()
                 PIfm.DateTimePickerMOT.Hide()
-                NS.MOTExpiryDate = Today.Date
-                NS.HasMOT = 0
+                SOR.MOTExpiryDate = Today.Date
+                SOR.HasMOT = 0
             End If
         End If
 
-        NS.MilesOrKm = PIfm.lblMilesKm.Text
-
-        ' This clears only the alias. SOR still holds the filled row that is saved below.
-        NS = Nothing
+        SOR.MilesOrKm = PIfm.lblMilesKm.Text
 
         If IsNewSOR Then
 

@@ -112,10 +112,10 @@ Partial Public Class fm1
     End Sub
     Private Sub AddANewCategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddANewCategoryToolStripMenuItem.Click, MTAiAddCategory2.Click
 
-        Dim ff As New fmCategories
+        Dim categoriesForm As New fmCategories
         ' The category form is never shown; its add-button handler is called directly with Nothing
         ' for both arguments.
-        ff.btnAddCategory_Click(Nothing, Nothing)
+        categoriesForm.btnAddCategory_Click(Nothing, Nothing)
 
     End Sub
 

@@ -136,11 +136,11 @@ Partial Public Class fm1
                 ' Negative mileage gives no text.
                 Select Case sir.VehicleSold_Mileage
                     Case Is = 0
-                        Mileage = " (0 " & LCase(sir.MilesOrKm.ToString) & ")"
+                        Mileage = " (0 " & LCase(sir.MilesOrKm) & ")"
                     Case Is = 1
-                        Mileage = " (1 " & LCase(sir.MilesOrKm.ToString) & ")"
+                        Mileage = " (1 " & LCase(sir.MilesOrKm) & ")"
                     Case Is > 0
-                        Mileage = " (" & FormatNumber(sir.VehicleSold_Mileage, 0, TriState.True, TriState.False, TriState.True) & " " & LCase(sir.MilesOrKm.ToString) & ")"
+                        Mileage = " (" & FormatNumber(sir.VehicleSold_Mileage, 0, TriState.True, TriState.False, TriState.True) & " " & LCase(sir.MilesOrKm) & ")"
                     Case Else
                         Mileage = String.Empty
                 End Select
@@ -191,18 +191,18 @@ Partial Public Class fm1
         Dim F As String
         Dim T As String
 
-        Dim d1 As Integer = FromDate.Day
-        Dim m1 As Integer = FromDate.Month
-        Dim y1 As Integer = FromDate.Year
+        Dim startDay As Integer = FromDate.Day
+        Dim startMonth As Integer = FromDate.Month
+        Dim startYear As Integer = FromDate.Year
 
         ' DataView filters read date literals month first, e.g. day 3, month 2, year Y gives
         ' #2/3/Y#. Swapping the order would misread days up to 12.
-        F = "#" & m1.ToString & "/" & d1.ToString & "/" & y1.ToString & "#"
-        Dim d2 As Integer = ToDate.Day
-        Dim m2 As Integer = ToDate.Month
-        Dim y2 As Integer = ToDate.Year
+        F = "#" & startMonth.ToString & "/" & startDay.ToString & "/" & startYear.ToString & "#"
+        Dim endDay As Integer = ToDate.Day
+        Dim endMonth As Integer = ToDate.Month
+        Dim endYear As Integer = ToDate.Year
 
-        T = "#" & m2.ToString & "/" & d2.ToString & "/" & y2.ToString & "#"
+        T = "#" & endMonth.ToString & "/" & endDay.ToString & "/" & endYear.ToString & "#"
 
         If Condition = True Then
             CBInvoicesSource.Filter = "InvoiceDate >= " & F & " and InvoiceDate <= " & T & " and UserInvoice = True"

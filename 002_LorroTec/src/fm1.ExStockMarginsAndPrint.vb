@@ -247,30 +247,30 @@ Partial Public Class fm1
         Dim cellstyleMain As New DataGridViewCellStyle()
         Dim cellstyleSP As New DataGridViewCellStyle()
 
-        Dim fmxsd As New fmSelectDateRange
-        fmxsd.Text = "Select period for ex-stock margins to view."
-        fmxsd.dtTo.Value = Today.Date
+        Dim dateRange As New fmSelectDateRange
+        dateRange.Text = "Select period for ex-stock margins to view."
+        dateRange.dtTo.Value = Today.Date
         ' The default range is the twelve months ending today. DateAdd clamps to the last valid
         ' day, so a start of 29 February moves back to 28 February in a non-leap year.
-        fmxsd.dtFrom.Value = DateAdd(DateInterval.Month, -12, fmxsd.dtTo.Value)
-        If fmxsd.ShowDialog <> Windows.Forms.DialogResult.OK Then
+        dateRange.dtFrom.Value = DateAdd(DateInterval.Month, -12, dateRange.dtTo.Value)
+        If dateRange.ShowDialog <> Windows.Forms.DialogResult.OK Then
             Me.Cursor = Cursors.Default
             radbtnExStockMargins.Checked = False
             Exit Sub
         Else
-            StartDate = fmxsd.dtFrom.Value.Date
-            EndDate = fmxsd.dtTo.Value.Date
-            Dim d1 As Integer = Microsoft.VisualBasic.DateAndTime.Day(fmxsd.dtFrom.Value)
-            Dim m1 As Integer = Microsoft.VisualBasic.DateAndTime.Month(fmxsd.dtFrom.Value)
-            Dim y1 As Integer = Microsoft.VisualBasic.DateAndTime.Year(fmxsd.dtFrom.Value)
+            StartDate = dateRange.dtFrom.Value.Date
+            EndDate = dateRange.dtTo.Value.Date
+            Dim startDay As Integer = Microsoft.VisualBasic.DateAndTime.Day(dateRange.dtFrom.Value)
+            Dim startMonth As Integer = Microsoft.VisualBasic.DateAndTime.Month(dateRange.dtFrom.Value)
+            Dim startYear As Integer = Microsoft.VisualBasic.DateAndTime.Year(dateRange.dtFrom.Value)
             ' DataView filter literals are read month first, whatever the regional settings. Day 3
             ' of month 4 in year Y becomes #4/3/Y#.
-            StartDateString = "#" & m1.ToString & "/" & d1.ToString & "/" & y1.ToString & "#"
+            StartDateString = "#" & startMonth.ToString & "/" & startDay.ToString & "/" & startYear.ToString & "#"
 
-            Dim d2 As Integer = Microsoft.VisualBasic.DateAndTime.Day(fmxsd.dtTo.Value)
-            Dim m2 As Integer = Microsoft.VisualBasic.DateAndTime.Month(fmxsd.dtTo.Value)
-            Dim y2 As Integer = Microsoft.VisualBasic.DateAndTime.Year(fmxsd.dtTo.Value)
-            EndDateString = "#" & m2.ToString & "/" & d2.ToString & "/" & y2.ToString & "#"
+            Dim endDay As Integer = Microsoft.VisualBasic.DateAndTime.Day(dateRange.dtTo.Value)
+            Dim endMonth As Integer = Microsoft.VisualBasic.DateAndTime.Month(dateRange.dtTo.Value)
+            Dim endYear As Integer = Microsoft.VisualBasic.DateAndTime.Year(dateRange.dtTo.Value)
+            EndDateString = "#" & endMonth.ToString & "/" & endDay.ToString & "/" & endYear.ToString & "#"
             ' Both bounds are inclusive and each literal means midnight. A DateOfSale carrying a
             ' time later on the end day falls outside the range.
             SISource.Filter = "DateOfSale >= " & StartDateString & " and DateOfSale <= " & EndDateString

@@ -77,13 +77,13 @@ Partial Public Class fm1
                         End If
                         Select Case .Mileage
                             Case 0
-                                MileageText = " (0 " & LCase(P.MilesOrKm.ToString) & ")"
+                                MileageText = " (0 " & LCase(P.MilesOrKm) & ")"
                             Case 1
-                                MileageText = " (1 " & LCase(P.MilesOrKm.ToString) & ")"
+                                MileageText = " (1 " & LCase(P.MilesOrKm) & ")"
                             Case Is > 0
                                 ' Zero decimals with grouping, so 12345 miles shows as " (12,345
                                 ' miles)".
-                                MileageText = " (" & FormatNumber(.Mileage.ToString, 0, TriState.False, TriState.False, TriState.True) & " " & LCase(P.MilesOrKm.ToString) & ")"
+                                MileageText = " (" & FormatNumber(.Mileage.ToString, 0, TriState.False, TriState.False, TriState.True) & " " & LCase(P.MilesOrKm) & ")"
                         End Select
                     End If
                         ModeName = " " & .Model

@@ -544,11 +544,11 @@ Partial Public Class fm1
                     End If
 
 
-                    ' Passing True fills the trade margin label, and the same call with 0 below
+                    ' Passing True fills the trade margin label, and the same call with False below
                     ' fills the RRP margin. Errors are only logged, which leaves the label as it
                     ' was.
-                    Dim foo As Decimal = m1.GetFullMarginsForPI(PIfm.tbStockNumber.Text, True)
-                    PIfm.lblTradeMargin.Text = FormatCurrency(foo, 2, TriState.True, TriState.False, TriState.True)
+                    Dim tradeMargin As Decimal = m1.GetFullMarginsForPI(PIfm.tbStockNumber.Text, True)
+                    PIfm.lblTradeMargin.Text = FormatCurrency(tradeMargin, 2, TriState.True, TriState.False, TriState.True)
                 Else
                     PIfm.lblTradeMargin.Text = "No margin available."
                     Exit Try
@@ -566,8 +566,8 @@ Partial Public Class fm1
                 End Try
                 ' This call is outside the Try above, so an exception from it reaches the caller
                 ' of LoadPIState.
-                Dim foo As Decimal = m1.GetFullMarginsForPI(PIfm.tbStockNumber.Text, 0)
-                PIfm.lblRRPMargin.Text = FormatCurrency(foo, 2, TriState.True, TriState.False, TriState.True)
+                Dim rrpMargin As Decimal = m1.GetFullMarginsForPI(PIfm.tbStockNumber.Text, False)
+                PIfm.lblRRPMargin.Text = FormatCurrency(rrpMargin, 2, TriState.True, TriState.False, TriState.True)
             Else
                 PIfm.lblRRPMargin.Text = "No margin available."
             End If
@@ -610,43 +610,43 @@ Partial Public Class fm1
         End If
 
         'On November 9, 2022 I reversed this order and moved the next lines to be before "delete purchase invoice"
-        Dim dr41 As MTAv3DataSet.NIDealerRow = ds.NIDealer.FindByStockNumber(StockNumber)
+        Dim niRow As MTAv3DataSet.NIDealerRow = ds.NIDealer.FindByStockNumber(StockNumber)
         ' The dealer row is deleted and saved before the purchase invoice is looked up, and before
         ' the part-exchange question below. Answering No there, or finding no invoice, leaves this
         ' row already gone. Any error is ignored so the delete carries on.
-        If dr41 Is Nothing Then
+        If niRow Is Nothing Then
         Else
             Try
-                dr41.Delete()
-                NIDealerTableAdapter.Update(dr41)
+                niRow.Delete()
+                NIDealerTableAdapter.Update(niRow)
             Catch ex As Exception
             End Try
         End If
 
 
-        Dim dr69 As MTAv3DataSet.PurchaseInvoiceRow = Nothing
+        Dim purchaseRow As MTAv3DataSet.PurchaseInvoiceRow = Nothing
         Try
 
-            dr69 = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
+            purchaseRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
 
             ' With no invoice for this stock number, nothing more is deleted.
-            If dr69 Is Nothing Then Exit Sub
+            If purchaseRow Is Nothing Then Exit Sub
 
-            If dr69.IsPXForVehicleStockNumberNull Then
+            If purchaseRow.IsPXForVehicleStockNumberNull Then
             Else
-                If dr69.PXForVehicleStockNumber > 0 Then
+                If purchaseRow.PXForVehicleStockNumber > 0 Then
 
 
                     ' This is a second confirmation, because the linked stock number is deleted as
                     ' well.
-                    If MessageBox.Show("For your information, this stock number " & StockNumber.ToString & " was taken in part exchange for " & dr69.PXForVehicleStockNumber.ToString & "." & vbCrLf & vbCrLf & "Continuing to delete stock number " & StockNumber.ToString & " will result in stock number " & dr69.PXForVehicleStockNumber.ToString & " being deleted as well." & vbCrLf & vbCrLf & "OK to go ahead and delete these records?", "For your information...", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.No Then
+                    If MessageBox.Show("For your information, this stock number " & StockNumber.ToString & " was taken in part exchange for " & purchaseRow.PXForVehicleStockNumber.ToString & "." & vbCrLf & vbCrLf & "Continuing to delete stock number " & StockNumber.ToString & " will result in stock number " & purchaseRow.PXForVehicleStockNumber.ToString & " being deleted as well." & vbCrLf & vbCrLf & "OK to go ahead and delete these records?", "For your information...", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.No Then
                         Exit Sub
                     Else
                         Try
                             ' The part-exchanged vehicle is deleted before this stock number's
                             ' invoices. If that fails, the error is reported without a restart and
                             ' this vehicle's delete still continues.
-                            DeleteExStockVehicle(dr69.PXForVehicleStockNumber)
+                            DeleteExStockVehicle(purchaseRow.PXForVehicleStockNumber)
                         Catch ex As Exception
                             ErrorDetectedRestartMTA(ex.Message & " fm1-3796 + Version:" & My.Application.Info.Version.ToString & vbCrLf & ex.ToString, m1.forceRestart.norestart)
                         End Try
@@ -683,19 +683,19 @@ Partial Public Class fm1
         End If
 
 
-        Dim dr69 As MTAv3DataSet.PurchaseInvoiceRow = Nothing
+        Dim purchaseRow As MTAv3DataSet.PurchaseInvoiceRow = Nothing
         Try
 
-            dr69 = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
+            purchaseRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
 
-            If dr69 Is Nothing Then Exit Sub
+            If purchaseRow Is Nothing Then Exit Sub
 
-            If dr69.IsPXForVehicleStockNumberNull Then
+            If purchaseRow.IsPXForVehicleStockNumberNull Then
             Else
-                If dr69.PXForVehicleStockNumber > 0 Then
+                If purchaseRow.PXForVehicleStockNumber > 0 Then
 
 
-                    MessageBox.Show("For your information, stock number " & StockNumber.ToString & " was taken in part exchange for stock number " & dr69.PXForVehicleStockNumber.ToString & " and will also be deleted.", "Part exchange deleted.", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("For your information, stock number " & StockNumber.ToString & " was taken in part exchange for stock number " & purchaseRow.PXForVehicleStockNumber.ToString & " and will also be deleted.", "Part exchange deleted.", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
 
                 End If
@@ -737,11 +737,11 @@ Partial Public Class fm1
                 Dim sourceDRV As DataRowView = PISource.Current
                 ' The row is fetched before RemoveCurrent marks it deleted. The adapter then sends
                 ' the deletion for that single row. The loop ends once the filtered view is empty.
-                Dim dr18 As MTAv3DataSet.PurchaseInvoiceRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
+                Dim purchaseRow As MTAv3DataSet.PurchaseInvoiceRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
                 PISource.RemoveCurrent()
 
 
-                PITableAdapter.Update(dr18)
+                PITableAdapter.Update(purchaseRow)
             End While
 
             ' Only reached if every row was removed without error. Errors go to the log only, with
@@ -766,12 +766,12 @@ Partial Public Class fm1
     ''' </summary>
     Public Sub DeleteNIRow(StockNumber As Integer)
 
-        Dim dr41 As MTAv3DataSet.NIDealerRow = ds.NIDealer.FindByStockNumber(StockNumber)
+        Dim niRow As MTAv3DataSet.NIDealerRow = ds.NIDealer.FindByStockNumber(StockNumber)
 
-        If dr41 Is Nothing Then Exit Sub     ' not all rows exist in this table
-        dr41.Delete()
-        dr41.AcceptChanges()
-        NIDealerTableAdapter.Update(dr41)
+        If niRow Is Nothing Then Exit Sub     ' not all rows exist in this table
+        niRow.Delete()
+        niRow.AcceptChanges()
+        NIDealerTableAdapter.Update(niRow)
 
     End Sub
 End Class

@@ -73,14 +73,14 @@ Partial Public Class fm1
                 Else
                     Select Case .Mileage
                         Case 0
-                            MMileage = " (0 " & LCase(row.MilesOrKm.ToString) & ")"
+                            MMileage = " (0 " & LCase(row.MilesOrKm) & ")"
                         Case 1
-                            MMileage = " (1 " & LCase(row.MilesOrKm.ToString) & ")"
+                            MMileage = " (1 " & LCase(row.MilesOrKm) & ")"
                         Case Is > 0
                             ' FormatNumber with no decimals and digit grouping turns 45230 into "
                             ' (45,230 miles)" when MilesOrKm reads Miles. The separator follows
                             ' the current culture.
-                            MMileage = " (" & FormatNumber(.Mileage, 0, False, False, True) & " " & LCase(row.MilesOrKm.ToString) & ")"
+                            MMileage = " (" & FormatNumber(.Mileage, 0, False, False, True) & " " & LCase(row.MilesOrKm) & ")"
                     End Select
                 End If
 
@@ -160,11 +160,11 @@ Partial Public Class fm1
                 Else
                     Select Case .Mileage
                         Case 0
-                            MMileage = " (0 " & LCase(firstRow.MilesOrKm.ToString) & ")"
+                            MMileage = " (0 " & LCase(firstRow.MilesOrKm) & ")"
                         Case 1
-                            MMileage = " (1 " & LCase(firstRow.MilesOrKm.ToString) & ")"
+                            MMileage = " (1 " & LCase(firstRow.MilesOrKm) & ")"
                         Case Is > 0
-                            MMileage = " (" & FormatNumber(.Mileage, 0, False, False, True) & " " & LCase(firstRow.MilesOrKm.ToString) & ")"
+                            MMileage = " (" & FormatNumber(.Mileage, 0, False, False, True) & " " & LCase(firstRow.MilesOrKm) & ")"
                     End Select
                 End If
 
@@ -239,15 +239,15 @@ Partial Public Class fm1
                     Else
                         Select Case rowSor.Mileage
                             Case 0
-                                MMileage = " (0 " & rowSor.MilesOrKm.ToString & ")"
+                                MMileage = " (0 " & rowSor.MilesOrKm & ")"
                             Case 1
-                                MMileage = " (1 " & rowSor.MilesOrKm.ToString & ")"
+                                MMileage = " (1 " & rowSor.MilesOrKm & ")"
                             Case Is > 0
                                 Try
                                 ' If reading MilesOrKm throws, the unit falls back to miles.
                                 ' Unlike the branches above, the unit keeps its original case
                                 ' here.
-                                MMileage = " (" & FormatNumber(rowSor.Mileage, 0, False, False, True) & " " & rowSor.MilesOrKm.ToString & ")"
+                                MMileage = " (" & FormatNumber(rowSor.Mileage, 0, False, False, True) & " " & rowSor.MilesOrKm & ")"
                                 Catch ex As Exception
                                     MMileage = " (" & FormatNumber(rowSor.Mileage, 0, False, False, True) & " miles)"
                                 End Try

@@ -135,7 +135,7 @@ Partial Public Class fm1
         End Try
 
         ' Runs for any UserStatus whose underlying value is not zero.
-        If CType(UserStatus, Integer) <> 0 Then CheckForAlreadyUsing()
+        If UserStatus <> IsNewUser.newuser Then CheckForAlreadyUsing()
 
         Try
             ' Or evaluates both sides. If mysettings is Nothing or the notification throws,

@@ -59,12 +59,12 @@ Partial Public Class fm1
     Private Sub PrintVehicleSalesData()
         Try
             If radbtnVehicleSalesData.Checked Then
-                Dim fmr As New fmSelectDateRange
-                fmr.Text = "Set a date range (one month from today is the default."
-                fmr.dtTo.Value = Today.Date
-                fmr.dtFrom.Value = DateAdd(DateInterval.Month, -1, fmr.dtFrom.Value).Date
-                fmr.ToolStripStatusLabel1.Text = "A one month period selected by default."
-                If fmr.ShowDialog = System.Windows.Forms.DialogResult.OK Then
+                Dim dateRange As New fmSelectDateRange
+                dateRange.Text = "Set a date range (one month from today is the default."
+                dateRange.dtTo.Value = Today.Date
+                dateRange.dtFrom.Value = DateAdd(DateInterval.Month, -1, dateRange.dtFrom.Value).Date
+                dateRange.ToolStripStatusLabel1.Text = "A one month period selected by default."
+                If dateRange.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     Me.Cursor = Cursors.WaitCursor
                     Dim fmp As New fmReport
                     Dim CryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -80,8 +80,8 @@ Partial Public Class fm1
                             End If
 
                             CryRpt.SetDataSource(ds)
-                            CryRpt.SetParameterValue("FromDate", fmr.dtFrom.Value)
-                            CryRpt.SetParameterValue("ToDate", fmr.dtTo.Value)
+                            CryRpt.SetParameterValue("FromDate", dateRange.dtFrom.Value)
+                            CryRpt.SetParameterValue("ToDate", dateRange.dtTo.Value)
                             .CrystalReportViewer1.ReportSource = CryRpt
                             .CrystalReportViewer1.Zoom(2)
                             .Text = "Vehicle Sales Data"

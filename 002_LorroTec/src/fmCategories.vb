@@ -178,10 +178,10 @@ r:
         Dim VATPresent As Boolean
         ' Cells 0 to 3 are expected in the column order set by DrawGrid: name, rate, VAT flag, P&L
         ' flag.
-        Dim str As String = dgCategories.SelectedCells(2).Value.ToString
+        Dim vatText As String = dgCategories.SelectedCells(2).Value.ToString
         ' Only the exact texts "True" and "False" are accepted. Anything else, such as an empty
         ' cell, abandons the edit with no message.
-        Select Case str
+        Select Case vatText
             Case "True"
                 VATPresent = True
             Case "False"
@@ -190,8 +190,8 @@ r:
                 Exit Sub
         End Select
         Dim PandL As Boolean
-        Dim str1 As String = dgCategories.SelectedCells(3).Value.ToString
-        Select Case str1
+        Dim pAndLText As String = dgCategories.SelectedCells(3).Value.ToString
+        Select Case pAndLText
             Case "True"
                 PandL = True
             Case "False"

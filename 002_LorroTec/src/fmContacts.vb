@@ -94,8 +94,8 @@ Public Class fmContacts
 
 
         Try
-            If IsNumeric(dgContacts2.CurrentCell.OwningRow.Index.ToString) And CStr(dgContacts2.CurrentCell.OwningRow.Index.ToString) <> "" Then
-                SelectedRowCurrentCell = CInt(dgContacts2.CurrentCell.OwningRow.Index)
+            If IsNumeric(dgContacts2.CurrentCell.OwningRow.Index.ToString) And dgContacts2.CurrentCell.OwningRow.Index.ToString <> "" Then
+                SelectedRowCurrentCell = dgContacts2.CurrentCell.OwningRow.Index
             Else
                 Exit Sub
             End If
@@ -104,7 +104,7 @@ Public Class fmContacts
         End Try
 
         Try
-            If IsNumeric(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) And CStr(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) <> "" Then
+            If IsNumeric(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) And dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString <> "" Then
                 ContactNumber = CInt(dgContacts2.CurrentRow.Cells("ContactNumber").Value)
             Else
                 Exit Sub
@@ -140,7 +140,7 @@ Public Class fmContacts
     Private Sub GoToContactOnGrid(ByVal ContactNumber As Integer)
         Dim rowitem As Integer
         For rowitem = 0 To dgContacts2.RowCount - 1
-            If IsNumeric(dgContacts2.Rows(rowitem).Cells("ContactNumber").Value.ToString) And CStr(dgContacts2.Rows(rowitem).Cells("ContactNumber").Value.ToString) <> "" Then
+            If IsNumeric(dgContacts2.Rows(rowitem).Cells("ContactNumber").Value.ToString) And dgContacts2.Rows(rowitem).Cells("ContactNumber").Value.ToString <> "" Then
                 If CInt(dgContacts2.Rows(rowitem).Cells("ContactNumber").Value) = ContactNumber Then
                     ' The cell in column 2 must be visible, because setting CurrentCell to a
                     ' hidden cell throws. The caller logs that exception.
@@ -161,7 +161,7 @@ Public Class fmContacts
 
         If ContactsSource.Count > 0 Then
             Try
-                If IsNumeric(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) And CStr(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) <> "" Then
+                If IsNumeric(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) And dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString <> "" Then
                     ContactNumber = CInt(dgContacts2.CurrentRow.Cells("ContactNumber").Value)
                 Else
                     ContactNumber = 0
@@ -195,7 +195,7 @@ Public Class fmContacts
             Exit Sub
         Else
             Try
-                If IsNumeric(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) And CStr(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) <> "" Then
+                If IsNumeric(dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString) And dgContacts2.CurrentRow.Cells("ContactNumber").Value.ToString <> "" Then
                     Me.ContactRow = ds.Contacts.FindByContactNumber(CInt(dgContacts2.CurrentRow.Cells("ContactNumber").Value))
                     Me.ContactID = CInt(dgContacts2.CurrentRow.Cells("ContactNumber").Value)
                     If Me.ContactRow Is Nothing Then

@@ -507,15 +507,15 @@ Public Class fmFinanceCompany
             Dim strmReader As StreamReader = New StreamReader(theResponseStream, theEncode)
             Dim buff(128) As Char
             ' Reads the body as UTF-8 in chunks of up to 128 characters until Read returns 0.
-            Dim xx As Integer = 0
+            Dim charsRead As Integer = 0
             Dim strTemp As String = ""
             Dim strMsg As String = ""
             Try
-                xx = strmReader.Read(buff, 0, 128)
-                While xx > 0
-                    strTemp = New String(buff, 0, xx)
+                charsRead = strmReader.Read(buff, 0, 128)
+                While charsRead > 0
+                    strTemp = New String(buff, 0, charsRead)
                     strMsg = strMsg & strTemp
-                    xx = strmReader.Read(buff, 0, 128)
+                    charsRead = strmReader.Read(buff, 0, 128)
                 End While
             Catch ex As Exception
                 AddLogOnLine("fmContact-476" & " Version:" & My.Application.Info.Version.ToString & " " & ex.Message, ex.ToString, LogCode.CodeError, 0)

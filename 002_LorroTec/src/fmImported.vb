@@ -478,7 +478,7 @@ Public Class fmImported
     End Class
 
     Private Sub fmImported_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim iv As PurchaseInvoiceRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
+        Dim purchaseRow As PurchaseInvoiceRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
 
         Dim ni As NIDealerRow = ds.NIDealer.FindByStockNumber(StockNumber)
 
@@ -502,9 +502,9 @@ Public Class fmImported
         ' revaluation lands back in this branch.
         If ni.IsRevaluationFigureNull OrElse ni.RevaluationFigure = 0 Then
             btnUndo.Visible = False
-            PurchaseDate = iv.DateOfPurchase
+            PurchaseDate = purchaseRow.DateOfPurchase
             ' The revaluation offer depends only on the purchase invoice date.
-            If ThreeMonthCheck(iv.DateOfPurchase.Date) Then
+            If ThreeMonthCheck(purchaseRow.DateOfPurchase.Date) Then
                 btnRevaluation.Show()
                 Flash3MonthLabel()
             Else
@@ -521,7 +521,7 @@ Public Class fmImported
                 Reason = ni.RevaluationReason
             End If
             PurchaseDate = ni.RevaluationDate
-            lbl3Months.Text = "This vehicle was revalued on " & FormatDateTime(ni.RevaluationDate, DateFormat.LongDate) & " from " & FormatCurrency(iv.SIV, 2, True, False, True) & " to " & FormatCurrency(ni.RevaluationFigure, 2, True, False, True) & "." & vbNewLine & vbNewLine & "Reason for revaluation: " & Reason
+            lbl3Months.Text = "This vehicle was revalued on " & FormatDateTime(ni.RevaluationDate, DateFormat.LongDate) & " from " & FormatCurrency(purchaseRow.SIV, 2, True, False, True) & " to " & FormatCurrency(ni.RevaluationFigure, 2, True, False, True) & "." & vbNewLine & vbNewLine & "Reason for revaluation: " & Reason
             lbl3Months.Show()
             btnUndo.Visible = True
 
@@ -535,12 +535,12 @@ Public Class fmImported
         Dim ni As NIDealerRow = ds.NIDealer.FindByStockNumber(StockNumber)
 
         If ni Is Nothing Then Exit Sub
-        Dim it As PurchaseInvoiceRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
+        Dim purchaseRow As PurchaseInvoiceRow = ds.PurchaseInvoice.FindByStockNumber(StockNumber)
 
         f.StockNumber = ni.StockNumber
 
         f.Text = "Revaluation for Stock number " & StockNumber.ToString & "."
-        f.lblCurrentSIV.Text = FormatCurrency(it.SIV, 2, True, False, True)
+        f.lblCurrentSIV.Text = FormatCurrency(purchaseRow.SIV, 2, True, False, True)
         If Not ni.IsRevaluationFigureNull Then f.tbAmount.Text = FormatCurrency(ni.RevaluationFigure, 2, True, False, True)
 
 

@@ -521,26 +521,26 @@ Partial Public Class fmInvoice
 
         ' The stock number is an Integer, so the filter expression is always a plain numeric
         ' comparison.
-        Dim rowassy2 As DataRow() = ds.CBInvoices.Select("StockNumber = " & StockNumber)
-        If rowassy2.Length > 0 Then
-            For J As Integer = 0 To rowassy2.Length - 1
-                If rowassy2(J).Item("Category").ToString = "Vehicle Finance" Then
+        Dim stockInvoices As DataRow() = ds.CBInvoices.Select("StockNumber = " & StockNumber)
+        If stockInvoices.Length > 0 Then
+            For J As Integer = 0 To stockInvoices.Length - 1
+                If stockInvoices(J).Item("Category").ToString = "Vehicle Finance" Then
                     ' For finance and outstanding-payment rows, the last matching row in Select
                     ' order decides the flag. Any "Vehicle Deposits" row with a balance leaves the
                     ' deposit flag False.
-                    If CDec(rowassy2(J).Item("Balance")) = 0 Then
+                    If CDec(stockInvoices(J).Item("Balance")) = 0 Then
                         VehFinanceResult = True
                     Else
                         VehFinanceResult = False
                     End If
                 End If
-                If rowassy2(J).Item("Category").ToString = "Vehicle Deposits" Then
-                    If CDec(rowassy2(J).Item("Balance")) <> 0 Then
+                If stockInvoices(J).Item("Category").ToString = "Vehicle Deposits" Then
+                    If CDec(stockInvoices(J).Item("Balance")) <> 0 Then
                         VehDepResult = False
                     End If
                 End If
-                If rowassy2(J).Item("Category").ToString = "Vehicle Payments Outstanding" Then
-                    If CDec(rowassy2(J).Item("Balance")) = 0 Then
+                If stockInvoices(J).Item("Category").ToString = "Vehicle Payments Outstanding" Then
+                    If CDec(stockInvoices(J).Item("Balance")) = 0 Then
                         VehOutstandingResult = True
                     Else
                         VehOutstandingResult = False

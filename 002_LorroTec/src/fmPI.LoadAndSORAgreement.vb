@@ -331,7 +331,7 @@ Partial Public Class fmPI
                         Else
                             Try
                                 'Just check the user has not entered ^ (which is IsNull) in the text box.
-                                If CDate(rowPI.MOTExpiryDate) = Nothing Or CDate(rowPI.MOTExpiryDate) = #1/1/1900# Then
+                                If rowPI.MOTExpiryDate = Nothing Or rowPI.MOTExpiryDate = #1/1/1900# Then
                                     DateTimePickerMOT.Value = Today.Date
                                 End If
                                 rowPI.MOTExpiryDate = DateTimePickerMOT.Value.Date

@@ -502,14 +502,14 @@ Partial Public Class fmPI
                     Else
                         Dim ThisForm As New fmSI
                         ThisForm.StockNumber = PXstockNumber
-                        ThisForm.lblPurchaserEmail.Text = NewSale.Purchaser_Email.ToString
-                        ThisForm.lblPurchaserFax.Text = NewSale.Purchaser_Fax.ToString
-                        ThisForm.lblPurchaserMobile.Text = NewSale.Purchaser_Mobile.ToString
-                        ThisForm.lblPurchaserName.Text = NewSale.Purchaser_Name.ToString
-                        ThisForm.lblPurchaserTel.Text = NewSale.Purchaser_Telephone.ToString
-                        ThisForm.lblPurchaserWebSite.Text = NewSale.Purchaser_URL.ToString
-                        ThisForm.lblPurchaserCompany.Text = NewSale.Purchaser_CompanyName.ToString
-                        ThisForm.lblPurchaserAddress.Text = NewSale.PurchaserAddress.ToString
+                        ThisForm.lblPurchaserEmail.Text = NewSale.Purchaser_Email
+                        ThisForm.lblPurchaserFax.Text = NewSale.Purchaser_Fax
+                        ThisForm.lblPurchaserMobile.Text = NewSale.Purchaser_Mobile
+                        ThisForm.lblPurchaserName.Text = NewSale.Purchaser_Name
+                        ThisForm.lblPurchaserTel.Text = NewSale.Purchaser_Telephone
+                        ThisForm.lblPurchaserWebSite.Text = NewSale.Purchaser_URL
+                        ThisForm.lblPurchaserCompany.Text = NewSale.Purchaser_CompanyName
+                        ThisForm.lblPurchaserAddress.Text = NewSale.PurchaserAddress
                         My.Forms.fm1.LoadSI(PXstockNumber, False)
                         My.Forms.fm1.DrawPIGrid()
                     End If

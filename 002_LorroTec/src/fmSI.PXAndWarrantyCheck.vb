@@ -119,7 +119,7 @@ Partial Public Class fmSI
                     ' Reading fields of a deleted DataRow throws, so deleted warranty rows must be
                     ' skipped before the comparison.
                     If WarrantyRow.RowState = DataRowState.Deleted Then Continue For
-                    If SIrow.Warranty_Type.ToString = WarrantyRow.WarrantyType.ToString Then
+                    If SIrow.Warranty_Type = WarrantyRow.WarrantyType Then
                         Return True
                     End If
                 Next 'For WarrantyRow As WarrantyRow In m1.ds.Warranty

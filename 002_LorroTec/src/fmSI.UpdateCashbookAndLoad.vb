@@ -688,9 +688,9 @@ Partial Public Class fmSI
             ' Writes the checkbox state back to the invoice row so the cashbook entries for this
             ' sale use the same export flag.
             If CheckBoxExported.Checked Then
-                WSI.Exported = CInt(1)
+                WSI.Exported = 1
             Else
-                WSI.Exported = CInt(0)
+                WSI.Exported = 0
             End If
         Catch ex As System.Exception
             m1.ErrorDetectedRestartMTA(ex.Message() & " fmSI-4278 + Version:" & My.Application.Info.Version.ToString() & vbNewLine & ex.ToString, forceRestart.restart)
