@@ -58,6 +58,8 @@ Public Class DataFileTests
     Public Sub BacksUpToTheServer()
         Dim dir = NewDealer("k3")
         Dim server = ServerFolder()
+        ' The exit test's online backup of the same dealer may be left there from the run before.
+        If Directory.Exists(server) Then Directory.Delete(server, True)
         Try
             Answering(Sub() LorroTec.My.MyProject.Forms.fm1.tmsiBackupCurrentDataToMTAServer.PerformClick())
             Assert.Equal("Test Motors", CompanyIn(Directory.GetFiles(server, "Test Motors ID-1 *.mta3").Single()))
