@@ -445,9 +445,9 @@ Partial Public Class fm1
             MessageBox.Show("Highlight the row to be edited.", "No row selected", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        ' Items 0 to 3 of SelectedCells are read as category, a Double, active and on-web. This
-        ' holds only while the selected cells are those four of one row, in that order.
-        Dim active As String = dgCategories.SelectedCells().Item(2).Value.ToString
+        ' Cells 0 to 3 of the selected row are read as category, rate, active and on-web, in the
+        ' column order DrawCategoriesGrid sets.
+        Dim active As String = dgCategories.SelectedRows(0).Cells.Item(2).Value.ToString
         Dim activebool As Boolean
         ' Only the exact strings "True" and "False" are accepted. A null cell gives another string
         ' and the edit ends with no message.
@@ -459,7 +459,7 @@ Partial Public Class fm1
             Case Else
                 Exit Sub
         End Select
-        Dim onweb As String = dgCategories.SelectedCells().Item(3).Value.ToString
+        Dim onweb As String = dgCategories.SelectedRows(0).Cells.Item(3).Value.ToString
         Dim onwebbool As Boolean
         Select Case onweb
             Case "True"
@@ -469,8 +469,8 @@ Partial Public Class fm1
             Case Else
                 Exit Sub
         End Select
-        ' Item(1) must convert to Double or the cast throws out of this handler.
-        fmCategories.EditCategory(dgCategories.SelectedCells().Item(0).Value.ToString, CType(dgCategories.SelectedCells().Item(1).Value, Double), activebool, onwebbool)
+        ' An empty or non-numeric rate is passed as 0.
+        fmCategories.EditCategory(dgCategories.SelectedRows(0).Cells.Item(0).Value.ToString, If(IsNumeric(dgCategories.SelectedRows(0).Cells.Item(1).Value), CType(dgCategories.SelectedRows(0).Cells.Item(1).Value, Double), 0), activebool, onwebbool)
     End Sub
     Private Sub MTAiDeleteCategory_Click(sender As Object, e As EventArgs) Handles MTAiDeleteCategory.Click, DeleteTheSelectedCategoryToolStripMenuItem.Click, MTAiDeleteCategory2.Click
         Try

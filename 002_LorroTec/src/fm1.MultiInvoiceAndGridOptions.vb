@@ -91,7 +91,9 @@ Partial Public Class fm1
             Cursor = Cursors.Default
             Exit Sub
         End If
-        Dim TransStockNumber As Integer = dgCashbook.SelectedRows(0).Cells("StockNumber").Value
+        Dim TransStockNumber As Integer
+        ' An invoice with no stock number leaves it 0.
+        If IsNumeric(dgCashbook.SelectedRows(0).Cells("StockNumber").Value) Then TransStockNumber = dgCashbook.SelectedRows(0).Cells("StockNumber").Value
         Dim strRptInvNumb As String = GenerateReportInvoiceNumberforMultipleInvoice(cbinvrow.InvoiceToOrFrom)
         ' At this point the contact text comes from the selected row's InvoiceTo cell, so this
         ' catches a blank cell.
@@ -217,7 +219,7 @@ Partial Public Class fm1
                 Else
                     rptSales.SetParameterValue("DisplayBankDetails", mysettings.DisplayBankDetails)
                 End If
-                If mysettings.DisplayBankDetails = True Then
+                If Not mysettings.IsDisplayBankDetailsNull AndAlso mysettings.DisplayBankDetails = True Then
                     If mysettings.IsBankNameNull Then
                         rptSales.SetParameterValue("BankName", " ")
                     Else

@@ -185,12 +185,11 @@ Public Class fmCashBookReferences
         If cbUnreconciled.CheckState = CheckState.Checked Then
             FilterString += " and Reconciled = False"
         End If
-        ' Paid In selects UserInvoice True. Paid Out and Both both select UserInvoice False, so
-        ' payment-number mode, which unticks both radio buttons, lists only rows where UserInvoice
-        ' is False.
+        ' Paid In selects UserInvoice True and Paid Out selects UserInvoice False. Both, as in
+        ' payment-number mode, which unticks both radio buttons, lists either.
         If InOrOut = InOrOutType.PaymentIn Then
             FilterString += " and UserInvoice = True"
-        Else
+        ElseIf InOrOut = InOrOutType.PaymentOut Then
             FilterString += " and UserInvoice = False"
         End If
         If tbPaymentMethod.Text <> "" Then
@@ -604,10 +603,11 @@ Public Class fmCashBookReferences
         ComboBoxCard.Text = ""
         ComboBoxCheque.Text = ""
         ComboBoxDirectDebit.Text = ""
-        ' Setting the pickers raises their ValueChanged handler. On these default values it calls
-        ' GoFind, which stops because every search box is now unticked.
+        ' Setting the pickers raises their ValueChanged handler. Setting From while To still holds
+        ' a changed date ticks the date search, so it is unticked again once both are reset.
         DateTimePickerFrom.Value = (DateAdd(DateInterval.Year, -1, Today.Date))
         DateTimePickerTo.Value = Today.Date
+        CBSearchByDate.CheckState = CheckState.Unchecked
         radbtnIN.Checked = False
         ' If Paid Out was not already ticked, this raises radBtnOut_CheckedChanged, so the grid
         ' may be drawn twice.
@@ -1048,6 +1048,7 @@ Public Class fmCashBookReferences
             ComboBoxDirectDebit.Text = ""
             DateTimePickerFrom.Value = (DateAdd(DateInterval.Year, -1, Today.Date))
             DateTimePickerTo.Value = Today.Date
+            CBSearchByDate.CheckState = CheckState.Unchecked
             radbtnIN.Checked = False
             radBtnOut.Checked = False
 
@@ -1161,8 +1162,6 @@ Public Class fmCashBookReferences
             MyReport.FileName = "rassdk://" & My.Application.Info.DirectoryPath & "\Reports\Payments.rpt"
         End If
 
-        MyReport.SetDataSource(m1.ds)
-
         Viewer.CrystalReportViewer1.ReportSource = MyReport
         Viewer.CrystalReportViewer1.Zoom(2)
 
@@ -1202,6 +1201,8 @@ Public Class fmCashBookReferences
             Next
             Me.UseWaitCursor = False
         End With
+        ' The data set goes to the report once CashBookPayments1 holds the rows to print.
+        MyReport.SetDataSource(m1.ds)
         columnHeader = dgCashBookSearch.SortedColumn
         GridSortOrder = dgCashBookSearch.SortOrder
 

@@ -178,7 +178,7 @@ r:
         Dim VATPresent As Boolean
         ' Cells 0 to 3 are expected in the column order set by DrawGrid: name, rate, VAT flag, P&L
         ' flag.
-        Dim vatText As String = dgCategories.SelectedCells(2).Value.ToString
+        Dim vatText As String = dgCategories.SelectedRows(0).Cells(2).Value.ToString
         ' Only the exact texts "True" and "False" are accepted. Anything else, such as an empty
         ' cell, abandons the edit with no message.
         Select Case vatText
@@ -190,7 +190,7 @@ r:
                 Exit Sub
         End Select
         Dim PandL As Boolean
-        Dim pAndLText As String = dgCategories.SelectedCells(3).Value.ToString
+        Dim pAndLText As String = dgCategories.SelectedRows(0).Cells(3).Value.ToString
         Select Case pAndLText
             Case "True"
                 PandL = True
@@ -199,8 +199,9 @@ r:
             Case Else
                 Exit Sub
         End Select
-        ' The rate cell is passed as an Object and converted implicitly to Double.
-        EditCategory(dgCategories.SelectedCells(0).Value.ToString, dgCategories.SelectedCells(1).Value, VATPresent, PandL)
+        ' The rate cell is passed as an Object and converted implicitly to Double; an empty or
+        ' non-numeric rate is passed as 0.
+        EditCategory(dgCategories.SelectedRows(0).Cells(0).Value.ToString, If(IsNumeric(dgCategories.SelectedRows(0).Cells(1).Value), dgCategories.SelectedRows(0).Cells(1).Value, 0), VATPresent, PandL)
     End Sub
 
     Private Sub btnDeleteCategory_Click(sender As Object, e As EventArgs) Handles btnDeleteCategory.Click, DeleteTheSelectedCategoryToolStripMenuItem.Click
@@ -211,6 +212,10 @@ r:
         Catch ex As Exception
             AddLogOnLine(ex.Message & " Error on CheckAuthorisations fmCategories-175 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
         End Try
+        If dgCategories.SelectedRows.Count = 0 Then
+            MessageBox.Show("Highlight the row to be deleted.", "No row selected", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
         ' Column 0 is the Category name column added first in DrawGrid.
         Dim CategoryToDelete As String = dgCategories.SelectedRows(0).Cells(0).Value.ToString
         DeleteCategory(CategoryToDelete)

@@ -314,6 +314,10 @@ Public Class fmCategory
 
             End If
 
+            MessageBox.Show(ex.Message, "Error adding category.", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            AddLogOnLine(ex.Message & " Error adding Category. fmCategory-299 Version:" & My.Application.Info.Version.ToString, ex.ToString, LogCode.CodeError, 0)
+            Return ("")
+
         End Try
 
         ' On success the name as typed is returned to become Category.

@@ -43,6 +43,7 @@ Partial Public Class fmSI
             btnViewPX.Enabled = False
             ComboBoxPXColour.Show()
             ComboBoxPXColour.Enabled = True
+            RichTextBoxPXPrivateComments.Enabled = True
 
             btnGetDataCheck.Enabled = True
 

@@ -54,9 +54,7 @@ Partial Public Class fmSI
                 ThisVATMargin = Math.Round(SellingPrice - BuyingPrice) 'This is then the margin we have identified
                 'Where the margin is positive, the Seller gets it, where it is negative, the buyer pays it - it always remains negative for a seller
                 ParagraphText = ("The base net margin figure for this non-VAT qualifying vehicle is derived from the sale price (" & FormatCurrency(SellingPrice, 2, TriState.True, TriState.False, TriState.True) & ") less the SIV value (" & FormatCurrency(BuyingPrice, 2, TriState.True, TriState.False, TriState.True) & ") and because this is an exported VAT Margin vehicle, the base net margin is simply the difference between the buying price and the selling price (excluding VAT), i.e., " & FormatCurrency(SellingPrice - BuyingPrice, 2, TriState.True, TriState.False, TriState.True))
-                ' This branch does not assign SIVExVAT, so the value added here is whatever the
-                ' field held before (zero on a form where no earlier branch set it).
-                BaseNetMarginNoVAT = SellingPrice - BuyingPrice + SIVExVAT
+                BaseNetMarginNoVAT = SellingPrice - BuyingPrice
             ElseIf CheckBoxVATQualifying.CheckState = CheckState.Checked And CheckBoxExported.CheckState = CheckState.Unchecked Then
                 'VAT qualifying but NOT sold as a VAT exclusions to VAT zero...................CheckBoxVATQualifying.Checked = True, CheckBoxExported.Checked = False
                 VATPaidOnPurchase = Math.Round(m1.GetVATAmountFromIncVATAmount(BuyingPrice, VATRate), 2) 'This is the 1/6th of the buying price which has been paid in VAT as we are now claiming it back
@@ -64,14 +62,14 @@ Partial Public Class fmSI
                 ThisVATMargin = Math.Round(SellingPrice - SIVExVAT, 2) 'This is then the margin we have identified
                 'Where the margin is positive, the Seller gets it, where it is negative, the buyer pays it - it always remains negative for a seller
                 ParagraphText = ("The base net margin figure for this VAT qualifying vehicle is derived from the sale price (" & FormatCurrency(SellingPrice, 2, TriState.True, TriState.False, TriState.True) & ") and the SIV value (" & FormatCurrency(BuyingPrice, 2, TriState.True, TriState.False, TriState.True) & ").  Because this vehicle was purchased as a VAT qualifying vehicle, the VAT paid on the purchase (" & FormatCurrency(VATPaidOnPurchase, 2, TriState.True, TriState.False, TriState.True) & ") is claimed back, so the SIV, excluding VAT then becomes " & FormatCurrency(SIVExVAT, 2, TriState.True, TriState.False, TriState.True) & ".  Thus the margin on this VAT qualifying vehicle")
-                BaseNetMarginWithVAT = SellingPrice - BuyingPrice - ThisVATMargin
+                BaseNetMarginWithVAT = SellingPrice - SIVExVAT
             ElseIf CheckBoxVATQualifying.CheckState = CheckState.Unchecked And CheckBoxExported.CheckState = CheckState.Unchecked Then
                 'Not VAT qualifying and NOT sold as a VAT exclusions to VAT zero...................CheckBoxVATQualifying.Checked = False, CheckBoxExported.Checked = False
                 VATPaidOnPurchase = 0 'This is the 1/6th of the buying price which we are NOT claiming back
                 ' With VATPaidOnPurchase at zero, SIVExVAT equals BuyingPrice, so ThisVATMargin
-                ' equals SellingPrice - BuyingPrice to the penny.
+                ' is the VAT within SellingPrice - BuyingPrice.
                 SIVExVAT = Math.Round(BuyingPrice - VATPaidOnPurchase, 2) 'This then turns into a VAT Exempt price - which we label SIV price excluding VAT
-                ThisVATMargin = Math.Round(SellingPrice - SIVExVAT, 2) 'This is then the margin we have identified
+                ThisVATMargin = Math.Round(m1.GetVATAmountFromIncVATAmount(SellingPrice - SIVExVAT, VATRate), 2) 'This is then the VAT on the margin we have identified
                 'Where the margin is positive, the Seller gets it, where it is negative, the buyer pays it - it always remains negative for a seller
                 ParagraphText = ("The base net margin figure for this VAT margin vehicle is derived from the sale price (" & FormatCurrency(SellingPrice, 2, TriState.True, TriState.False, TriState.True) & ") and the SIV value (" & FormatCurrency(BuyingPrice, 2, TriState.True, TriState.False, TriState.True) & ").  Because this is a VAT margin vehicle, the VAT on the margin (" & FormatCurrency(ThisVATMargin, 2, TriState.True, TriState.False, TriState.True) & ") reduces the margin by this amount.  Thus the margin on this VAT margin vehicle is " & FormatCurrency((SellingPrice - BuyingPrice - ThisVATMargin), 2, TriState.True, TriState.False, TriState.True) & ".")
                 BaseNetMarginWithVAT = SellingPrice - BuyingPrice - ThisVATMargin

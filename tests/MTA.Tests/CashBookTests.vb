@@ -264,6 +264,8 @@ Public Class CashBookTests
                                                End Function
         Main.cbContact.Checked = True
         Main.tbContact.Text = "Shine Ltd"
+        ds.CBInvoices.FindByInvoiceNumber(2)("StockNumber") = DBNull.Value ' an invoice for no vehicle, as older data files hold
+        mysettings("DisplayBankDetails") = DBNull.Value ' never set in Settings
         SelectInvoice(2)
         Run(Sub() Click("btnPrintMultipleInvoice_Click"))
         Assert.Contains(Log, Function(l) l.Contains("CashBookMultipleInvoice.rpt") AndAlso l.Contains("Thank you"))
@@ -319,6 +321,27 @@ Public Class CashBookTests
         Assert.Equal("Card", Found)
     End Sub
 
+    ' Clear after both dates were changed leaves the date search off; a payment in is found by its number.
+    <Fact>
+    Public Sub PaymentsClearedThenSearchedByNumber()
+        OpenCashBook()
+        Invoice("70", "Vehicle Sales", Outgoing:=True)
+        Fill(GetType(fmEnterPayment)) = Function(f, n) If(n = 0, CType(f, fmEnterPayment).btnSave, Nothing)
+        Run(Sub() Main.MTAiAddInvoice.PerformClick())
+        Dim Number = ds.CashBookPayments.Single().PaymentNumber.ToString()
+        Dim DateSearch = True, Found = -1
+        Fill(GetType(fmCashBookReferences)) = Function(f, n)
+                                                  Dim r = CType(f, fmCashBookReferences)
+                                                  If n = 0 Then r.DateTimePickerFrom.Value = Today.AddDays(-7) : r.DateTimePickerTo.Value = Today.AddDays(-1)
+                                                  If n = 1 Then DateSearch = r.CBSearchByDate.Checked : r.CBSearchByPaymentNumber.Checked = True : r.tbPaymentNumber.Text = Number
+                                                  If n = 2 Then Found = r.dgCashBookSearch.Rows.Count
+                                                  Return {r.btnClear, r.btnGoFind, r.btnCancel, Nothing}(Math.Min(n, 3))
+                                              End Function
+        Run(Sub() Main.ViewSearchCashBookPaymentsToolStripMenuItem.PerformClick())
+        Assert.False(DateSearch)
+        Assert.Equal(1, Found)
+    End Sub
+
     ' The categories view with a period's totals; a category added, another, the first again (refused as a
     ' duplicate); one edited, used for a transaction, printed, and the other deleted.
     <Fact>
@@ -338,6 +361,7 @@ Public Class CashBookTests
             End Sub)
         Assert.Contains("Duplicate categories not allowed. | The category Valeting is already present in the categories list.", Log)
         Dim Row = Function(Name As String) Main.dgCategories.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Category").Value) = Name)
+        ds.CashBookCategories.FindByCategory("Valeting")("VATRate") = DBNull.Value ' blank, as a data file restored after the start-up's repairs may hold
         Main.dgCategories.CurrentCell = Row("Valeting").Cells(0)
         Run(Sub() Main.MTAiEditCategory.PerformClick())
         Invoice("120", "Valeting")

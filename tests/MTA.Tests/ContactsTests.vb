@@ -192,8 +192,8 @@ Public Class ContactsTests
         Assert.Equal("Test Motors Ltd|GB123456789", mysettings.CompanyName & "|" & mysettings.Dealer_VATNumber)
     End Sub
 
-    ' Settings > Preferences: its VAT rates window (no lower rate yet); default PI text, km, time-out and blank
-    ' report headers saved and shown again on reopening.
+    ' Settings > Preferences: its VAT rates window (no lower rate yet; Delete with no row highlighted asks for one);
+    ' default PI text, km, time-out and blank report headers saved and shown again on reopening.
     <Fact>
     Public Sub Preferences()
         For Each column In {"ShowMoT", "ShowPIDaysInStock", "ShowDaysInEXStock", "ShowDaysInStock"}
@@ -205,6 +205,14 @@ Public Class ContactsTests
                                   Main.tsmiPreferences2.PerformClick()
                               End Sub,
                               Function(w)
+                                  If TypeOf w Is fmCategories AndAlso reopened = "" Then
+                                      reopened = "deleting"
+                                      Dim c = CType(w, fmCategories)
+                                      c.dgCategories.ClearSelection()
+                                      c.BeginInvoke(Sub() c.btnDeleteCategory.PerformClick())
+                                      Return Nothing
+                                  End If
+                                  If TypeOf w Is fmCategories AndAlso Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Visible) IsNot w Then Return Nothing
                                   If Not TypeOf w Is fmPreferences Then Return AnswerWindow(w)
                                   Dim p = CType(w, fmPreferences)
                                   If reopened Is Nothing Then
@@ -213,7 +221,7 @@ Public Class ContactsTests
                                       Return Nothing
                                   ElseIf Application.OpenForms.OfType(Of fmCategories).Any() Then
                                       Return Nothing
-                                  ElseIf reopened = "" Then
+                                  ElseIf reopened = "deleting" Then
                                       p.tbPurchaseInvoiceBottomLineOne.Text = "Sold as seen."
                                       p.radbtnKm.Checked = True
                                       p.tbTimeOut.Text = "30"
@@ -226,7 +234,7 @@ Public Class ContactsTests
                                   End If
                                   Return "fmPreferences"
                               End Function)
-        Assert.Equal({"fmCategories: Cashbook categories list.", "fmPreferences", "fmPreferences"}, shown)
+        Assert.Equal({"No row selected | Highlight the row to be deleted.", "fmCategories: Cashbook categories list.", "fmPreferences", "fmPreferences"}, shown)
         Reload()
         Assert.Equal({"Sold as seen.", "Km", "30", "False"}, {mysettings.PurchaseInvoiceBottomLineOne, mysettings.MilesOrKm, mysettings.TimeOutSetting.ToString, mysettings.ShowReportHeadings.ToString})
         Assert.Equal("Sold as seen.|True|30|True", reopened)

@@ -404,12 +404,20 @@ Public Class SalesTests
 
     ' The part exchange taken into stock at its allowance with its over-allowance (fmOverAllowance) and
     ' the finance still owed on it settled (fmPXFinanceSettlement), all from the sale's Finished; then its record
-    ' viewed from the sale ("View P/X record").
+    ' viewed from the sale ("View P/X record"). Its allowance is cleared (no part exchange) and typed again first:
+    ' its private comments box opens again.
     <Fact>
     Public Sub PartExchangeGoesIntoStockWithOverAllowanceAndSettlement()
         Dim overAllowance As String = Nothing
+        Dim commentsOpen = False
         Dim shown = Sell(1, Sub(s)
+                                s.ActiveControl = s.tbSIPXAllowance : Application.DoEvents()
+                                s.tbSIPXAllowance.Text = "" : s.ActiveControl = s.tbPXMake : Application.DoEvents()
+                                s.ActiveControl = s.tbSIPXAllowance : Application.DoEvents()
                                 s.tbSIPXAllowance.Text = "1000" : s.tbPXReg.Text = "PX1 ABC" : s.tbPXMake.Text = "Vauxhall" : s.tbPXModel.Text = "Astra"
+                                s.ActiveControl = s.tbPXMake : Application.DoEvents()
+                                commentsOpen = s.RichTextBoxPXPrivateComments.Enabled
+                                s.RichTextBoxPXPrivateComments.Text = "Needs tyres"
                                 s.dttmpkrPXDOR.Value = #6/1/2015#
                                 Later(s, s.btnSave)
                             End Sub,
@@ -429,11 +437,12 @@ Public Class SalesTests
                 End If
                 Return False
             End Function)
+        Assert.True(commentsOpen)
         Assert.Equal("£200.00", overAllowance)
         Assert.Equal(200.0, ds.SalesInvoice.FindByExStockNumber(1).PXOverAllowance)
         Reload()
         Dim PX = ds.PurchaseInvoice.FindByStockNumber(2)
-        Assert.Equal({"PX1 ABC", "Vauxhall", "1000.00", "1", "True"}, {PX.Reg, PX.Make, PX.SIV.ToString("0.00"), PX.PXForVehicleStockNumber.ToString, PX.InStock.ToString})
+        Assert.Equal({"PX1 ABC", "Vauxhall", "1000.00", "1", "True", "Needs tyres"}, {PX.Reg, PX.Make, PX.SIV.ToString("0.00"), PX.PXForVehicleStockNumber.ToString, PX.InStock.ToString, PX.Private_Comments})
         Dim SI = ds.SalesInvoice.FindByExStockNumber(1)
         Assert.Equal({"2", "1000.00"}, {SI.PXVehicle_StockNumber.ToString, SI.SIPXAllowance.ToString("0.00")})
         Assert.Equal(200D, CDec(ds.PurchaseInvoice.FindByStockNumber(1).OverAllowance))
