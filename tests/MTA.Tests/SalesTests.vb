@@ -457,21 +457,29 @@ Public Class SalesTests
         Assert.Contains(shown, Function(t) t.StartsWith("fmPI: ") AndAlso t.Contains("2"))
     End Sub
 
-    ' A sold vehicle's invoice opened from the ex-stock list, stepped to the other
-    ' sale, printed, analysed, its purchase invoice viewed, a cash-book invoice started for it; then that sale deleted
-    ' from the list, so its vehicle is back in stock.
+    ' A sold vehicle's invoice (a VAT-qualifying export) opened from the ex-stock list, stepped to the other
+    ' sale, printed, analysed (its margin is its own), its purchase invoice viewed, a cash-book invoice started for it;
+    ' then that sale deleted from the list, so its vehicle is back in stock.
     <Fact>
     Public Sub SalesInvoiceIsViewedSteppedPrintedAnalysedThenDeleted()
-        Sell(1, Sub(s) Later(s, s.btnSave))
-        Sell(2, Sub(s) Later(s, s.btnSave))
+        Dim Export As Action(Of fmSI) = Sub(s)
+                                            s.CheckBoxExported.Checked = True
+                                            Later(s, s.btnSave)
+                                        End Sub
+        Sell(1, Export)
+        Dim Qualifying = ds.PurchaseInvoice.FindByStockNumber(1)
+        Qualifying.VATQualifying = True : PITableAdapter.Update(Qualifying)
+        Sell(2, Export)
         Dim stage = 0
         Dim numbers As New List(Of String)
+        Dim analysis As String = Nothing
         Dim shown = Run(Sub()
                                   OpenSI(1)
                                   Main.tsmiDeleteSI.PerformClick()
                               End Sub,
             Function(w)
                 If Not OnTop(w) Then Return Nothing
+                If TypeOf w Is fmMargin Then analysis = CType(w, fmMargin).lblExplanation.Text
                 If TypeOf w Is fmSI Then
                     Dim f = CType(w, fmSI)
                     numbers.Add(f.lblStockNumber.Text)
@@ -485,6 +493,7 @@ Public Class SalesTests
         Assert.Equal({"fmReport", "fmMargin", "fmPI", "fmInvoice"}, shown.Take(4).Select(Function(t) t.Split(":"c, "|"c)(0).Trim().Replace("Sales Invoice.", "fmReport")))
         Assert.Contains("StockNumber = 2", shown(0))
         Assert.Contains("Sales analysis for stock number 2", shown(1))
+        Assert.Contains("So the overall margin is the margin of the sale of the vehicle of " & FormatCurrency(1000) & " plus", analysis)
         Assert.StartsWith("fmPI: READ ONLY", shown(2))
         Assert.StartsWith("For your information... | The sales invoice for stock number 2 is about to be permanently deleted?", shown(4))
         Reload()
