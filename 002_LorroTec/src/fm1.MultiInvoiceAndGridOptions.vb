@@ -289,10 +289,12 @@ Partial Public Class fm1
                         fmSalesReport.Dispose()
                         Exit Sub
                     End If
-                    'Then search on Name
-                    consearchString = "Name like '" & LCase(contactname) & "'"
-                    contstartRowsARRAY = ds.Contacts.Select(consearchString)
-                    ' A contact with no matching Name still gets an invoice, just with a blank
+                    'Then search on Name, when no company name matched
+                    If contstartRowsARRAY.Length = 0 Then
+                        consearchString = "Name like '" & LCase(contactname) & "'"
+                        contstartRowsARRAY = ds.Contacts.Select(consearchString)
+                    End If
+                    ' A contact matching neither name still gets an invoice, just with a blank
                     ' address. When several contacts match, the first one is used.
                     If contstartRowsARRAY.Length = 0 Then
                         rptSales.SetParameterValue("InvoiceToAddress", "")

@@ -148,6 +148,8 @@ Partial Public Class fmSI
 
             End If
 
+            ' A dealer price never entered counts as 0, as CalculateExStockParagraphFourMargin takes it.
+            If ThisSI.IsWarranty_DealerPriceNull Then ThisSI.Warranty_DealerPrice = 0
             WarrantyBaseNetMarginWithoutVAT = m1.GetExVATAmountFromIncVATAmount(ThisSI.Warranty_DealerPrice - ThisSI.Warranty_DealerCost, VATRate)
 
             If ThisWarranty.VAT = "Yes" Then
@@ -172,8 +174,8 @@ Partial Public Class fmSI
                 ' 1.2 is a Double literal, so the division is done in Double and converted back to
                 ' Decimal on assignment. The example above gives a margin of 500.00.
                 WarrantyMargin = ((ThisSI.Warranty_DealerPrice) / 1.2) - ((ThisSI.Warranty_DealerCost) / 1.2)
-                ' Only the VAT branch copies the margin to m1.FinalWarrantyMargin. The branch
-                ' below and the no-warranty returns leave it unchanged.
+                ' Both branches copy the margin to m1.FinalWarrantyMargin. The no-warranty returns
+                ' leave it unchanged.
                 LorroTec.m1.FinalWarrantyMargin = WarrantyMargin
                 Return WarrantyMarginParagraphText
 
@@ -190,6 +192,7 @@ Partial Public Class fmSI
                 ' For a warranty without VAT, the margin is the plain difference. For example, a
                 ' price of 900.00 and a cost of 400.00 give 500.00.
                 WarrantyMargin = ThisSI.Warranty_DealerPrice - ThisSI.Warranty_DealerCost
+                LorroTec.m1.FinalWarrantyMargin = WarrantyMargin
                 Return WarrantyMarginParagraphText
 
             End If

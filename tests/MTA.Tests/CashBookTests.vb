@@ -266,9 +266,12 @@ Public Class CashBookTests
         Main.tbContact.Text = "Shine Ltd"
         ds.CBInvoices.FindByInvoiceNumber(2)("StockNumber") = DBNull.Value ' an invoice for no vehicle, as older data files hold
         mysettings("DisplayBankDetails") = DBNull.Value ' never set in Settings
+        Dim Shine = CType(ds.Contacts.NewRow(), MTAv3DataSet.ContactsRow)
+        Shine.Name = "Jo Bloggs" : Shine.CompanyName = "Shine Ltd" : Shine.Address = "2 Mill Lane" ' invoiced by its company name
+        ds.Contacts.Rows.Add(Shine)
         SelectInvoice(2)
         Run(Sub() Click("btnPrintMultipleInvoice_Click"))
-        Assert.Contains(Log, Function(l) l.Contains("CashBookMultipleInvoice.rpt") AndAlso l.Contains("Thank you"))
+        Assert.Contains(Log, Function(l) l.Contains("CashBookMultipleInvoice.rpt") AndAlso l.Contains("Thank you") AndAlso l.Contains("InvoiceToAddress = 2 Mill Lane"))
     End Sub
 
     ' Payments searched by amount from the CB Payments menu, an invoice opened from the list, the report printed.

@@ -130,7 +130,8 @@ Public Class SalesTests
 
     ' The sale is saved with its dealer and purchaser details, the vehicle leaves stock, the sale is
     ' booked in the cash book, and the ex-stock list shows it with its price and details, then (from the list's
-    ' header menu) with its make and days in stock too.
+    ' header menu) with its make and days in stock too. A second sale's, with a warranty (no VAT on it), opened
+    ' from the list shows a margin with the warranty's, then with the warranty's dealer price never entered.
     <Fact>
     Public Sub RaisedSalesInvoiceIsSavedAndListedExStock()
         Dim list As List(Of String) = Nothing
@@ -150,6 +151,23 @@ Public Class SalesTests
         Assert.Equal({"Retail", "A Buyer", "Test Motors"}, {SI.SaleType, SI.Purchaser_Name, SI.Dealer_CompanyName})
         Assert.False(ds.PurchaseInvoice.FindByStockNumber(1).InStock)
         Assert.Contains(ds.CBInvoices, Function(i) i.StockNumber = 1 AndAlso i.InvoiceAmount = 6000D)
+        Dim Gold = CType(ds.Warranty.NewRow(), MTAv3DataSet.WarrantyRow)
+        Gold.WarrantyType = "Gold 12 months" : Gold.Company = "Cover Ltd" : Gold.DealerPrice = 250 : Gold.DealerCost = 100 : Gold.VAT = "No"
+        ds.Warranty.Rows.Add(Gold) : WarrantiesTableAdapter.Update(Gold)
+        Sell(2, Sub(f)
+                    f.combobxWarranty.Items.Add("Gold 12 months") : f.combobxWarranty.SelectedIndex = 0
+                    Later(f, f.btnSave)
+                End Sub)
+        Dim margins As New List(Of String)
+        For Each Price In {CObj(250D), DBNull.Value}
+            ds.SalesInvoice.FindByExStockNumber(2)("Warranty_DealerPrice") = Price
+            Run(Sub() OpenSI(2), Function(w)
+                                     If Not OnTop(w) Then Return Nothing
+                                     If TypeOf w Is fmSI Then margins.Add(CType(w, fmSI).lblSalesMargin.Text) : Later(w, CType(w, fmSI).btnCancel) : Return Nothing
+                                     Return AnswerWindow(w)
+                                 End Function)
+        Next
+        Assert.Equal({"Margin ex-VAT = " & FormatCurrency(983.33), "Margin ex-VAT = " & FormatCurrency(733.33)}, margins)
     End Sub
 
     ' Settings > Preferences > "Set up Warranty values...": a warranty type added, edited, made the default
